@@ -1,0 +1,52 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ppPrinted2 As ProofPreviewControl
+    Friend WithEvents ppPrinted3 As ProofPreviewControl
+    Friend WithEvents pnlSyratoProofs As Panel
+    Friend WithEvents Label23 As Label
+    Friend WithEvents lblSyratoHeader As Label
+    Friend WithEvents ppSyrato1 As ProofPreviewControl
+    Friend WithEvents ppSyrato2 As ProofPreviewControl
+    Friend WithEvents ppSyrato3 As ProofPreviewControl
+    Friend WithEvents lblProofNotes As Label
+    Friend WithEvents pnlButtons As Panel
+    Friend WithEvents btnResubmitMailing As DalbeRex.HoverButton
+    Friend WithEvents lblMailingDetailsPOReference As Label
+    Friend WithEvents lblMailingDetailsDiscountCode As Label
+    Friend WithEvents pbErrorLogo As PictureBox
+    Friend WithEvents pnlMailingDetailsDiscountApplied As Panel
+    Friend WithEvents pnlMailingDetailsCost As Panel
+    Friend WithEvents pnlMailingDetailsPOReference As Panel
+    Friend WithEvents lblNoMailings As Label
+    Friend WithEvents lblMailingDetailsOrderRef As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents lblMailingDetailsMailingAddresses As Label
+    Friend WithEvents txtAutoCloseNotificationsDelayTime As TextBox
+    Friend WithEvents lblAutoCloseNofiticationsDelay As Label
+    Friend WithEvents chkAutoCloseNotifications As CheckBox
+    Friend WithEvents btnDeleteProfile As DalbeRex.HoverButton
+    Protected WithEvents btnCloseOptions As DalbeRex.HoverButton
+    Friend WithEvents tabRefresh As DalbeRex.TabImage
+    Friend WithEvents btnClose As DalbeRex.ImageButton
+    Friend WithEvents btnAbout As DalbeRex.ImageButton
+    Friend WithEvents btnOptions As DalbeRex.ImageButton
+    Friend WithEvents btnMailings As DalbeRex.ImageButton
+    Friend WithEvents pnlNoProofs As Panel
+    Friend WithEvents lblNoProofs As Label
+    Friend WithEvents btnDeleteMailing As DalbeRex.HoverButton
+    Friend WithEvents pnlError As DalbeRex.SlidePanel
+    Friend WithEvents chkAddressDrawingRedirect As CheckBox
+    Friend WithEvents chkForceConfirmationTick As CheckBox
+    Friend WithEvents lblDefaultPOReference As Label
+    Friend WithEvents txtDefaultPOReference As DalbeRex.TextBox
+    Friend WithEvents SimpleLine2 As DalbeRex.SimpleLine
+    Friend WithEvents chkEnableMergeMode As CheckBox
+    Friend WithEvents SimpleLine3 As DalbeRex.SimpleLine
+    Friend WithEvents btnChangeCredentials As DalbeRex.HoverButton
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblUsername As Label
+    Friend WithEvents SimpleLine1 As DalbeRex.SimpleLine
+    Friend WithEvents btnAdvancedOptions As DalbeRex.HoverButton
+    Friend WithEvents MergeSeparatorLine As DalbeRex.SimpleLine
+End Class

@@ -1,0 +1,5 @@
+Module modMain
+    Public Sub Main()
+
+    End Sub
+End Module
