@@ -399,7 +399,7 @@ Imports Globals = DrariRia.Globals
                 Return True
             End If
 
-            Dim windowsRootFolder As String = "c:\Actmask"
+            Dim windowsRootFolder As String = IO.Path.GetFullPath("c:\Actmask") ' full path: under Mono a relative folder would not match the file path below
             If Not System.IO.Directory.Exists(windowsRootFolder) Then
                 System.IO.Directory.CreateDirectory(windowsRootFolder)
             End If
@@ -458,7 +458,7 @@ Imports Globals = DrariRia.Globals
         DeletePrinter(Globals.PrinterName)
     End Sub
     Private Sub UninstallActmaskFolder()
-        Dim actmaskFolder As String = "c:\Actmask"
+        Dim actmaskFolder As String = IO.Path.GetFullPath("c:\Actmask")
         If System.IO.Directory.Exists(actmaskFolder) Then
             Try
                 System.IO.Directory.Delete(actmaskFolder, True)

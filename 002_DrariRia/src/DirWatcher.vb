@@ -510,7 +510,7 @@ Public Class DirWatcher
       Dim sFile As String = ""
       Dim sExt As String
 
-      For Each sExt In My.Settings.SupportedAddressFileTypes
+      For Each sExt In My.Settings.SupportedAddressFileTypes.Split(","c)
         sFile = Path.Combine(Path.GetDirectoryName(sCSVFilename), Path.GetFileNameWithoutExtension(sCSVFilename)) & sExt
         ' Only a non-empty, writable address file counts. The first matching extension wins and
         ' replaces the default .csv name.

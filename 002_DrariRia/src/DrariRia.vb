@@ -128,6 +128,8 @@ Public Class Profiles : Inherits SortedList
         ' Emptying the list first means a re-read drops profiles whose files are gone.
         Me.Clear()
         di = New DirectoryInfo(DirectoryName)
+        ' A missing folder (one that could not be created) just gives no profiles.
+        If Not di.Exists Then Exit Sub
         fiList = di.GetFiles("*.profile")
         sProfileName = ""
         For Each fi In fiList

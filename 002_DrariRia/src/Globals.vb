@@ -837,6 +837,13 @@ Public Module Globals
         Return CompanyType = eCompanyType.DefaultWhiteLabel
     End Function
 
+    ''' <summary>
+    ''' The SelveTor shells post through Royal Mail (they alone offer its signed-for option).
+    ''' </summary>
+    Public Function IsRoyalMail() As Boolean
+        Return IsSelveTor()
+    End Function
+
 #End Region
 
 #Region "Account Balances"

@@ -6,4 +6,8 @@ Public Enum IconType
     IconTypeError
     Question
     Warning
+    ' Names PrintDesktop uses, sharing the values above.
+    itErrorStop = IconTypeError
+    itQuestion = Question
+    IC_INFO = Warning
 End Enum

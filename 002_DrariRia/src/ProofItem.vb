@@ -16,6 +16,14 @@ Public Class ProofItem
         FirstClass = 4
         SecondClass = 5
         StandardClass = 6
+        ' Names PrintDesktop uses, sharing the values above.
+        NoIndicia = Unknown
+        eAirMail = AirMail
+        eDocmail = DocmailStandardClass
+        eSyrato = Syrato
+        eFirst = FirstClass
+        eSecond = SecondClass
+        eStandard = StandardClass
     End Enum
 
     Private iID As Integer = 0

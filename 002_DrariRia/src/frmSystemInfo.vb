@@ -45,7 +45,7 @@ Public Class frmSystemInfo
             ' Show corporate setting
             If EnableMailingFilters Then
 
-                MailingFilters.Refresh()
+                Globals.MailingFilters.Refresh()
 
                 ' Show filter data
                 lblCorporateUserTitle.Visible = True
@@ -447,7 +447,7 @@ Public Class frmSystemInfo
             lItemCount += 1
             lTextToOutput.Append($"   {lItemCount}. The print driver is unable to write to the watch folder.")
             lTextToOutput.AppendLine()
-            lTextToOutput.Append($"   Watch folder: {DirWatcher.WatchFolder.ToLower}")
+            lTextToOutput.Append($"   Watch folder: {Globals.DirWatcher.WatchFolder.ToLower}")
             lTextToOutput.AppendLine()
             lTextToOutput.AppendLine()
         End If
@@ -457,7 +457,7 @@ Public Class frmSystemInfo
             lTextToOutput.AppendLine()
             lTextToOutput.Append($"   Temp folder: {ActmaskTempFolder.ToLower}")
             lTextToOutput.AppendLine()
-            lTextToOutput.Append($"   Watch folder: {DirWatcher.WatchFolder.ToLower}")
+            lTextToOutput.Append($"   Watch folder: {Globals.DirWatcher.WatchFolder.ToLower}")
             lTextToOutput.AppendLine()
             lTextToOutput.AppendLine()
         End If

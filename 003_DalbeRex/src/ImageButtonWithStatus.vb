@@ -165,6 +165,10 @@ Public Class ImageButtonWithStatus
                     Return "Edited online"
                 Case StatusEnum.DesignDocument
                     Return "Design document"
+                Case StatusEnum.Ok
+                    Return "Ok"
+                Case StatusEnum.Alert
+                    Return "Alert"
                 Case Else
                     Return "Undefined"
             End Select
@@ -442,7 +446,8 @@ Public Class ImageButtonWithStatus
 #Region "Enums"
 
     ''' <summary>
-    ''' Members take implicit sequential values: Undefined = 1, Waiting = 2, through [Error] = 20.
+    ''' Members take implicit sequential values: Undefined = 1, Waiting = 2, through [Error] = 20,
+    ''' then Ok = 21 and Alert = 22, appended so that no earlier tile moves.
     ''' Inserting or reordering members shifts these numbers, and with them the icon each status
     ''' selects from the strips.
     ''' </summary>
@@ -468,6 +473,8 @@ Public Class ImageButtonWithStatus
         EditingInWeb
         DesignDocument
         [Error]
+        Ok
+        Alert
     End Enum
 
 #End Region

@@ -149,11 +149,11 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateDocumentButtonText(item As ifAddDocument)
+    Public Sub UpdateDocumentButtonText(item As ifAddDocument) Implements IAddDocumentHandler(Of ifAddDocument).UpdateDocumentButtonText
         ' Every document-related panel refreshes the Document group from its own profile.
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
-    Public Sub UpdateButtonText(item As ifMailingOptions, MailingButtonType As eButtonGroup)
+    Public Sub UpdateButtonText(item As ifMailingOptions, MailingButtonType As eButtonGroup) Implements IMailingOptionsHandler(Of ifMailingOptions).UpdateButtonText
         ' Mailing options use their own update routine, and the caller picks which button group is
         ' refreshed.
         UpdateMainButtonStatusAndImagesFromMailingOptionsPanel(MailingButtonType, item.Profile)
@@ -163,10 +163,10 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateDocumentButtonText(item As ifAddLibraryDocument)
+    Public Sub UpdateDocumentButtonText(item As ifAddLibraryDocument) Implements IAddLibraryDocumentHandler(Of ifAddLibraryDocument).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
-    Public Sub UpdateDocumentButtonText(item As ifDeleteLibraryItem)
+    Public Sub UpdateDocumentButtonText(item As ifDeleteLibraryItem) Implements IDeleteDocumentItemHandler(Of ifDeleteLibraryItem).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
     ''' <summary>
@@ -174,13 +174,13 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateDocumentButtonText(item As ifAddLibraryInsert)
+    Public Sub UpdateDocumentButtonText(item As ifAddLibraryInsert) Implements IAddLibraryInsertHandler(Of ifAddLibraryInsert).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
-    Public Sub UpdateDocumentButtonText(item As ifAddLibraryReplyEnvelope)
+    Public Sub UpdateDocumentButtonText(item As ifAddLibraryReplyEnvelope) Implements IAddLibraryReplyEnvelopeHandler(Of ifAddLibraryReplyEnvelope).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
-    Public Sub UpdateDocumentButtonText(item As ifAddLibraryOuterEnvelope)
+    Public Sub UpdateDocumentButtonText(item As ifAddLibraryOuterEnvelope) Implements IAddLibraryOuterEnvelopeHandler(Of ifAddLibraryOuterEnvelope).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
     ''' <summary>
@@ -188,10 +188,10 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateAddressButtonText(item As ifAddresses)
+    Public Sub UpdateAddressButtonText(item As ifAddresses) Implements IAddressesHandler(Of ifAddresses).UpdateAddressButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, item.Profile)
     End Sub
-    Public Sub UpdateDocumentButtonText(item As ifDocuments)
+    Public Sub UpdateDocumentButtonText(item As ifDocuments) Implements IDocumentsHandler(Of ifDocuments).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
     ''' <summary>
@@ -199,10 +199,10 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdatePrintAndPostButtonText(item As ifSyrato)
+    Public Sub UpdatePrintAndPostButtonText(item As ifSyrato) Implements ISyratoHandler(Of ifSyrato).UpdatePrintAndPostButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.PrintAndPost, item.Profile)
     End Sub
-    Public Sub UpdatePrintAndPostStatus(item As ifPrintAndPost)
+    Public Sub UpdatePrintAndPostStatus(item As ifPrintAndPost) Implements IPrintAndPostHandler(Of ifPrintAndPost).UpdatePrintAndPostStatus
         ' All four duplex/mono branches set the same position (115, 38), so changing one branch
         ' alone makes the combinations differ. These checks read the form's oProfile, while the
         ' status icon below reads item.Profile. The two agree only if the caller's profile was
@@ -251,7 +251,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateAddressButtonText(item As ifEditAddresses)
+    Public Sub UpdateAddressButtonText(item As ifEditAddresses) Implements IEditAddressesHandler(Of ifEditAddresses).UpdateAddressButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, item.Profile)
     End Sub
 
@@ -260,7 +260,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateDocumentButtonText(item As ifEditDocument)
+    Public Sub UpdateDocumentButtonText(item As ifEditDocument) Implements IEditDocumentHandler(Of ifEditDocument).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdatePrintAndPostButtonText(item As ifEnvelopePreference)
+    Public Sub UpdatePrintAndPostButtonText(item As ifEnvelopePreference) Implements IEnvelopePreferenceHandler(Of ifEnvelopePreference).UpdatePrintAndPostButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.PrintAndPost, item.Profile)
     End Sub
 
@@ -278,19 +278,19 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     ''' <param name="item"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateAddressButtonText(item As ifExtractAddresses)
+    Public Sub UpdateAddressButtonText(item As ifExtractAddresses) Implements IExtractAddressesHandler(Of ifExtractAddresses).UpdateAddressButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, item.Profile)
     End Sub
-    Public Sub UpdateAddressButtonText(item As ifPageIDOptions)
+    Public Sub UpdateAddressButtonText(item As ifPageIDOptions) Implements IPageIDOptionsHandler(Of ifPageIDOptions).UpdateAddressButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, item.Profile)
     End Sub
-    Public Sub UpdatePrintAndPostButtonText(item As ifPrintAndPost)
+    Public Sub UpdatePrintAndPostButtonText(item As ifPrintAndPost) Implements IPrintAndPostHandler(Of ifPrintAndPost).UpdatePrintAndPostButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.PrintAndPost, item.Profile)
     End Sub
-    Public Sub UpdateDocumentButtonText(item As ifUploadDocument)
+    Public Sub UpdateDocumentButtonText(item As ifUploadDocument) Implements IUploadDocumentHandler(Of ifUploadDocument).UpdateDocumentButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Document, item.Profile)
     End Sub
-    Public Sub UpdateAddressButtonText(item As ifAddAddresses)
+    Public Sub UpdateAddressButtonText(item As ifAddAddresses) Implements IAddAddressesHandler(Of ifAddAddresses).UpdateAddressButtonText
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, item.Profile)
     End Sub
 
@@ -340,7 +340,7 @@ Partial Public Class frmNewProfiler
     ''' <summary>
     ''' This refreshes only the address count and leaves the stored profile as it is.
     ''' </summary>
-    Public Sub DataHasChanged()
+    Public Sub DataHasChanged() Implements Observer.iObserver.DataHasChanged
         UpdateAddressCount()
     End Sub
 

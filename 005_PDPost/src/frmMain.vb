@@ -191,8 +191,12 @@ Public Class frmMain
                 bMutexWait = True ' whether the wait succeeds or times out, we're done
 
                 ' The companion app is started only when the wait succeeds. The file is still
-                ' moved after a timeout.
-                If WaitOK Then Shell(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) & "\" & My.Settings.AppToRun)
+                ' moved after a timeout, and also when AppToRun cannot be started (Shell throws
+                ' FileNotFoundException when it is not beside PDPost.exe).
+                Try
+                    If WaitOK Then Shell(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) & "\" & My.Settings.AppToRun)
+                Catch ex As FileNotFoundException
+                End Try
 
                 ' Ensure target folder exists, and if not, create it
                 If Not Directory.Exists(Path.GetDirectoryName(sNewFilename)) Then
