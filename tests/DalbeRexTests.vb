@@ -28,9 +28,9 @@ Public Class DalbeRexTests
         Return oForm
     End Function
 
-    ''' <summary>Runs the message loop until the condition holds or three seconds pass.</summary>
-    Private Shared Function PumpUntil(ByVal fCondition As Func(Of Boolean)) As Boolean
-        Dim dEnd As Date = Date.Now.AddSeconds(3)
+    ''' <summary>Runs the message loop until the condition holds or the time (three seconds) is up.</summary>
+    Private Shared Function PumpUntil(ByVal fCondition As Func(Of Boolean), Optional ByVal dSeconds As Double = 3) As Boolean
+        Dim dEnd As Date = Date.Now.AddSeconds(dSeconds)
         While Not fCondition() AndAlso Date.Now < dEnd
             Application.DoEvents()
             Threading.Thread.Sleep(5)
@@ -113,8 +113,10 @@ Public Class DalbeRexTests
             Assert.True(oError.IsCollapsed)
             oError.HTMLLabel.Text = "<b>Error:</b> the file could not be read."
             oError.InvokeSlide()
-            Assert.True(PumpUntil(Function() oError.Height > 0 AndAlso Not oError.IsCollapsed))
-            Assert.True(PumpUntil(Function() oError.Height < 100 AndAlso oError.Height > oError.HTMLLabel.Font.Height))
+            Assert.True(PumpUntil(Function() oError.Height > oError.HTMLLabel.Font.Height))
+            PumpUntil(Function() False, 0.5)
+            Assert.InRange(oError.Height, oError.HTMLLabel.Font.Height + 1, 99)
+            Assert.False(oError.IsCollapsed)
         End Using
     End Sub
 

@@ -100,6 +100,10 @@ Public Module Globals
 
 #Region "SSO Globals"
     Public SSOCredentials As New SSOCredentials
+    ''' <summary>
+    ''' The sign-in service's page, opened in the browser with ?callback=&lt;SsoCallbackRegistryIdentifier&gt;://login.
+    ''' </summary>
+    Public SsoSignInPage As String = "http://127.0.0.1:8766/sso/login"
 #End Region
 
 #Region "Syrato Globals"

@@ -26,6 +26,7 @@ Public Class frmLogin
     ''' </summary>
     Private DefaultLoginMethod As DrariRiaEnums.LoginMethod = Globals.DefaultLoginMethod
     Private StartingUp As Boolean = False
+    Private sMessageToDisplay As String = ""
 
 #Region " Form Events "
     ''' <summary>
@@ -37,6 +38,7 @@ Public Class frmLogin
             btnLoginLogin.Text = buttonLoginText
         End If
         lblLoginMessage.Text = messageToDisplay
+        sMessageToDisplay = messageToDisplay
         Globals.SetupGraphic(pbLogo, pbLogo.BackgroundImage, $"{My.MySettings.Default.CompanyName}DesktopLogo.png")
         ' TopMost brings the dialog to the front as it opens. Shown clears it so the dialog does
         ' not stay above other windows.
@@ -97,6 +99,8 @@ Public Class frmLogin
         ' The layout must be chosen after the combo index is set, because the optional layout
         ' reads DefaultLoginMethod to pick its branch.
         SetLoginControlsVisibility()
+        ' The layouts write their own text; a caller's message (expiry, a refused login) goes over it.
+        If sMessageToDisplay <> "" Then lblLoginMessage.Text = sMessageToDisplay
 
         Globals.ApplyFont(Me, 0, True)
 

@@ -24,6 +24,11 @@ Public Class AdvancedOptionsPanel
         TabStop = True
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then oToolTip.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Public Property Style As Globals.eStyleType = Globals.eStyleType.Default
     Public Property HelpText As String = ""
     Public Property SlidePanel As SlidePanel = Nothing
@@ -49,17 +54,8 @@ Public Class AdvancedOptionsPanel
         End Set
     End Property
 
-    Private _Tooltip As String = ""
     ''' <summary>Tip shown over the box while the panel is open.</summary>
-    Public Property Tooltip As String
-        Get
-            Return _Tooltip
-        End Get
-        Set(ByVal value As String)
-            _Tooltip = value
-            oToolTip.SetToolTip(Me, If(bCollapsed, "", value))
-        End Set
-    End Property
+    Public Property Tooltip As String = ""
 
     Private ReadOnly Property BoxRect As Rectangle
         Get
@@ -77,7 +73,7 @@ Public Class AdvancedOptionsPanel
         Else
             Height = iExpandedHeight
         End If
-        oToolTip.SetToolTip(Me, If(bCollapsed, "", _Tooltip))
+        oToolTip.SetToolTip(Me, If(bMouseOverBox AndAlso Not bCollapsed, Tooltip, ""))
         Invalidate()
     End Sub
 
@@ -87,6 +83,7 @@ Public Class AdvancedOptionsPanel
         If bOver <> bMouseOverBox Then
             bMouseOverBox = bOver
             Cursor = If(bOver, Cursors.Hand, Cursors.Default)
+            oToolTip.SetToolTip(Me, If(bOver AndAlso Not bCollapsed, Tooltip, ""))
             Invalidate(BoxRect)
         End If
     End Sub

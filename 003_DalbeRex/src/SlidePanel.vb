@@ -29,6 +29,7 @@ Public Class SlidePanel
     Private bOpening As Boolean = False
     ''' <summary>The width or height the panel had when last open; 0 until it has been open.</summary>
     Private iOpenSize As Integer = 0
+    Private bCreatedShut As Boolean = False
 
     Public Sub New()
         SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
@@ -97,6 +98,15 @@ Public Class SlidePanel
     End Property
 #End Region
 
+    ''' <summary>The timers go with the panel, so none ticks on a disposed panel.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            oSlideTimer.Dispose()
+            oCloseTimer.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
 #Region "Sliding"
     ''' <summary>
     ''' Slides the panel open when it is shut and shut when it is open; called again during a slide
@@ -104,6 +114,7 @@ Public Class SlidePanel
     ''' </summary>
     Public Sub InvokeSlide()
         oCloseTimer.Stop()
+        bCreatedShut = False
         If oSlideTimer.Enabled Then
             bOpening = Not bOpening
         Else
@@ -164,8 +175,16 @@ Public Class SlidePanel
     ''' panel starts at 0) is shut again once its window exists.
     ''' </summary>
     Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+        bCreatedShut = (Extent = 0)
         MyBase.OnHandleCreated(e)
-        If Extent = 0 Then BeginInvoke(New MethodInvoker(Sub() If Extent = 1 AndAlso Not oSlideTimer.Enabled Then Extent = 0))
+    End Sub
+
+    Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+        MyBase.OnSizeChanged(e)
+        If bCreatedShut AndAlso Extent = 1 Then
+            bCreatedShut = False
+            Extent = 0
+        End If
     End Sub
 
     Private Sub oSlideTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles oSlideTimer.Tick
@@ -324,7 +343,7 @@ Public Class SlidePanel
                 Else
                     Dim oStyle As FontStyle = If(iBold > 0, FontStyle.Bold, FontStyle.Regular) Or If(iItalic > 0, FontStyle.Italic, FontStyle.Regular) Or If(iUnderline > 0, FontStyle.Underline, FontStyle.Regular)
                     Using oFont As New Font(Font.FontFamily, Font.Size * sHeadingScale, oStyle)
-                        Dim iSpace As Integer = CInt(g.MeasureString(" ", oFont).Width / 2)
+                        Dim iSpace As Integer = CInt(g.MeasureString("x x", oFont, PointF.Empty, oFormat).Width - g.MeasureString("xx", oFont, PointF.Empty, oFormat).Width)
                         Dim sText As String = Net.WebUtility.HtmlDecode(m.Value)
                         If sText.Length > 0 AndAlso Char.IsWhiteSpace(sText(0)) AndAlso x > 0 Then x += iSpace
                         For Each sWord As String In sText.Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)

@@ -2,8 +2,9 @@ Imports System.ComponentModel
 
 ''' <summary>
 ''' Panel with a coloured header strip showing its Text and, if asked, an ExtraText (a balance,
-''' a count). With EnableCollapse and AutoCollapse a click on the header folds the panel up to the
-''' header and opens it again. The border turns BorderColorFocused while a child has the focus.
+''' a count). With EnableCollapse, AutoCollapse and the header image (a fold arrow) shown, a click on
+''' the header folds the panel up to the header and opens it again. The border turns
+''' BorderColorFocused while a child has the focus.
 ''' </summary>
 Public Class TextHeaderPanel
     Inherits Panel
@@ -113,7 +114,8 @@ Public Class TextHeaderPanel
 
     Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
         MyBase.OnMouseClick(e)
-        If AutoCollapse AndAlso EnableCollapse AndAlso e.Y < HeaderHeight Then IsCollapsed = Not _IsCollapsed
+        ' The header image (the fold arrow) is what shows the header can be clicked.
+        If AutoCollapse AndAlso EnableCollapse AndAlso DisplayHeaderImage AndAlso e.Y < HeaderHeight Then IsCollapsed = Not _IsCollapsed
     End Sub
 
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)

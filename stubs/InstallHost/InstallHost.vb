@@ -2,8 +2,9 @@
 ' pass parameters to an installer. Like InstallUtil it loads the RunInstaller(True) Installer classes of an
 ' assembly (PDSetupSupport.dll next to this program, or assemblypath=<dll>), gives them an InstallContext
 ' holding the key=value arguments (written without InstallUtil's leading "/"), and runs Install then
-' Commit (Rollback when Install fails; a Commit error is only reported), or Uninstall, or Rollback, keeping the saved state in
-' <target dir>/PDSetupSupport.InstallState as InstallUtil keeps its .InstallState file.
+' Commit (Rollback when Install fails; a Commit error is only reported), or Uninstall, or Rollback,
+' keeping the saved state in <target dir>/PDSetupSupport.InstallState as InstallUtil keeps its
+' .InstallState file.
 ' DP_TargetDir defaults to <target dir>/ and AllUsers to 1, the values the setup passes.
 '
 ' Usage: mono InstallHost.exe install|uninstall|rollback <target dir> [key=value ...]

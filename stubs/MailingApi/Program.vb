@@ -14,7 +14,8 @@
 '   folder switches every reply to MAINTENANCE, its first line being the message).
 '   Further header lines: Key=Value, the value writing \ as \\ and LF as \n.
 '   Body: list text verbatim, CSV with a header row, LF line ends.
-' Every call needs username and password: the account's password or an unexpired login key.
+' Every call needs username and password: the account's password or an unexpired login key (a
+' single sign-on LoginToken is one). The sign-in service: GET /sso/login and /sso/jwks.json (Server.SignOn).
 ' Return formats other than "Text" are refused.
 '
 ' Operations (keys / list columns):
@@ -84,6 +85,8 @@ Public Class Server
     Private Const ApiNamespace As String = "https://www.cfhdocmail.com/LiveAutoAPI/"
     Private ReadOnly oListener As New HttpListener()
     Private ReadOnly oService As Service
+    Private ReadOnly oSigningKey As New Global.System.Security.Cryptography.RSACryptoServiceProvider(2048)
+    Private Const SigningKeyId As String = "mailingapi-sso"
 
     Public Sub New(port As Integer, dataFolder As String)
         oService = New Service(dataFolder)
@@ -109,7 +112,9 @@ Public Class Server
                 Return
             End Try
             Try
-                If oContext.Request.HttpMethod = "GET" Then
+                If oContext.Request.HttpMethod = "GET" AndAlso oContext.Request.Url.AbsolutePath.StartsWith("/sso/") Then
+                    SignOn(oContext)
+                ElseIf oContext.Request.HttpMethod = "GET" Then
                     Describe(oContext)
                 Else
                     Answer(oContext)
@@ -135,6 +140,35 @@ Public Class Server
         Else
             Send(oContext, 200, "text/plain; charset=utf-8", "MailingApi (stand-in DMWS). Operations: " & String.Join(", ", Service.Operations) & vbLf)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The single sign-on service. /sso/jwks.json: the signing key as a JWK set. /sso/login?callback=
+    ''' asks for username and password (a GET form); with the right ones it sends the browser to
+    ''' callback?token=, a JWT signed RS256 with claims sub, LoginToken (the password for the API)
+    ''' and LoginExpiryDateTime. The key is made at start, so tokens of an earlier run fail.
+    ''' </summary>
+    Private Sub SignOn(oContext As HttpListenerContext)
+        Dim oQuery = oContext.Request.QueryString
+        If oContext.Request.Url.AbsolutePath = "/sso/jwks.json" Then
+            Dim oJwk As New Jose.Jwk(oSigningKey, False) With {.KeyId = SigningKeyId}
+            Send(oContext, 200, "application/json", New Jose.JwkSet(oJwk).ToJson(Jose.JWT.DefaultSettings.JsonMapper))
+            Return
+        End If
+        Dim sUser As String = If(oQuery("username"), "")
+        Dim dExpires As Date
+        Dim sLoginToken As String = If(sUser = "", Nothing, oService.SignOn(sUser, If(oQuery("password"), ""), dExpires))
+        If sLoginToken Is Nothing Then
+            Dim sNote As String = If(sUser = "", "", "<p>Invalid username or password.</p>")
+            Send(oContext, 200, "text/html; charset=utf-8", $"<html><body><h3>Sign in</h3>{sNote}<form method=""get""><input type=""hidden"" name=""callback"" value=""{Net.WebUtility.HtmlEncode(oQuery("callback"))}"">" &
+                 "Username <input name=""username""><br>Password <input name=""password"" type=""password""><br><input type=""submit"" value=""Sign in""></form></body></html>")
+            Return
+        End If
+        Dim oClaims As New Dictionary(Of String, Object) From {{"sub", sUser.Trim()}, {"LoginToken", sLoginToken}, {"LoginExpiryDateTime", dExpires.ToString("yyyy-MM-ddTHH:mm:ssZ")}}
+        Dim sToken As String = Jose.JWT.Encode(oClaims, oSigningKey, Jose.JwsAlgorithm.RS256, New Dictionary(Of String, Object) From {{"kid", SigningKeyId}})
+        Console.WriteLine($"{Now:HH:mm:ss} sign-in {sUser} -> {oQuery("callback")}")
+        oContext.Response.Redirect(oQuery("callback") & "?token=" & sToken)
+        oContext.Response.Close()
     End Sub
 
     Private Shared Sub Send(oContext As HttpListenerContext, iStatus As Integer, sType As String, sText As String)
