@@ -28,11 +28,7 @@ Public Class PrintDesktopTests
         oFree.Start()
         Dim iPort As Integer = CType(oFree.LocalEndpoint, IPEndPoint).Port
         oFree.Stop()
-        ' A server of its own process: in the test process, Mono's HttpListener now and then leaves
-        ' a request of the WCF client waiting until it times out.
-        Dim oServer As Process = Process.Start(New ProcessStartInfo("mono", $"""{New Uri(GetType(MailingApi.Server).Assembly.CodeBase).LocalPath}"" {iPort} ""{sDataFolder}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not oServer.HasExited Then oServer.Kill()
-        oServer.StandardOutput.ReadLine() ' "MailingApi listening on ..."
+        Call New MailingApi.Server(iPort, sDataFolder).Start()
         sApiUrl = $"http://127.0.0.1:{iPort}/Api/DMWS.asmx"
     End Sub
 

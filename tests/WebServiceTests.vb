@@ -10,9 +10,15 @@ Imports DrariRia
 ''' fresh copy of its shipped data.
 ''' </summary>
 Public Class WebServiceTests
+    Implements IDisposable
 
     Private Shared ReadOnly sDataFolder As String = Path.Combine(Path.GetTempPath(), "mailingapi_" & Guid.NewGuid().ToString("N"))
+    Private Shared ReadOnly sApiUrl As String
     Private Shared ReadOnly SeedMailing As New Guid("6f1c2a10-0001-4c6b-9a51-2d4f3e000001")
+    ' ApiURL is application-scoped and shared with the other test classes: only the in-memory value
+    ' changes, for each test, and goes back afterwards.
+    Private Shared ReadOnly DrariRiaSettings As System.Configuration.ApplicationSettingsBase = CType(GetType(WebService).Assembly.GetType("DrariRia.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
+    Private ReadOnly sPreviousApiUrl As String
 
     Shared Sub New()
         Dim sShipped As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
@@ -27,12 +33,18 @@ Public Class WebServiceTests
         oFree.Stop()
         Dim oServer As New MailingApi.Server(iPort, sDataFolder)
         oServer.Start()
+        sApiUrl = $"http://127.0.0.1:{iPort}/Api/DMWS.asmx"
+    End Sub
 
-        ' ApiURL is application-scoped, so only the in-memory value changes.
-        Dim oSettings = CType(GetType(WebService).Assembly.GetType("DrariRia.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
-        oSettings("ApiURL") = $"http://127.0.0.1:{iPort}/Api/DMWS.asmx"
+    Public Sub New()
+        sPreviousApiUrl = CStr(DrariRiaSettings("ApiURL"))
+        DrariRiaSettings("ApiURL") = sApiUrl
         Globals.CurrentUsername = "demo"
         Globals.CurrentPassword = "demo123"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DrariRiaSettings("ApiURL") = sPreviousApiUrl
     End Sub
 
     <Fact>

@@ -541,6 +541,9 @@ Public Module Globals
             LogFile.WriteCsv("", "Globals.DownloadUserLoginKey", String.Format("Error: Userlogin key request failed with exception error: {0}", ex.Message))
             iExpiryMinutes = 0
             Return False
+        Finally
+            ' An open channel keeps its connection, and the next calls wait for a free one.
+            ws.Dispose()
         End Try
 
         Return True

@@ -73,7 +73,8 @@ Public Class LoginOrSignOn
 
     ''' <summary>
     ''' The browser signs in; the callback URL it is sent to comes back through
-    ''' Globals.SetSSOTokenInfo, which the timer waits for.
+    ''' Globals.SetSSOTokenInfo (the protocol handler starts PrintDesktop with it), which the
+    ''' timer waits for.
     ''' </summary>
     Private Sub OpenSignInPage()
         Globals.SSOCredentials.HasBeenUpdated = False
@@ -82,9 +83,9 @@ Public Class LoginOrSignOn
         Try
             Process.Start(sUrl)
         Catch ex As Exception
-            sRetryMessage = "Unable to open the sign-in page: " & ex.Message
-            Finish(False)
-            Exit Sub
+            ' No browser to hand the page to: the user opens it, and the callback is awaited all the same.
+            LogFile.WriteCsv("", "LoginOrSignOn.OpenSignInPage", "Unable to open the sign-in page: " & ex.Message)
+            Globals.ShowPrompt("OK", "", "Please open this page in your browser to sign in:" & vbCrLf & sUrl, "Single sign-on", IconType.None, False)
         End Try
         If oSSOTimer Is Nothing Then oSSOTimer = New Timer With {.Interval = 500}
         oSSOTimer.Start()

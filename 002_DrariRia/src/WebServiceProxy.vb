@@ -14,6 +14,8 @@ Public Class WebServiceProxy
 
     Public Sub New(endpointAddress As String)
         sEndpointAddress = endpointAddress
+        ' Mono now and then misses the server's "100 Continue" and the call then waits for the timeout.
+        Net.ServicePointManager.Expect100Continue = False
         ' Proof files and library lists can exceed the default 64 KB reply.
         Dim oBinding As New BasicHttpBinding() With {.MaxReceivedMessageSize = Integer.MaxValue}
         oBinding.ReaderQuotas.MaxStringContentLength = Integer.MaxValue
