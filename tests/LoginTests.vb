@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports DrariRia
 Imports DrariRia.DrariRiaEnums
 
@@ -10,31 +9,32 @@ Imports DrariRia.DrariRiaEnums
 ''' answered as a user would: a timer on the test thread fills the fields and clicks.
 ''' </summary>
 Public Class LoginTests
+    Implements IDisposable
 
     Private Shared ReadOnly sSite As String
-    Private Shared ReadOnly oSettings As System.Configuration.ApplicationSettingsBase = CType(GetType(WebService).Assembly.GetType("DrariRia.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
+    Private Shared ReadOnly oSettings As System.Configuration.ApplicationSettingsBase = StandIn.DrariRiaSettings
 
     Shared Sub New()
-        Dim sShipped As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
-        Dim sData As String = Path.Combine(Path.GetTempPath(), "mailingapi_" & Guid.NewGuid().ToString("N"))
-        For Each sFile As String In Directory.GetFiles(sShipped, "*", SearchOption.AllDirectories)
-            Dim sTarget As String = Path.Combine(sData, sFile.Substring(sShipped.Length + 1))
-            Directory.CreateDirectory(Path.GetDirectoryName(sTarget))
-            File.Copy(sFile, sTarget)
-        Next
-        Dim oFree As New TcpListener(IPAddress.Loopback, 0)
-        oFree.Start()
-        Dim iPort As Integer = CType(oFree.LocalEndpoint, IPEndPoint).Port
-        oFree.Stop()
-        Call New MailingApi.Server(iPort, sData).Start()
-        sSite = $"http://127.0.0.1:{iPort}/"
+        sSite = StandIn.Start(Nothing)
     End Sub
+
+    Private ReadOnly sSaved() As String = {CStr(oSettings("ApiURL")), CStr(oSettings("JwkPathOrUrl")), Globals.CurrentUsername, Globals.CurrentPassword}
 
     Public Sub New()
         ' Application-scoped settings: only the in-memory values change.
         oSettings("ApiURL") = sSite & "Api/DMWS.asmx"
         oSettings("JwkPathOrUrl") = sSite & "sso/jwks.json"
         Globals.SsoSignInPage = sSite & "sso/login"
+    End Sub
+
+    ''' <summary>
+    ''' Other test classes find the service and user they set.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oSettings("ApiURL") = sSaved(0)
+        oSettings("JwkPathOrUrl") = sSaved(1)
+        Globals.CurrentUsername = sSaved(2)
+        Globals.CurrentPassword = sSaved(3)
     End Sub
 
     ''' <summary>
@@ -88,9 +88,7 @@ Public Class LoginTests
     End Function
 
     Private Shared Function Balance(sUser As String, sPassword As String) As WebService.ReturnFormat
-        Using ws As New WebService(Nothing)
-            Return ws.GetBalance(sUser, sPassword)
-        End Using
+        Return New WebService(Nothing).GetBalance(sUser, sPassword)
     End Function
 
     <Fact>

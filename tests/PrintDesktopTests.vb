@@ -1,42 +1,23 @@
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports DrariRia
 Imports PrintDesktop
 
 ''' <summary>
 ''' PrintDesktop's main window against the stand-in MailingApi, started here on a free port with a
-''' fresh copy of its shipped data (four mailings of user demo, balance 250.00). Login is still a
-''' pending part, so the tests sign in by setting the credentials Globals keeps.
+''' fresh copy of its shipped data (four mailings of user demo, balance 250.00). The tests sign in by
+''' setting the credentials a login leaves in Globals; LoginTests drives the login itself.
 ''' </summary>
 Public Class PrintDesktopTests
     Implements IDisposable
 
-    Private Shared ReadOnly sDataFolder As String = Path.Combine(Path.GetTempPath(), "pdmain_" & Guid.NewGuid().ToString("N"))
+    Private Shared sDataFolder As String
     Private Shared ReadOnly sApiUrl As String
     Private ReadOnly sPreviousApiUrl As String
     Private ReadOnly oMain As FrmMain
 
     Shared Sub New()
-        Dim sShipped As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(MailingApi.Server).Assembly.CodeBase).LocalPath), "Data")
-        For Each sFile As String In Directory.GetFiles(sShipped, "*", SearchOption.AllDirectories)
-            Dim sTarget As String = Path.Combine(sDataFolder, sFile.Substring(sShipped.Length + 1))
-            Directory.CreateDirectory(Path.GetDirectoryName(sTarget))
-            File.Copy(sFile, sTarget)
-        Next
-        Dim oFree As New TcpListener(IPAddress.Loopback, 0)
-        oFree.Start()
-        Dim iPort As Integer = CType(oFree.LocalEndpoint, IPEndPoint).Port
-        oFree.Stop()
-        Call New MailingApi.Server(iPort, sDataFolder).Start()
-        sApiUrl = $"http://127.0.0.1:{iPort}/Api/DMWS.asmx"
+        sApiUrl = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
     End Sub
-
-    Private Shared ReadOnly Property DrariRiaSettings As Global.System.Configuration.ApplicationSettingsBase
-        Get
-            Return CType(GetType(WebService).Assembly.GetType("DrariRia.My.MySettings").GetProperty("Default").GetValue(Nothing), Global.System.Configuration.ApplicationSettingsBase)
-        End Get
-    End Property
 
     Public Sub New()
         ' ApiURL is application-scoped and shared with the other test classes: set for this test only.

@@ -1,8 +1,6 @@
 Imports System.Globalization
 Imports System.IO
 Imports System.IO.Compression
-Imports System.Net
-Imports System.Net.Sockets
 Imports DrariRia
 
 ''' <summary>
@@ -12,28 +10,13 @@ Imports DrariRia
 Public Class WebServiceTests
     Implements IDisposable
 
-    Private Shared ReadOnly sDataFolder As String = Path.Combine(Path.GetTempPath(), "mailingapi_" & Guid.NewGuid().ToString("N"))
+    Private Shared sDataFolder As String
     Private Shared ReadOnly sApiUrl As String
     Private Shared ReadOnly SeedMailing As New Guid("6f1c2a10-0001-4c6b-9a51-2d4f3e000001")
-    ' ApiURL is application-scoped and shared with the other test classes: only the in-memory value
-    ' changes, for each test, and goes back afterwards.
-    Private Shared ReadOnly DrariRiaSettings As System.Configuration.ApplicationSettingsBase = CType(GetType(WebService).Assembly.GetType("DrariRia.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
     Private ReadOnly sPreviousApiUrl As String
 
     Shared Sub New()
-        Dim sShipped As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
-        For Each sFile As String In Directory.GetFiles(sShipped, "*", SearchOption.AllDirectories)
-            Dim sTarget As String = Path.Combine(sDataFolder, sFile.Substring(sShipped.Length + 1))
-            Directory.CreateDirectory(Path.GetDirectoryName(sTarget))
-            File.Copy(sFile, sTarget)
-        Next
-        Dim oFree As New TcpListener(IPAddress.Loopback, 0)
-        oFree.Start()
-        Dim iPort As Integer = CType(oFree.LocalEndpoint, IPEndPoint).Port
-        oFree.Stop()
-        Dim oServer As New MailingApi.Server(iPort, sDataFolder)
-        oServer.Start()
-        sApiUrl = $"http://127.0.0.1:{iPort}/Api/DMWS.asmx"
+        sApiUrl = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
     End Sub
 
     Public Sub New()

@@ -43,10 +43,6 @@ Public Module Globals
 
     Private oKeyExchangeLock As New Object
 
-    ''' <summary>
-    ''' Built when the module is first used, before Init runs.
-    ''' </summary>
-    Private oProfiles As New Profiles(DrariRia.Support.ProfilesDirectory)
 
 #End Region
 
@@ -172,6 +168,10 @@ Public Module Globals
 
     Public DefaultSinglePageProfilename As String = "Single page mailing"
     Public DefaultPreviousMailingProfilename As String = "(previous mailing)"
+    ''' <summary>
+    ''' Built when the module is first used, before Init runs; after DefaultPreviousMailingProfilename, which ReadDirectory reads.
+    ''' </summary>
+    Private oProfiles As New Profiles(DrariRia.Support.ProfilesDirectory)
     Public AutomateAlwaysText As String = "Automate always"
     Public SetAsDefaultText As String = "Set as default"
 
@@ -541,9 +541,6 @@ Public Module Globals
             LogFile.WriteCsv("", "Globals.DownloadUserLoginKey", String.Format("Error: Userlogin key request failed with exception error: {0}", ex.Message))
             iExpiryMinutes = 0
             Return False
-        Finally
-            ' An open channel keeps its connection, and the next calls wait for a free one.
-            ws.Dispose()
         End Try
 
         Return True

@@ -117,9 +117,7 @@ Public Class LoginOrSignOn
     ''' </summary>
     Private Function CheckAccount(sUsername As String, sPassword As String, eMethod As LoginMethod, oCallingForm As Form) As Boolean
         Dim oReply As WebService.ReturnFormat
-        Using ws As New WebService(Globals.ApiMainCache)
-            oReply = ws.GetBalance(sUsername, sPassword)
-        End Using
+        oReply = New WebService(Globals.ApiMainCache).GetBalance(sUsername, sPassword)
         If oReply.HasError Then
             LogFile.WriteCsv("", "LoginOrSignOn.CheckAccount", "Login refused: " & oReply.ErrorMessage)
             sRetryMessage = oReply.ErrorMessage

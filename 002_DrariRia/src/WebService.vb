@@ -226,10 +226,16 @@ Namespace WebServiceZip
             End If
 
             Dim oReply As ReturnFormat
+            ' Made on a form's thread, Mono's blocking call now and then waits for a reply posted to
+            ' that (blocked) thread until it times out; without the forms context it completes.
+            Dim oContext = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
             Try
                 oReply = New ReturnFormat(oCall())
             Catch ex As Exception
                 oReply = New ReturnFormat("ERROR " & ex.Message.Replace(vbCr, " ").Replace(vbLf, " "))
+            Finally
+                Threading.SynchronizationContext.SetSynchronizationContext(oContext)
             End Try
 
             If oReply.IsMaintenance Then RaiseEvent SetMaintenanceMode(requestName)

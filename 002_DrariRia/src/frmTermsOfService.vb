@@ -135,7 +135,6 @@ Public Class frmTermsOfService
 
         Dim ret As WebServiceZip.WebService.ReturnFormat = Nothing
         ret = ws.AgreeToTerms(username, password, chkEmail.Checked, chkPost.Checked, chkTelephone.Checked, chkTextMessage.Checked)
-        ws.Dispose()
 
         If ret.HasError Then
             Return ret.ErrorMessage
