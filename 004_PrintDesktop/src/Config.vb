@@ -11,6 +11,23 @@ Public Module Config
     Private ReadOnly DesignerAccentColor As Color = Color.FromArgb(115, 189, 221)
 
     ''' <summary>
+    ''' The status badge strip of the running brand, a new Bitmap on each call.
+    ''' </summary>
+    Public Function GetBadges() As Bitmap
+        ' The first matching flag wins, so the check order decides the branding when more than one
+        ' is set.
+        If DrariRia.Globals.IsSelveTor Then
+            Return My.Resources.RM_Badges_PD
+        ElseIf DrariRia.Globals.IsCanonHybridMail Then
+            Return My.Resources.CanonBadgesPD
+        ElseIf DrariRia.Globals.IsHybridMail Then
+            Return My.Resources.Sharp_Badges
+        Else
+            Return My.Resources.Badges
+        End If
+    End Function
+
+    ''' <summary>
     ''' Replaces the designers' house accent colour with the corporate colour from the settings
     ''' (CorpPanelHeaderColor) on every Color property of oControl that holds it, and on its
     ''' children too when bRecursive is set. Runs on Load, after the designer values.

@@ -17,19 +17,7 @@ Public Class frmAbout
         lblMain.Text = String.Format("© {0:yyyy}", Now)
         lnkMain.Text = My.MySettings.Default.WebsiteURL
 
-        Dim bm As Bitmap = Nothing
-
-        ' The first matching flag wins, so the check order decides the branding when more than one
-        ' is set.
-        If DrariRia.Globals.IsSelveTor Then
-            bm = My.Resources.RM_Badges_PD
-        ElseIf DrariRia.Globals.IsCanonHybridMail Then
-            bm = My.Resources.CanonBadgesPD
-        ElseIf DrariRia.Globals.IsHybridMail Then
-            bm = My.Resources.Sharp_Badges
-        Else
-            bm = My.Resources.Badges
-        End If
+        Dim bm As Bitmap = Config.GetBadges()
 
         ' The same offsets are passed whatever bitmap was chosen, so every branded badge resource
         ' must hold the icons at the same positions.

@@ -396,8 +396,10 @@ Partial Public Class FrmMain
         For Each oOld As Control In pnlDetails.Controls.Cast(Of Control).ToList()
             oOld.Dispose()
         Next
+        ' One strip serves every tile: each resource read decodes a new bitmap.
+        Dim oBadges As Bitmap = Config.GetBadges()
         For Each oMailing As MailingListItem In oMailings
-            pnlDetails.Controls.Add(CreateMailingTile(oMailing))
+            pnlDetails.Controls.Add(CreateMailingTile(oMailing, oBadges))
         Next
         pnlDetails.ResumeLayout()
 
@@ -479,7 +481,7 @@ Partial Public Class FrmMain
         End Select
     End Function
 
-    Private Function CreateMailingTile(oMailing As MailingListItem) As AdvancedImageButtonWithStatus
+    Private Function CreateMailingTile(oMailing As MailingListItem, oBadges As Bitmap) As AdvancedImageButtonWithStatus
         Dim oTile As New AdvancedImageButtonWithStatus
         Dim lOrderRef As Long = 0
         Long.TryParse(New String(oMailing.OrderReference.Where(Function(c) Char.IsDigit(c)).ToArray()), lOrderRef)
@@ -491,7 +493,7 @@ Partial Public Class FrmMain
             .OrderRef = lOrderRef
             .Product = oMailing.Product
             .Size = New Size(150, 120)
-            .StatusImages = GetBadges()
+            .StatusImages = oBadges
             .StatusImageSize = New Size(26, 26)
             .StatusImageLocation = New Point(.Width - 30, 4)
             .DisplayStatusImage = True
@@ -500,16 +502,6 @@ Partial Public Class FrmMain
             .ToolTipEnabled = DrariRia.Globals.GlobalUserSettings.DisplayTooltipMessages
         End With
         Return oTile
-    End Function
-
-    ''' <summary>
-    ''' The status badge strip of the running brand (as frmAbout chooses it).
-    ''' </summary>
-    Private Function GetBadges() As Bitmap
-        If DrariRia.Globals.IsSelveTor Then Return My.Resources.RM_Badges_PD
-        If DrariRia.Globals.IsCanonHybridMail Then Return My.Resources.CanonBadgesPD
-        If DrariRia.Globals.IsHybridMail Then Return My.Resources.Sharp_Badges
-        Return My.Resources.Badges
     End Function
 
     Private Sub RefreshBalance()

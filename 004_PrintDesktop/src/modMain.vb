@@ -63,7 +63,6 @@ Module modMain
     End Function
 
     Private Sub WatchForCallbacks()
-        Directory.CreateDirectory(Support.UserSettingsDirectory)
         oCallbackWatcher = New FileSystemWatcher(Support.UserSettingsDirectory, SSOCallbackFileName)
         oCallbackWatcher.EnableRaisingEvents = True
     End Sub
