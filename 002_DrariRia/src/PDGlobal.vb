@@ -141,6 +141,7 @@ Namespace Global.PDGlobal
         Public Const MergedWatchDirectoryName As String = "MergedWatch"
         Public Const MergedTempDirectoryName As String = "MergedTemp"
         Public Const CancelledDirectoryName As String = "Cancelled"
+        Public Const SentDirectoryName As String = "Sent"
         Public Const ProfilesDirectoryName As String = "Profiles"
         Public Const UserSettingsDirectoryName As String = "Settings"
         Public Const LogDirectoryName As String = "Logs"

@@ -32,6 +32,15 @@ Public Class Support
         End Get
     End Property
 
+    ''' <summary>
+    ''' Printed files whose mailing has gone to the service.
+    ''' </summary>
+    Public Shared ReadOnly Property SentDirectory As String
+        Get
+            Return GetDataDirectory(SentDirectoryName)
+        End Get
+    End Property
+
     Public Shared ReadOnly Property ProfilesDirectory As String
         Get
             Return GetDataDirectory(ProfilesDirectoryName)

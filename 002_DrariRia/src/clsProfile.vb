@@ -22,6 +22,16 @@ Public Class clsProfile
         ClosedFaceEnvelope
     End Enum
 
+    ''' <summary>
+    ''' The service's delivery types; the names are the values the mailing manifest carries.
+    ''' </summary>
+    Public Enum eDeliveryType
+        First
+        Second
+        Standard
+        Airmail
+    End Enum
+
     Public Enum eLibraryItemType
         Document
         Insert
@@ -54,6 +64,23 @@ Public Class clsProfile
     Public Property AddedDocuments As New List(Of AddedDocument)
     Public Property PrintComanyInsertList As New List(Of String)
     Public Property PDFPageCount As Integer = 0
+    Public Property DeliveryType As eDeliveryType = eDeliveryType.Second
+    ''' <summary>
+    ''' Despatch on the first available date, or on DespatchDate (dd/MM/yyyy, one of Globals.DespatchDateList).
+    ''' Both belong to one mailing and are not saved.
+    ''' </summary>
+    Public Property DespatchASAP As Boolean = True
+    Public Property DespatchDate As String = ""
+    ''' <summary>
+    ''' "C5" or "C4"; "" lets the service choose the envelope from the page count.
+    ''' </summary>
+    Public Property MinEnvelopeSize As String = ""
+    Public Property ReturnAddress As String = ""
+    ''' <summary>
+    ''' The Syrato campaign the mailing joins; "" for none.
+    ''' </summary>
+    Public Property SyratoCampaignGUID As String = ""
+    Public Property SyratoCampaignName As String = ""
     Public oAddresses As New Addresses
 
     Public Class OuterEnvelopeSettings
@@ -108,12 +135,14 @@ Public Class clsProfile
 
         Dim dt As DataTable = ds.Tables.Add("Profile")
         For Each sColumn As String In {"Product", "PrintMono", "PrintDuplex", "AutoSubmit", "OuterEnvelope", "CFEName", "CFEGUID",
-                                       "ReplyEnvelopeName", "ReplyEnvelopeGUID", "ReplyEnvelopeDescription", "ReplyEnvelopeFilePath", "ReplyEnvelopeIsLibraryItem"}
+                                       "ReplyEnvelopeName", "ReplyEnvelopeGUID", "ReplyEnvelopeDescription", "ReplyEnvelopeFilePath", "ReplyEnvelopeIsLibraryItem",
+                                       "DeliveryType", "MinEnvelopeSize", "ReturnAddress", "SyratoCampaignGUID", "SyratoCampaignName"}
             dt.Columns.Add(sColumn)
         Next
         dt.Rows.Add(Product.ToString, PrintCompany_PrintMono, PrintCompany_PrintDuplex, AutoSubmit, OuterEnvelope.ToString,
                     If(CFE Is Nothing, "", CFE.EnvelopeName), If(CFE Is Nothing, Guid.Empty, CFE.EnvelopeGUID).ToString,
-                    ReplyEnvelope.EnvelopeName, ReplyEnvelope.EnvelopeGUID.ToString, ReplyEnvelope.Description, ReplyEnvelope.FilePath, ReplyEnvelope.IsLibraryItem)
+                    ReplyEnvelope.EnvelopeName, ReplyEnvelope.EnvelopeGUID.ToString, ReplyEnvelope.Description, ReplyEnvelope.FilePath, ReplyEnvelope.IsLibraryItem,
+                    DeliveryType.ToString, MinEnvelopeSize, ReturnAddress, SyratoCampaignGUID, SyratoCampaignName)
 
         dt = ds.Tables.Add("AddedDocument")
         For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded"}
@@ -149,6 +178,11 @@ Public Class clsProfile
         If dr("CFEName") <> "" Then CFE = New OuterEnvelopeSettings With {.EnvelopeName = dr("CFEName"), .EnvelopeGUID = New Guid(CStr(dr("CFEGUID")))}
         ReplyEnvelope = New ReplyEnvelopeSettings With {.EnvelopeName = dr("ReplyEnvelopeName"), .EnvelopeGUID = New Guid(CStr(dr("ReplyEnvelopeGUID"))),
             .Description = dr("ReplyEnvelopeDescription"), .FilePath = dr("ReplyEnvelopeFilePath"), .IsLibraryItem = CBool(dr("ReplyEnvelopeIsLibraryItem"))}
+        DeliveryType = CType([Enum].Parse(GetType(eDeliveryType), dr("DeliveryType")), eDeliveryType)
+        MinEnvelopeSize = dr("MinEnvelopeSize")
+        ReturnAddress = dr("ReturnAddress")
+        SyratoCampaignGUID = dr("SyratoCampaignGUID")
+        SyratoCampaignName = dr("SyratoCampaignName")
 
         AddedDocuments.Clear()
         For Each dr In ds.Tables("AddedDocument").Rows

@@ -20,6 +20,10 @@ Public Class ifAddresses
 End Class
 Public Class ifSyrato
     Public Property Profile As clsProfile = Nothing
+    ''' <summary>
+    ''' The account's campaigns (SyratoCampaign items) the panel offers.
+    ''' </summary>
+    Public Property SyratoCampaigns As SyratoCampaigns = Nothing
 End Class
 Public Class ifEditAddresses
     Public Property Profile As clsProfile = Nothing
@@ -29,6 +33,7 @@ Public Class ifEditDocument
 End Class
 Public Class ifEnvelopePreference
     Public Property Profile As clsProfile = Nothing
+    Public Property ClosedFaceEnvelopes As ClosedFaceEnvelopes = Nothing
 End Class
 Public Class ifExtractAddresses
     Public Property Profile As clsProfile = Nothing

@@ -56,7 +56,8 @@
 ' per recipient) and one *.xml manifest whose elements (any namespace) MailingName,
 ' MailingDescription, ProductType, IsMono, IsDuplex, DeliveryType (First, Second, Standard,
 ' Airmail), DespatchASAP, DespatchDate (dd/MM/yyyy), DiscountCode, AddressNamePrefix,
-' AddressNameFormat, MinEnvelopeSize and PagesPerAddress are read where present.
+' AddressNameFormat, MinEnvelopeSize, PagesPerAddress, EnvelopeName (closed-face envelope),
+' ReturnAddress and SyratoCampaign are read where present.
 ' Cost per address = PerPack + pages per address * PerPageMono or PerPageColour (prices.txt for the
 ' product and delivery type), less the discount code's percent, plus VAT (settings.txt).
 '

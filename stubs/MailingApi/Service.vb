@@ -85,7 +85,7 @@ Public Class Service
         Directory.CreateDirectory(Path.Combine(sData, "mailings"))
         Accounts = Load("accounts", "Username", "Password", "Balance", "Terms agreed", "Contact preferences", "User return address", "Account return address")
         LoginKeys = Load("loginkeys", "Username", "Key", "Expires")
-        Mailings = Load("mailings", "Mailing GUID", "Order reference", "Username", "Mailing name", "Mailing description", "Product", "Is mono", "Is duplex", "Delivery type", "Despatch ASAP", "Despatch date", "Address name prefix", "Address name format", "Min envelope size", "Discount code", "PO reference", "Status", "Created", "Submitted", "Pages", "Addresses", "Pages per address")
+        Mailings = Load("mailings", "Mailing GUID", "Order reference", "Username", "Mailing name", "Mailing description", "Product", "Is mono", "Is duplex", "Delivery type", "Despatch ASAP", "Despatch date", "Address name prefix", "Address name format", "Min envelope size", "Discount code", "PO reference", "Status", "Created", "Submitted", "Pages", "Addresses", "Pages per address", "Envelope", "Return address", "Syrato campaign")
         Library = Load("library", "Kind", "Name", "Product", "Addressed")
         ReplyEnvelopes = Load("replyenvelopes", "Name")
         ClosedFace = Load("closedfaceenvelopes", "GUID", "Name", "Small image GUID", "Large image GUID", "Return address")
@@ -384,7 +384,8 @@ Public Class Service
         Dim oM = Mailings.Add(sGuid, "PD" & iOrder, sUser, Arg(oManifest, "MailingName", "Mailing PD" & iOrder), Arg(oManifest, "MailingDescription"), sProduct,
                               Bool(Arg(oManifest, "IsMono")).ToString(), Bool(Arg(oManifest, "IsDuplex")).ToString(), sDelivery, Bool(Arg(oManifest, "DespatchASAP", "True")).ToString(), sDespatch,
                               Arg(oManifest, "AddressNamePrefix"), Arg(oManifest, "AddressNameFormat"), Arg(oManifest, "MinEnvelopeSize"), sCode.ToUpperInvariant(), "",
-                              "Awaiting approval", Now.ToString(Stamp, Inv), "", iPages.ToString(), iAddresses.ToString(), iPerAddress.ToString())
+                              "Awaiting approval", Now.ToString(Stamp, Inv), "", iPages.ToString(), iAddresses.ToString(), iPerAddress.ToString(),
+                              Arg(oManifest, "EnvelopeName"), Arg(oManifest, "ReturnAddress"), Arg(oManifest, "SyratoCampaign"))
         Directory.CreateDirectory(MailingFolder(oM))
         File.WriteAllBytes(Path.Combine(MailingFolder(oM), "document.pdf"), oPdf)
         If sCsv IsNot Nothing Then File.WriteAllText(Path.Combine(MailingFolder(oM), "addresses.csv"), sCsv)
@@ -444,7 +445,16 @@ Public Class Service
     Private Function Addresses(oM As Dictionary(Of String, String)) As List(Of String())
         Dim sFile As String = Path.Combine(MailingFolder(oM), "addresses.csv")
         Dim oRecords As New List(Of String())
-        If File.Exists(sFile) Then oRecords.AddRange(CsvRecords(File.ReadAllText(sFile)).Skip(1))
+        If File.Exists(sFile) Then
+            Dim oFile = CsvRecords(File.ReadAllText(sFile))
+            ' PrintDesktop's address files (Address.GetCSVHeader) hold the name and address among other columns.
+            Dim oColumns = {"FullName", "CompanyName", "Address1", "Address2", "Address3", "Address4", "Address5", "Address6"}.Select(Function(c) Array.IndexOf(oFile(0), c)).ToArray()
+            If oColumns(2) < 0 Then
+                oRecords.AddRange(oFile.Skip(1))
+            Else
+                oRecords.AddRange(oFile.Skip(1).Select(Function(r) oColumns.Select(Function(i) r(i)).Where(Function(f) f.Trim() <> "").ToArray()))
+            End If
+        End If
         While oRecords.Count < CInt(oM("Addresses")) : oRecords.Add({}) : End While
         Return oRecords
     End Function
