@@ -141,17 +141,6 @@ Partial Public Class frmNewProfiler
     End Sub
 
     ''' <summary>
-    ''' The sub-button of the PrintAndPost group does what UpdatePrintAndPostStatus wrote on it.
-    ''' </summary>
-    Private Sub PrintAndPostSubButtonAction()
-        If btnMenuBar_PrintAndPostSub.Text = "Print And post" Then
-            SelectPanel(ePanelType.PrintAndPost)
-        Else
-            GenerateProof()
-        End If
-    End Sub
-
-    ''' <summary>
     ''' Shows the panel at fault with its error; True when nothing stops the mailing.
     ''' </summary>
     Private Function ShowPanelWithError() As Boolean
