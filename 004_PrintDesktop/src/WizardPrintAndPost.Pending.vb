@@ -44,10 +44,6 @@ Partial Public Class frmNewProfiler
         Throw New NotImplementedException()
     End Sub
 
-    Private Function IMailingOptionsHandler_EnableGenerateProofButton(item As ifMailingOptions) As Boolean Implements IMailingOptionsHandler(Of ifMailingOptions).EnableGenerateProofButton
-        Throw New NotImplementedException()
-    End Function
-
     Private Sub IPrintAndPostHandler_Save(item As ifPrintAndPost) Implements IPrintAndPostHandler(Of ifPrintAndPost).Save
         Throw New NotImplementedException()
     End Sub

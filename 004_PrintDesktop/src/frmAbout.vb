@@ -64,12 +64,18 @@ Public Class frmAbout
         DrariRia.Globals.ShowSystemInfo(Me, Me._systemInfoTitle & " - System Info", True)
     End Sub
     Private Sub lnkMain_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkMain.LinkClicked
+        OpenLink(lnkMain.Text)
+    End Sub
+    ''' <summary>
+    ''' Opens the link in the user's browser (the wizard's logo opens the website this way too).
+    ''' </summary>
+    Friend Shared Sub OpenLink(sLink As String)
         ' Any failure to start the settings URL shows a warning instead of propagating.
         Try
-            Dim sInfo As ProcessStartInfo = New ProcessStartInfo(lnkMain.Text)
+            Dim sInfo As ProcessStartInfo = New ProcessStartInfo(sLink)
             Process.Start(sInfo)
         Catch ex As Exception
-            DrariRia.Globals.ShowPrompt("OK", "", String.Format("Unable to open link '{0}'", lnkMain.Text), "Invalid Link", DrariRia.IconType.Warning, False)
+            DrariRia.Globals.ShowPrompt("OK", "", String.Format("Unable to open link '{0}'", sLink), "Invalid Link", DrariRia.IconType.Warning, False)
         End Try
     End Sub
 #End Region

@@ -149,6 +149,7 @@ Partial Public Class FrmMain
             If disposing Then
                 If components IsNot Nothing Then components.Dispose()
                 If DefaultTimer IsNot Nothing Then DefaultTimer.Dispose()
+                If Watcher IsNot Nothing Then Watcher.Enabled = False
                 ' The tray icon stays on screen until it is disposed.
                 If MainNotifyIcon IsNot Nothing Then MainNotifyIcon.Dispose()
                 If MainContextMenu IsNot Nothing Then MainContextMenu.Dispose()
@@ -181,6 +182,7 @@ Partial Public Class FrmMain
         UpdateNotificationPanel()
         RefreshMailingList()
         DefaultTimer.Start()
+        StartWatcher()
         bLoadFired = True
     End Sub
 
