@@ -78,6 +78,7 @@ Public Class frmEnvelopePreference
     ''' The closed-face choice changes the outer envelope, one of the mailing's documents.
     ''' </summary>
     Private Sub ChangeEnvelope()
+        If bLoading OrElse oData Is Nothing Then Exit Sub
         ChangeData(Sub(p)
                        Dim sName As String = If(cmbClosedFaceEnvelope.SelectedItem, "").ToString
                        p.OuterEnvelope = If(chkClosedFaceEnvelope.Checked, clsProfile.eOuterEnvelopes.ClosedFaceEnvelope, clsProfile.eOuterEnvelopes.WindowEnvelope)

@@ -224,6 +224,7 @@ Partial Public Class frmNewProfiler
         End If
         ' The icon shows print-and-post validity only. The caption below depends on every step
         ' being valid.
+        btnMenuBar_PrintAndPostMain.Text = PrintAndPostCaption(item.Profile)
         If IsPrintAndPostDataValid(item.Profile) Then
             btnMenuBar_PrintAndPostMain.Status = ImageButtonWithStatus.StatusEnum.Ok
         Else

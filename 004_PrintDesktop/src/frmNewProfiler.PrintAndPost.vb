@@ -131,6 +131,18 @@ Partial Public Class frmNewProfiler
     End Sub
 
     ''' <summary>
+    ''' With the options' mode "Automate always" a mailing on the default profile is automated as
+    ''' the wizard opens, once the profile is loaded (after the Shown handlers).
+    ''' </summary>
+    Private Sub frmNewProfiler_ShownAutomation(sender As Object, e As EventArgs) Handles Me.Shown
+        BeginInvoke(New Action(Sub()
+                                   If GlobalUserSettings.Automation AndAlso DrariRia.Globals.Profiles.ContainsKey(GlobalUserSettings.DefaultProfile) Then
+                                       IMailingOptionsHandler_StartAutomation(New ifMailingOptions With {.Profile = oProfile, .Profilename = sCurrentProfileName})
+                                   End If
+                               End Sub))
+    End Sub
+
+    ''' <summary>
     ''' The bar's "Submit" and "View proof", and the panels' Generate proof: the checked mailing,
     ''' once the user confirms its pages and addresses, is sent to the service.
     ''' </summary>
@@ -283,6 +295,15 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private Function PageIDExtraction() As ExtractionItem
         Return New ExtractionItem With {.IdentifierLogic = IdentifierLogic.IdentifierLogicEnum.FixedCount, .FixedPageCount = CStr(oProfile.PDFPageCount \ Math.Max(1, oProfile.oAddresses.Count))}
+    End Function
+
+    ''' <summary>
+    ''' The print-and-post group's caption: the delivery and the Syrato campaign, once they can go.
+    ''' </summary>
+    Private Function PrintAndPostCaption(Profile As DrariRia.clsProfile) As String
+        If Not IsPrintAndPostDataValid(Profile) Then Return "SET OUTPUT OPTIONS"
+        Dim sDelivery As String = If(Profile.DeliveryType = clsProfile.eDeliveryType.Airmail, "AIRMAIL", Profile.DeliveryType.ToString.ToUpper & " CLASS")
+        Return sDelivery & If(Profile.SyratoCampaignGUID = "", "", " + SYRATO")
     End Function
 
 #End Region

@@ -738,13 +738,6 @@ Partial Public Class frmNewProfiler
         Return item
     End Function
 
-    ''' <summary>
-    ''' A proof needs a readable printed PDF and the mailing's addresses.
-    ''' </summary>
-    Private Function IMailingOptionsHandler_EnableGenerateProofButton(item As ifMailingOptions) As Boolean Implements IMailingOptionsHandler(Of ifMailingOptions).EnableGenerateProofButton
-        Return Not bInvalidPDF AndAlso item.Profile IsNot Nothing AndAlso item.Profile.oAddresses.Count > 0
-    End Function
-
 #End Region
 
 End Class
