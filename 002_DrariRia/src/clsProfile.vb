@@ -82,6 +82,10 @@ Public Class clsProfile
         Public Property DocumentGUID As Guid
         Public Property DocumentType As eAddedDocumentType
         Public Property IsUploaded As Boolean
+        ''' <summary>
+        ''' The library background printed behind the document; "" for none.
+        ''' </summary>
+        Public Property Background As String = ""
 
         Public Sub New(ByVal sID As String, ByVal sFilePath As String, ByVal gDocumentGUID As Guid, ByVal eDocumentType As eAddedDocumentType, ByVal bIsUploaded As Boolean)
             ID = sID
@@ -116,11 +120,11 @@ Public Class clsProfile
                     ReplyEnvelope.EnvelopeName, ReplyEnvelope.EnvelopeGUID.ToString, ReplyEnvelope.Description, ReplyEnvelope.FilePath, ReplyEnvelope.IsLibraryItem)
 
         dt = ds.Tables.Add("AddedDocument")
-        For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded"}
+        For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded", "Background"}
             dt.Columns.Add(sColumn)
         Next
         For Each oDocument As AddedDocument In AddedDocuments
-            dt.Rows.Add(oDocument.ID, oDocument.FilePath, oDocument.DocumentGUID.ToString, oDocument.DocumentType.ToString, oDocument.IsUploaded)
+            dt.Rows.Add(oDocument.ID, oDocument.FilePath, oDocument.DocumentGUID.ToString, oDocument.DocumentType.ToString, oDocument.IsUploaded, oDocument.Background)
         Next
 
         dt = ds.Tables.Add("Insert")
@@ -153,7 +157,7 @@ Public Class clsProfile
         AddedDocuments.Clear()
         For Each dr In ds.Tables("AddedDocument").Rows
             AddedDocuments.Add(New AddedDocument(dr("ID"), dr("FilePath"), New Guid(CStr(dr("DocumentGUID"))),
-                                                 CType([Enum].Parse(GetType(eAddedDocumentType), dr("DocumentType")), eAddedDocumentType), CBool(dr("IsUploaded"))))
+                                                 CType([Enum].Parse(GetType(eAddedDocumentType), dr("DocumentType")), eAddedDocumentType), CBool(dr("IsUploaded"))) With {.Background = dr("Background")})
         Next
 
         PrintComanyInsertList.Clear()

@@ -14,4 +14,8 @@ Public Class ifDocuments
     ''' Left as Nothing when no default document is given.
     ''' </summary>
     Public Property DefaultDocument As clsProfile.AddedDocument = Nothing
+    ''' <summary>
+    ''' The document the user chose to edit; Nothing until one is chosen.
+    ''' </summary>
+    Public Property SelectedDocument As clsProfile.AddedDocument = Nothing
 End Class

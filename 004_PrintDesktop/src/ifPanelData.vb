@@ -26,6 +26,12 @@ Public Class ifEditAddresses
 End Class
 Public Class ifEditDocument
     Public Property Profile As clsProfile = Nothing
+    ''' <summary>
+    ''' The added document being edited, and the name and library background the panel sets for it.
+    ''' </summary>
+    Public Property Document As clsProfile.AddedDocument = Nothing
+    Public Property DocumentName As String = ""
+    Public Property Background As String = ""
 End Class
 Public Class ifEnvelopePreference
     Public Property Profile As clsProfile = Nothing
@@ -41,4 +47,8 @@ Public Class ifPrintAndPost
 End Class
 Public Class ifUploadDocument
     Public Property Profile As clsProfile = Nothing
+    ''' <summary>
+    ''' The PDF chosen for upload, with its page count once it has been read (Selected).
+    ''' </summary>
+    Public Property Document As clsFileInfo = Nothing
 End Class
