@@ -159,6 +159,8 @@ Partial Class frmDeleteLibraryItem
         '
         'lblDeleteItem
         '
+        Me.lblDeleteItem.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblDeleteItem.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDeleteItem.ForeColor = System.Drawing.Color.Black
         Me.lblDeleteItem.Location = New System.Drawing.Point(15, 20)

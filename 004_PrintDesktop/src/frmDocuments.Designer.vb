@@ -89,7 +89,7 @@ Partial Class frmDocuments
         'btnAddDocument
         '
         Me.btnAddDocument.AlwaysSelected = False
-        Me.btnAddDocument.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnAddDocument.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnAddDocument.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnAddDocument.BackColorDisabled = System.Drawing.Color.Gainsboro
         Me.btnAddDocument.BorderColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
@@ -101,9 +101,9 @@ Partial Class frmDocuments
         Me.btnAddDocument.HighlightBackcolor = System.Drawing.Color.Black
         Me.btnAddDocument.HighlightBorderColor = System.Drawing.Color.Black
         Me.btnAddDocument.HighlightForeColor = System.Drawing.Color.White
-        Me.btnAddDocument.Location = New System.Drawing.Point(12, 521)
+        Me.btnAddDocument.Location = New System.Drawing.Point(50, 521)
         Me.btnAddDocument.Name = "btnAddDocument"
-        Me.btnAddDocument.Size = New System.Drawing.Size(130, 32)
+        Me.btnAddDocument.Size = New System.Drawing.Size(104, 32)
         Me.btnAddDocument.SlidePanel = Nothing
         Me.btnAddDocument.Style = DalbeRex.Globals.eStyleType.Horizontal
         Me.btnAddDocument.TabIndex = 300

@@ -54,10 +54,10 @@ Public Class frmDocuments
     ''' </summary>
     Private Sub AddItem(sText As String, oImage As Image, oDocument As clsProfile.AddedDocument, oRemove As KeyValuePair(Of clsProfile.eLibraryItemType, String)?)
         Dim iTabIndex As Integer = 201 + fpDocuments.Controls.Count * 3
-        Dim oItem As New Panel With {.Size = New Size(118, 140), .Margin = New Padding(3), .BackColor = Color.White}
+        Dim oItem As New Panel With {.Size = New Size(118, 154), .Margin = New Padding(3), .BackColor = Color.White}
         Dim oTile As DalbeRex.ImageButton = frmAddDocument.NewTile(sText, sText, oImage, iTabIndex)
         oTile.Location = New Point(2, 0)
-        oTile.Height = 110
+        oTile.Height = 124
         If oDocument IsNot Nothing Then
             oTile.ItemGuid = oDocument.DocumentGUID
             AddHandler oTile.MouseClickWithID, AddressOf TileClicked
@@ -71,7 +71,7 @@ Public Class frmDocuments
     End Sub
 
     Private Function NewItemButton(sName As String, sText As String, iLeft As Integer, iTabIndex As Integer, oTag As Object, oClick As EventHandler) As DalbeRex.HoverButton
-        Dim oButton As New DalbeRex.HoverButton With {.Name = sName, .Text = sText, .Tag = oTag, .Location = New Point(iLeft, 112), .Size = New Size(55, 24),
+        Dim oButton As New DalbeRex.HoverButton With {.Name = sName, .Text = sText, .Tag = oTag, .Location = New Point(iLeft, 126), .Size = New Size(55, 24),
             .Font = New Font("Verdana", 7.5!), .TabIndex = iTabIndex, .ForeColor = Color.White, .BackColor = My.MySettings.Default.CorpPanelHeaderColor,
             .BorderColor = My.MySettings.Default.CorpPanelHeaderColor, .BorderWidth = 1}
         AddHandler oButton.Click, oClick

@@ -167,6 +167,8 @@ Partial Class frmEditDocument
         '
         'lblDocumentName
         '
+        Me.lblDocumentName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblDocumentName.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDocumentName.ForeColor = System.Drawing.Color.Black
         Me.lblDocumentName.Location = New System.Drawing.Point(15, 20)
@@ -189,6 +191,8 @@ Partial Class frmEditDocument
         '
         'lblBackground
         '
+        Me.lblBackground.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblBackground.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblBackground.ForeColor = System.Drawing.Color.Black
         Me.lblBackground.Location = New System.Drawing.Point(15, 85)
@@ -210,6 +214,8 @@ Partial Class frmEditDocument
         '
         'lblDocumentDetails
         '
+        Me.lblDocumentDetails.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblDocumentDetails.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDocumentDetails.ForeColor = System.Drawing.Color.Black
         Me.lblDocumentDetails.Location = New System.Drawing.Point(15, 150)

@@ -165,6 +165,8 @@ Partial Class frmUploadDocument
         '
         'lblFile
         '
+        Me.lblFile.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblFile.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblFile.ForeColor = System.Drawing.Color.Black
         Me.lblFile.Location = New System.Drawing.Point(15, 20)
@@ -187,6 +189,8 @@ Partial Class frmUploadDocument
         '
         'lblFileDetails
         '
+        Me.lblFileDetails.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblFileDetails.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblFileDetails.ForeColor = System.Drawing.Color.Black
         Me.lblFileDetails.Location = New System.Drawing.Point(15, 85)
