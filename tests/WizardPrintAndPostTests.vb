@@ -184,8 +184,9 @@ Public Class WizardPrintAndPostTests
         Assert.Equal("", oWizard.oProfile.ReturnAddress)
         Click(oEnvelope.btnBack)
 
-        Globals.SyratoCampaigns.Refresh()
-        While Globals.SyratoCampaigns.Count < 2
+        ' The print-and-post panel started reading the campaigns.
+        Dim dUntil As Date = Now.AddSeconds(10)
+        While Globals.SyratoCampaigns.Count < 2 AndAlso Now < dUntil
             Application.DoEvents()
         End While
         Click(Panel(Of frmPrintAndPost)().btnSyrato)
