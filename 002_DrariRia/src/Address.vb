@@ -132,6 +132,60 @@ Public Class Address
         End Set
     End Property
 
+    Public Property Address2() As String
+        Get
+            Return sAddress2
+        End Get
+        Set(ByVal Value As String)
+            sAddress2 = Value
+        End Set
+    End Property
+
+    Public Property Address3() As String
+        Get
+            Return sAddress3
+        End Get
+        Set(ByVal Value As String)
+            sAddress3 = Value
+        End Set
+    End Property
+
+    Public Property Address4() As String
+        Get
+            Return sAddress4
+        End Get
+        Set(ByVal Value As String)
+            sAddress4 = Value
+        End Set
+    End Property
+
+    Public Property Address5() As String
+        Get
+            Return sAddress5
+        End Get
+        Set(ByVal Value As String)
+            sAddress5 = Value
+        End Set
+    End Property
+
+    Public Property Address6() As String
+        Get
+            Return sAddress6
+        End Get
+        Set(ByVal Value As String)
+            sAddress6 = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Why the last Validate failed ("" or Nothing when it passed).
+    ''' </summary>
+    Public ReadOnly Property ErrorText() As String
+        Get
+            Return sErrorText
+        End Get
+    End Property
+
     ''' <summary>
     ''' Title, first name and surname are required only when FullName is empty; Address1 is always
     ''' required. A failure returns False and stores the message instead of throwing.

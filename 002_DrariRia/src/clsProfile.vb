@@ -2,8 +2,8 @@
 ''' A mailing's settings as the wizard builds them: product, print options, the documents, inserts and
 ''' envelopes added, and auto-submit. Save and Load keep them as a "*.profile" file, a DataSet XML named
 ''' after the ProfileDataSetName setting with one row in table "Profile" (the form Profiles.ReadDirectory
-''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The page count and the
-''' addresses belong to one mailing and are not saved.
+''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The page count, the
+''' addresses and the extraction boxes belong to one mailing and are not saved.
 ''' </summary>
 Public Class clsProfile
 
@@ -55,6 +55,14 @@ Public Class clsProfile
     Public Property PrintComanyInsertList As New List(Of String)
     Public Property PDFPageCount As Integer = 0
     Public oAddresses As New Addresses
+    ''' <summary>
+    ''' The box drawn round the address on the printed document, and the lines it read on the page shown.
+    ''' </summary>
+    Public Property AddressExtraction As New ExtractionItem With {.ExtractionType = ObjectType.Address, .FixedPageCount = "1"}
+    ''' <summary>
+    ''' How the printed pages are grouped per recipient (FixedPageCount, IdentifierLogic).
+    ''' </summary>
+    Public Property PageIDExtraction As New ExtractionItem With {.ExtractionType = ObjectType.PageID, .FixedPageCount = "1"}
 
     Public Class OuterEnvelopeSettings
         Public Property EnvelopeGUID As Guid = Guid.Empty
