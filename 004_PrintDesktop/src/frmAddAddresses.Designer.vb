@@ -226,6 +226,7 @@ Partial Class frmAddAddresses
         Me.chkHasHeader.Name = "chkHasHeader"
         Me.chkHasHeader.Size = New System.Drawing.Size(380, 20)
         Me.chkHasHeader.TabIndex = 209
+        Me.chkHasHeader.ForeColor = System.Drawing.Color.Black
         Me.chkHasHeader.Text = "The first row holds the column names"
         '
         'btnImport

@@ -7,8 +7,8 @@ Imports DrariRia
 Public Class frmEditAddresses
     Public Property PanelDataHandler As IEditAddressesHandler(Of ifEditAddresses)
     Private oData As ifEditAddresses
-    'Set while the grid is filled, so its change events save nothing
-    Private bLoading As Boolean
+    'Set until the panel is first filled, and while it is filled again, the grid is filled, so its change events save nothing
+    Private bLoading As Boolean = True
     Private ReadOnly sColumns As String() = {"FullName", "Address1", "Address2", "Address3", "Address4", "Address5", "Address6"}
     Public Sub New(ByVal _PanelDataHandler As IEditAddressesHandler(Of ifEditAddresses))
         ' This call is required by the designer.

@@ -132,7 +132,8 @@ Partial Public Class frmNewProfiler
             oProfile.PDFPageCount = oExtraction.PageCount
             For Each iPage As Integer In FirstPagesOfRecipients(oExtraction.PageCount)
                 Dim oLines As ArrayList = oExtraction.ExtractData(oBox.MainRect, iPage, oBox.IgnoreBlankLines)
-                If iPage = Math.Max(1, iCurrentPage) OrElse oBox.OutputArray.Count = 0 Then oBox.OutputArray = New ArrayList(oLines)
+                ' the box shows what it read for the recipient of the page shown
+                If iPage <= Math.Max(1, iCurrentPage) Then oBox.OutputArray = New ArrayList(oLines)
                 If oLines.Count > 0 Then oProfile.oAddresses.Add(NewAddress(oProfile.oAddresses.Count + 1, oLines))
             Next
         Finally

@@ -7,8 +7,8 @@ Imports DrariRia
 Public Class frmPageIDOptions
     Public Property PanelDataHandler As IPageIDOptionsHandler(Of ifPageIDOptions)
     Private oData As ifPageIDOptions
-    'Set while the controls are filled from the profile, so their change events save nothing
-    Private bLoading As Boolean
+    'Set until the panel is first filled, and while it is filled again, the controls are filled from the profile, so their change events save nothing
+    Private bLoading As Boolean = True
     Public Sub New(ByVal _PanelDataHandler As IPageIDOptionsHandler(Of ifPageIDOptions))
         ' This call is required by the designer.
         InitializeComponent()
