@@ -171,18 +171,6 @@ Partial Public Class frmNewProfiler
     Private Sub UpdateAddressCount()
         UpdateMainButtonStatusAndImages(eButtonGroup.Addresses, oProfile)
     End Sub
-
-    ''' <summary>
-    ''' Shows a pop-up while it has been shown fewer times than the user settings allow.
-    ''' </summary>
-    Private Function ShowPopup(oPopup As Panel, ByRef iTimesShown As Integer, iTimesToShow As Integer) As Boolean
-        If iTimesShown >= iTimesToShow Then Return False
-        iTimesShown += 1
-        Globals.GlobalUserSettings.Save()
-        oPopup.Visible = True
-        oPopup.BringToFront()
-        Return True
-    End Function
 #End Region
 
 #Region "IAddressesView Implementation"
@@ -254,7 +242,7 @@ Partial Public Class frmNewProfiler
         bMouseDown = False
         imageBox.Cursor = If(Enable, Cursors.Cross, Cursors.Default)
         If Enable Then
-            If ShowPopup(pnlAddressPopup, Globals.GlobalUserSettings.AddressPopupTimesShown, Globals.GlobalUserSettings.AddressPopupTimesToShow) Then bShowAddressPopup = True
+            ShowPopup(pnlAddressPopup)
         Else
             pnlAddressPopup.Visible = False
             bShowAddressPopup = False
@@ -306,7 +294,7 @@ Partial Public Class frmNewProfiler
     Private Sub IPageIDOptionsHandler_UpdatePageCount(item As ifPageIDOptions) Implements IPageIDOptionsHandler(Of ifPageIDOptions).UpdatePageCount
         oProfile = item.Profile
         oProfile.PDFPageCount = New clsFileInfo(sCurrentPDFFile).Pages
-        If ShowPopup(pnlPageIDPopup, Globals.GlobalUserSettings.PageIDPopupTimesShown, Globals.GlobalUserSettings.PageIDPopupTimesToShow) Then bShowPageIDPopup = True
+        ShowPopup(pnlPageIDPopup)
     End Sub
 #End Region
 
