@@ -51,8 +51,7 @@ Public Class WizardPrintAndPostTests
         AddHandler oWizard.Finished, Sub(s, e) bFinished = True
         AddHandler oWizard.pnlOptions.ControlAdded, Sub(s, e) oPanels.Add(e.Control.GetType.Name)
         For Each sName As String In {"Ann Lee", "Bob Ray"}
-            oWizard.oProfile.oAddresses.Add(New clsProfile.Address(oWizard.oProfile.oAddresses.Count + 1,
-                {Guid.NewGuid.ToString, "1", "0", "0", "0", "", "", "", sName, "", "1 Oak Road", "Bath", "BA1 1AA", "", "", "", "", "", ""}))
+            oWizard.oProfile.oAddresses.Add(frmNewProfiler.NewAddress(oWizard.oProfile.oAddresses.Count + 1, {sName, "1 Oak Road", "Bath", "BA1 1AA"}))
         Next
         oDialogTimer.Start()
     End Sub

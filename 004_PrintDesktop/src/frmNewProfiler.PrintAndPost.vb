@@ -148,7 +148,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private Sub GenerateProof()
         If Not ShowPanelWithError() Then Exit Sub
-        If ShowConfirmation("OK", "Cancel", oProfile, PageIDExtraction(), GlobalUserSettings.ForceConfirmationTick) <> DialogResult.OK Then Exit Sub
+        If ShowConfirmation("OK", "Cancel", oProfile, oProfile.PageIDExtraction, GlobalUserSettings.ForceConfirmationTick) <> DialogResult.OK Then Exit Sub
         SendMailing(AllowUserToAutoSubmit AndAlso oProfile.AutoSubmit)
     End Sub
 
@@ -258,6 +258,7 @@ Partial Public Class frmNewProfiler
                 <DeliveryType><%= oProfile.DeliveryType.ToString %></DeliveryType>
                 <DespatchASAP><%= oProfile.DespatchASAP %></DespatchASAP>
                 <DespatchDate><%= oProfile.DespatchDate %></DespatchDate>
+                <PagesPerAddress><%= If(oProfile.PageIDExtraction.IdentifierLogic = IdentifierLogic.IdentifierLogicEnum.WholeDocument, CStr(oProfile.PDFPageCount), oProfile.PageIDExtraction.FixedPageCount) %></PagesPerAddress>
                 <MinEnvelopeSize><%= oProfile.MinEnvelopeSize %></MinEnvelopeSize>
                 <EnvelopeName><%= If(oProfile.OuterEnvelope = clsProfile.eOuterEnvelopes.ClosedFaceEnvelope AndAlso oProfile.CFE IsNot Nothing, oProfile.CFE.EnvelopeName, "") %></EnvelopeName>
                 <ReturnAddress><%= oProfile.ReturnAddress %></ReturnAddress>
@@ -288,13 +289,6 @@ Partial Public Class frmNewProfiler
             Case clsProfile.eProduct.A4Letter : Return "A4 document"
             Case Else : Return eProduct.ToString
         End Select
-    End Function
-
-    ''' <summary>
-    ''' How the pages are shared among the recipients, for the confirmation.
-    ''' </summary>
-    Private Function PageIDExtraction() As ExtractionItem
-        Return New ExtractionItem With {.IdentifierLogic = IdentifierLogic.IdentifierLogicEnum.FixedCount, .FixedPageCount = CStr(oProfile.PDFPageCount \ Math.Max(1, oProfile.oAddresses.Count))}
     End Function
 
     ''' <summary>
