@@ -329,6 +329,8 @@ Partial Public Class frmNewProfiler
                     SubButton(Group).Text = If(iAddresses > 0, "Edit addresses", "Add addresses")
             End Select
             SetmainButtonGroupState(Group, True, False, False)
+            ' Whether the mailing can go depends on every step.
+            UpdatePrintAndPostStatus(New ifPrintAndPost With {.Profile = Profile})
         End If
         SetMailingBarImages(Group, Profile)
     End Sub
