@@ -154,13 +154,15 @@ Partial Class frmEnvelopePreference
         '
         'cmbEnvelopeSize
         '
+        Me.cmbEnvelopeSize.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmbEnvelopeSize.BorderColor = System.Drawing.Color.Silver
         Me.cmbEnvelopeSize.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbEnvelopeSize.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbEnvelopeSize.HelpText = ""
         Me.cmbEnvelopeSize.Location = New System.Drawing.Point(15, 32)
         Me.cmbEnvelopeSize.Name = "cmbEnvelopeSize"
-        Me.cmbEnvelopeSize.Size = New System.Drawing.Size(250, 21)
+        Me.cmbEnvelopeSize.Size = New System.Drawing.Size(355, 21)
         Me.cmbEnvelopeSize.SlidePanel = Nothing
         Me.cmbEnvelopeSize.TabIndex = 1
         '
@@ -179,6 +181,7 @@ Partial Class frmEnvelopePreference
         Me.chkClosedFaceEnvelope.AutoSize = True
         Me.chkClosedFaceEnvelope.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkClosedFaceEnvelope.FocusBorderColour = System.Drawing.Color.Black
+        Me.chkClosedFaceEnvelope.ForeColor = System.Drawing.Color.Black
         Me.chkClosedFaceEnvelope.HelpText = ""
         Me.chkClosedFaceEnvelope.Location = New System.Drawing.Point(15, 90)
         Me.chkClosedFaceEnvelope.Name = "chkClosedFaceEnvelope"
@@ -190,13 +193,15 @@ Partial Class frmEnvelopePreference
         '
         'cmbClosedFaceEnvelope
         '
+        Me.cmbClosedFaceEnvelope.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmbClosedFaceEnvelope.BorderColor = System.Drawing.Color.Silver
         Me.cmbClosedFaceEnvelope.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbClosedFaceEnvelope.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbClosedFaceEnvelope.HelpText = ""
         Me.cmbClosedFaceEnvelope.Location = New System.Drawing.Point(15, 114)
         Me.cmbClosedFaceEnvelope.Name = "cmbClosedFaceEnvelope"
-        Me.cmbClosedFaceEnvelope.Size = New System.Drawing.Size(250, 21)
+        Me.cmbClosedFaceEnvelope.Size = New System.Drawing.Size(355, 21)
         Me.cmbClosedFaceEnvelope.SlidePanel = Nothing
         Me.cmbClosedFaceEnvelope.TabIndex = 4
         '
@@ -212,13 +217,15 @@ Partial Class frmEnvelopePreference
         '
         'txtReturnAddress
         '
+        Me.txtReturnAddress.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtReturnAddress.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtReturnAddress.HelpText = ""
         Me.txtReturnAddress.Multiline = True
         Me.txtReturnAddress.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtReturnAddress.Location = New System.Drawing.Point(15, 172)
         Me.txtReturnAddress.Name = "txtReturnAddress"
-        Me.txtReturnAddress.Size = New System.Drawing.Size(340, 100)
+        Me.txtReturnAddress.Size = New System.Drawing.Size(355, 100)
         Me.txtReturnAddress.SlidePanel = Nothing
         Me.txtReturnAddress.TabIndex = 6
         Me.txtReturnAddress.Text = ""

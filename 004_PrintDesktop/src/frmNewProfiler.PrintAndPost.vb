@@ -251,7 +251,7 @@ Partial Public Class frmNewProfiler
         Dim oManifest As XElement =
             <Mailing>
                 <MailingName><%= sName %></MailingName>
-                <MailingDescription><%= If(sCurrentProfileName, "") %></MailingDescription>
+                <MailingDescription><%= If(sCurrentProfileName = BlankProfileIdentifier, "", sCurrentProfileName) %></MailingDescription>
                 <ProductType><%= ProductTypeName(oProfile.Product) %></ProductType>
                 <IsMono><%= oProfile.PrintCompany_PrintMono %></IsMono>
                 <IsDuplex><%= oProfile.PrintCompany_PrintDuplex %></IsDuplex>

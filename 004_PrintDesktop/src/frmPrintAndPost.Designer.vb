@@ -194,6 +194,7 @@ Partial Class frmPrintAndPost
         Me.chkPrintMono.AutoSize = True
         Me.chkPrintMono.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkPrintMono.FocusBorderColour = System.Drawing.Color.Black
+        Me.chkPrintMono.ForeColor = System.Drawing.Color.Black
         Me.chkPrintMono.HelpText = ""
         Me.chkPrintMono.Location = New System.Drawing.Point(15, 32)
         Me.chkPrintMono.Name = "chkPrintMono"
@@ -208,6 +209,7 @@ Partial Class frmPrintAndPost
         Me.chkPrintDuplex.AutoSize = True
         Me.chkPrintDuplex.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkPrintDuplex.FocusBorderColour = System.Drawing.Color.Black
+        Me.chkPrintDuplex.ForeColor = System.Drawing.Color.Black
         Me.chkPrintDuplex.HelpText = ""
         Me.chkPrintDuplex.Location = New System.Drawing.Point(15, 56)
         Me.chkPrintDuplex.Name = "chkPrintDuplex"
@@ -229,13 +231,15 @@ Partial Class frmPrintAndPost
         '
         'cmbDeliveryType
         '
+        Me.cmbDeliveryType.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmbDeliveryType.BorderColor = System.Drawing.Color.Silver
         Me.cmbDeliveryType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbDeliveryType.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbDeliveryType.HelpText = ""
         Me.cmbDeliveryType.Location = New System.Drawing.Point(15, 112)
         Me.cmbDeliveryType.Name = "cmbDeliveryType"
-        Me.cmbDeliveryType.Size = New System.Drawing.Size(250, 21)
+        Me.cmbDeliveryType.Size = New System.Drawing.Size(355, 21)
         Me.cmbDeliveryType.SlidePanel = Nothing
         Me.cmbDeliveryType.TabIndex = 4
         '
@@ -254,6 +258,7 @@ Partial Class frmPrintAndPost
         Me.chkDespatchASAP.AutoSize = True
         Me.chkDespatchASAP.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkDespatchASAP.FocusBorderColour = System.Drawing.Color.Black
+        Me.chkDespatchASAP.ForeColor = System.Drawing.Color.Black
         Me.chkDespatchASAP.HelpText = ""
         Me.chkDespatchASAP.Location = New System.Drawing.Point(15, 170)
         Me.chkDespatchASAP.Name = "chkDespatchASAP"
@@ -265,13 +270,15 @@ Partial Class frmPrintAndPost
         '
         'dtpDespatchDate
         '
+        Me.dtpDespatchDate.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dtpDespatchDate.CustomFormat = "dddd d MMMM yyyy"
         Me.dtpDespatchDate.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtpDespatchDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDespatchDate.HelpText = ""
         Me.dtpDespatchDate.Location = New System.Drawing.Point(15, 194)
         Me.dtpDespatchDate.Name = "dtpDespatchDate"
-        Me.dtpDespatchDate.Size = New System.Drawing.Size(250, 21)
+        Me.dtpDespatchDate.Size = New System.Drawing.Size(355, 21)
         Me.dtpDespatchDate.SlidePanel = Nothing
         Me.dtpDespatchDate.TabIndex = 7
         '
@@ -280,6 +287,7 @@ Partial Class frmPrintAndPost
         Me.chkAutoSubmit.AutoSize = True
         Me.chkAutoSubmit.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkAutoSubmit.FocusBorderColour = System.Drawing.Color.Black
+        Me.chkAutoSubmit.ForeColor = System.Drawing.Color.Black
         Me.chkAutoSubmit.HelpText = ""
         Me.chkAutoSubmit.Location = New System.Drawing.Point(15, 230)
         Me.chkAutoSubmit.Name = "chkAutoSubmit"
@@ -292,6 +300,8 @@ Partial Class frmPrintAndPost
         '
         'btnEnvelopePreference
         '
+        Me.btnEnvelopePreference.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnEnvelopePreference.AlwaysSelected = False
         Me.btnEnvelopePreference.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnEnvelopePreference.BackColorDisabled = System.Drawing.Color.Gainsboro
@@ -306,7 +316,7 @@ Partial Class frmPrintAndPost
         Me.btnEnvelopePreference.HighlightForeColor = System.Drawing.Color.White
         Me.btnEnvelopePreference.Location = New System.Drawing.Point(15, 262)
         Me.btnEnvelopePreference.Name = "btnEnvelopePreference"
-        Me.btnEnvelopePreference.Size = New System.Drawing.Size(170, 32)
+        Me.btnEnvelopePreference.Size = New System.Drawing.Size(355, 32)
         Me.btnEnvelopePreference.SlidePanel = Nothing
         Me.btnEnvelopePreference.Style = DalbeRex.Globals.eStyleType.Style1
         Me.btnEnvelopePreference.TabIndex = 9
@@ -316,6 +326,8 @@ Partial Class frmPrintAndPost
         '
         'btnSyrato
         '
+        Me.btnSyrato.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnSyrato.AlwaysSelected = False
         Me.btnSyrato.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnSyrato.BackColorDisabled = System.Drawing.Color.Gainsboro
@@ -328,9 +340,9 @@ Partial Class frmPrintAndPost
         Me.btnSyrato.HighlightBackcolor = System.Drawing.Color.Black
         Me.btnSyrato.HighlightBorderColor = System.Drawing.Color.Black
         Me.btnSyrato.HighlightForeColor = System.Drawing.Color.White
-        Me.btnSyrato.Location = New System.Drawing.Point(200, 262)
+        Me.btnSyrato.Location = New System.Drawing.Point(15, 302)
         Me.btnSyrato.Name = "btnSyrato"
-        Me.btnSyrato.Size = New System.Drawing.Size(170, 32)
+        Me.btnSyrato.Size = New System.Drawing.Size(355, 32)
         Me.btnSyrato.SlidePanel = Nothing
         Me.btnSyrato.Style = DalbeRex.Globals.eStyleType.Style1
         Me.btnSyrato.TabIndex = 10
@@ -340,15 +352,15 @@ Partial Class frmPrintAndPost
         '
         'lblSummary
         '
-        Me.lblSummary.AutoSize = True
+        Me.lblSummary.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblSummary.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSummary.ForeColor = System.Drawing.Color.Black
-        Me.lblSummary.Location = New System.Drawing.Point(15, 310)
+        Me.lblSummary.Location = New System.Drawing.Point(15, 346)
         Me.lblSummary.Name = "lblSummary"
-        Me.lblSummary.Size = New System.Drawing.Size(360, 80)
+        Me.lblSummary.Size = New System.Drawing.Size(355, 60)
         Me.lblSummary.TabIndex = 11
         Me.lblSummary.Text = ""
-        Me.lblSummary.AutoSize = False
         '
         'frmPrintAndPost
         '

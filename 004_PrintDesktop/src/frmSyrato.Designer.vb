@@ -146,27 +146,29 @@ Partial Class frmSyrato
         '
         'cmbSyratoCampaign
         '
+        Me.cmbSyratoCampaign.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmbSyratoCampaign.BorderColor = System.Drawing.Color.Silver
         Me.cmbSyratoCampaign.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbSyratoCampaign.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbSyratoCampaign.HelpText = ""
         Me.cmbSyratoCampaign.Location = New System.Drawing.Point(15, 32)
         Me.cmbSyratoCampaign.Name = "cmbSyratoCampaign"
-        Me.cmbSyratoCampaign.Size = New System.Drawing.Size(340, 21)
+        Me.cmbSyratoCampaign.Size = New System.Drawing.Size(355, 21)
         Me.cmbSyratoCampaign.SlidePanel = Nothing
         Me.cmbSyratoCampaign.TabIndex = 1
         '
         'lblSyratoInfo
         '
-        Me.lblSyratoInfo.AutoSize = True
+        Me.lblSyratoInfo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblSyratoInfo.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSyratoInfo.ForeColor = System.Drawing.Color.Black
         Me.lblSyratoInfo.Location = New System.Drawing.Point(15, 70)
         Me.lblSyratoInfo.Name = "lblSyratoInfo"
-        Me.lblSyratoInfo.Size = New System.Drawing.Size(360, 60)
+        Me.lblSyratoInfo.Size = New System.Drawing.Size(355, 60)
         Me.lblSyratoInfo.TabIndex = 2
         Me.lblSyratoInfo.Text = "The mailing also goes to the campaign's Syrato audience."
-        Me.lblSyratoInfo.AutoSize = False
         '
         'frmSyrato
         '
