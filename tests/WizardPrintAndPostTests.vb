@@ -146,6 +146,18 @@ Public Class WizardPrintAndPostTests
     End Sub
 
     <Fact>
+    Public Sub TheServicesRefusalStaysOnTheWizard()
+        Open()
+        oWizard.oProfile.Product = clsProfile.eProduct.Posters
+        Click(oWizard.btnMenuBar_PrintAndPostSub)
+
+        Assert.False(bFinished)
+        Assert.True(oWizard.Visible)
+        Assert.Contains("Product 'Posters' with delivery type 'Second' is not available.", oWizard.spErrorPanel.HTMLLabel.Text)
+        Assert.True(File.Exists(oItem.SourceTemplateFilename))
+    End Sub
+
+    <Fact>
     Public Sub AnAutomatedProfileCreatesTheMailingWithNoFurtherPanel()
         Dim oSettings As UserSettings = Globals.GlobalUserSettings
         Dim sProfile As String = Path.Combine(Support.ProfilesDirectory, "First class letters.profile")
