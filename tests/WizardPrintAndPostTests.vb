@@ -133,6 +133,7 @@ Public Class WizardPrintAndPostTests
         oPanel.dtpDespatchDate.Value = oPanel.dtpDespatchDate.MaxDate.AddDays(-((CInt(oPanel.dtpDespatchDate.MaxDate.DayOfWeek) + 1) Mod 7))
         Assert.Equal(DayOfWeek.Saturday, oPanel.dtpDespatchDate.Value.DayOfWeek)
         Assert.False(oPanel.btnGenerateProof.Enabled)
+        Assert.Contains("Despatch date: Choose a despatch date the service offers", oPanel.lblSummary.Text)
         Assert.Equal("Print And post", oWizard.btnMenuBar_PrintAndPostSub.Text)
 
         ' A closed-face envelope without its choice sends Generate proof to the envelope panel.

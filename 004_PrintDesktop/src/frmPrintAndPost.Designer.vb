@@ -358,7 +358,7 @@ Partial Class frmPrintAndPost
         Me.lblSummary.ForeColor = System.Drawing.Color.Black
         Me.lblSummary.Location = New System.Drawing.Point(15, 346)
         Me.lblSummary.Name = "lblSummary"
-        Me.lblSummary.Size = New System.Drawing.Size(355, 60)
+        Me.lblSummary.Size = New System.Drawing.Size(355, 110)
         Me.lblSummary.TabIndex = 11
         Me.lblSummary.Text = ""
         '

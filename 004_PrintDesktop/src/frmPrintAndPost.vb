@@ -49,7 +49,8 @@ Public Class frmPrintAndPost
     End Sub
 
     ''' <summary>
-    ''' What the envelope and Syrato panels hold, and whether Generate proof can run.
+    ''' What the envelope and Syrato panels hold, and whether Generate proof can run; when it
+    ''' cannot, what stops it.
     ''' </summary>
     Private Sub ShowSummary()
         Dim sEnvelope As String = "Window envelope"
@@ -59,6 +60,11 @@ Public Class frmPrintAndPost
         If oData.Profile.MinEnvelopeSize <> "" Then sEnvelope &= ", at least " & oData.Profile.MinEnvelopeSize
         lblSummary.Text = sEnvelope & vbCrLf & "Syrato campaign: " & If(oData.Profile.SyratoCampaignName = "", "none", oData.Profile.SyratoCampaignName)
         btnGenerateProof.Enabled = PanelDataHandler.EnableGenerateProofButton(oData)
+        If Not btnGenerateProof.Enabled Then
+            Dim sTitle As String = "", sBody As String = ""
+            PanelDataHandler.GetPanelWithError(oData, sTitle, sBody)
+            lblSummary.Text &= vbCrLf & vbCrLf & sTitle & ": " & sBody
+        End If
     End Sub
 
     Private Sub AssignHelpText()
