@@ -93,7 +93,7 @@ Public Class WizardTests
         oOpened.Close()
         Application.DoEvents()
         Assert.False(File.Exists(sPrinted))
-        Assert.Equal(DataFile.Item.StatusEnum.Cancelled, oItem.Status)
+        Assert.NotEmpty(Directory.GetFiles(Support.CancelledDirectory, Path.GetFileNameWithoutExtension(sPrinted) & "-*.pdf"))
     End Sub
 
     <Fact>
@@ -146,7 +146,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub DroppedNonPdfIsListedAsAFailure()
+    Public Sub DroppedPdfOpensTheWizardAndANonPdfIsListedAsAFailure()
         Dim oMain As New FrmMain()
         oMain.Show()
         Application.DoEvents()
@@ -165,13 +165,20 @@ Public Class WizardTests
                                 End Sub
         oTimer.Start()
         Try
-            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sPdf, sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Finally
             oTimer.Dispose()
             File.Delete(sText)
         End Try
         Assert.Equal({Path.GetFileName(sText) & ": Only PDF files can be made into a mailing."}, oFailures)
-        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sText))))
+
+        ' The PDF goes the way of a printed one.
+        Dim oOpened As frmNewProfiler = WaitFor(Function() Application.OpenForms.OfType(Of frmNewProfiler)().FirstOrDefault())
+        Assert.NotNull(oOpened)
+        Assert.EndsWith(Path.GetFileName(sPdf), oOpened.Text)
+        oOpened.Close()
+        Application.DoEvents()
+        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sPdf))))
     End Sub
 
     <Fact>

@@ -217,7 +217,7 @@ Partial Class frmMailingOptions
         Me.btnGenerateProof.HighlightBackcolor = System.Drawing.Color.Black
         Me.btnGenerateProof.HighlightBorderColor = System.Drawing.Color.Black
         Me.btnGenerateProof.HighlightForeColor = System.Drawing.Color.White
-        Me.btnGenerateProof.Location = New System.Drawing.Point(13, 521)
+        Me.btnGenerateProof.Location = New System.Drawing.Point(7, 521)
         Me.btnGenerateProof.Name = "btnGenerateProof"
         Me.btnGenerateProof.Size = New System.Drawing.Size(113, 32)
         Me.btnGenerateProof.SlidePanel = Nothing
@@ -242,7 +242,7 @@ Partial Class frmMailingOptions
         Me.btnStartAutomation.HighlightBackcolor = System.Drawing.Color.Black
         Me.btnStartAutomation.HighlightBorderColor = System.Drawing.Color.Black
         Me.btnStartAutomation.HighlightForeColor = System.Drawing.Color.White
-        Me.btnStartAutomation.Location = New System.Drawing.Point(146, 521)
+        Me.btnStartAutomation.Location = New System.Drawing.Point(126, 521)
         Me.btnStartAutomation.Name = "btnStartAutomation"
         Me.btnStartAutomation.Size = New System.Drawing.Size(113, 32)
         Me.btnStartAutomation.SlidePanel = Nothing
@@ -279,10 +279,11 @@ Partial Class frmMailingOptions
         '
         'frmMailingOptions
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(428, 570)
         Me.Controls.Add(Me.pnlMain)
+        Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Name = "frmMailingOptions"
         Me.Text = "frmMailingOptions"
         Me.pnlMain.ResumeLayout(False)

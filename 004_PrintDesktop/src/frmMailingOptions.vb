@@ -53,8 +53,6 @@ Public Class frmMailingOptions
             bSettingDefaults = False
         End Try
 
-        ' The help panel is open on the first panel.
-        If oData.SlidePanel IsNot Nothing Then oData.SlidePanel.IsCollapsed = False
         PanelDataHandler.SetInitialHelpText(DrariRia.HelpText.PageContent_PrintDriver, "MailingOptionsProduct", "Help")
         AssignHelpText()
         UpdateButtons()

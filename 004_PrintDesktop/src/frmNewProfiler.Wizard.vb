@@ -36,10 +36,12 @@ Partial Public Class frmNewProfiler
 
         ' The designer leaves the Clear button outside any container.
         spErrorPanel.Controls.Add(btnClearError)
+        btnClearError.BringToFront()
         iMaxErrorLines = 8
         ' The error panel shows only while there is an error. Hidden rather than slid shut: under
         ' Mono a window's late size messages can open a shut panel again.
         spErrorPanel.Visible = False
+        pnlOptions.Dock = DockStyle.Fill
 
         ' The please-wait overlay covers the whole window when shown.
         pnlMain.Controls.Add(pnlOpacity)
@@ -82,6 +84,10 @@ Partial Public Class frmNewProfiler
     Private Sub frmNewProfiler_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.Bounds = oSettings.EnsureVisible(New Rectangle(oSettings.NewProfilerLocation, oSettings.ScreenAdjustedNewProfilerSize()))
+        ' The window holds the whole layout, scaled to the font (a font that measures larger than
+        ' the designer's makes it taller).
+        Me.PerformAutoScale()
+        Me.ClientSize = New Size(Math.Max(Me.ClientSize.Width, pnlMain.Width), Math.Max(Me.ClientSize.Height, pnlMain.Height))
 
         Config.ApplyStyle(Me, True)
         DrariRia.Globals.ApplyFont(pnlMain, 0, True)
@@ -105,6 +111,8 @@ Partial Public Class frmNewProfiler
 
     Private Sub frmNewProfiler_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         bShown = True
+        ' The help panel slides over the preview's zoom; it starts shut and F1 opens it.
+        spHelpPanel.InvokeSlide()
         ' The mailing starts from the default profile of the options, while it exists.
         Dim sDefaultProfile As String = DrariRia.Globals.GlobalUserSettings.DefaultProfile
         DrariRia.Globals.Profiles.ReadDirectory()
@@ -193,6 +201,8 @@ Partial Public Class frmNewProfiler
 
         oPanel.TopLevel = False
         oPanel.FormBorderStyle = FormBorderStyle.None
+        ' Scaled to the font before it is laid out, so that it fills pnlOptions at its final size.
+        oPanel.PerformAutoScale()
         oPanel.Dock = DockStyle.Fill
         pnlOptions.Controls.Add(oPanel)
         oCurrentForm = oPanel
@@ -201,6 +211,8 @@ Partial Public Class frmNewProfiler
             SetSelected(eGroup, eGroup = eSelectedGroup)
         Next
         oPanel.Show()
+        ' Mono scales the form as it loads, after it was docked: dock it again at its final scale.
+        pnlOptions.PerformLayout()
     End Sub
 
     Private Sub ClosePanel()
