@@ -584,7 +584,7 @@ Partial Public Class frmNewProfiler
         pnlOpacity.Visible = True
         pnlOpacity.BringToFront()
         Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
+        pnlOpacity.Refresh()
     End Sub
 
     Private Sub HidePleaseWait()
