@@ -17,6 +17,7 @@ Public Class WizardTests
     Private ReadOnly sPreviousApiUrl As String
     Private ReadOnly sPdf As String
     Private oWizard As frmNewProfiler
+    Private oMain As FrmMain
 
     Shared Sub New()
         sApiUrl = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
@@ -33,9 +34,11 @@ Public Class WizardTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If TypeOf oForm Is frmNewProfiler OrElse TypeOf oForm Is FrmMain Then oForm.Dispose()
+        For Each oForm As Form In Application.OpenForms.OfType(Of frmNewProfiler).ToList()
+            oForm.Dispose()
         Next
+        If oWizard IsNot Nothing Then oWizard.Dispose()
+        If oMain IsNot Nothing Then oMain.Dispose()
         File.Delete(sPdf)
         Globals.GlobalUserSettings.PreviewScale = 40
         Globals.GlobalUserSettings.Save()
@@ -75,7 +78,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub PdfInTheWatchFolderOpensTheWizardOnItsItem()
-        Dim oMain As New FrmMain()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sPrinted As String = Path.Combine(Support.WatchDirectory, "Letter.-mr-.42." & Guid.NewGuid.ToString("N") & ".pdf")
@@ -93,7 +96,7 @@ Public Class WizardTests
         oOpened.Close()
         Application.DoEvents()
         Assert.False(File.Exists(sPrinted))
-        Assert.NotEmpty(Directory.GetFiles(Support.CancelledDirectory, Path.GetFileNameWithoutExtension(sPrinted) & "-*.pdf"))
+        Assert.Equal(DataFile.Item.StatusEnum.Cancelled, oItem.Status)
     End Sub
 
     <Fact>
@@ -147,7 +150,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub DroppedPdfOpensTheWizardAndANonPdfIsListedAsAFailure()
-        Dim oMain As New FrmMain()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sText As String = Path.ChangeExtension(sPdf, ".txt")
