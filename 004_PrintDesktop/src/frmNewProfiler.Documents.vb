@@ -154,8 +154,11 @@ Partial Public Class frmNewProfiler
         LoadPanel(ePanelType.MailingOptions)
     End Sub
 
+    ''' <summary>
+    ''' Next opens the addresses as the mailing bar's Addresses button does.
+    ''' </summary>
     Private Sub IDocumentsHandler_NextPanel(item As ifDocuments) Implements IDocumentsHandler(Of ifDocuments).NextPanel
-        LoadPanel(ePanelType.Addresses)
+        OpenMailingBarGroup(eButtonGroup.Addresses, Nothing)
     End Sub
 
     Private Function IDocumentsHandler_ValidateChange(item As ifDocuments) As ifDocuments Implements IDocumentsHandler(Of ifDocuments).ValidateChange
