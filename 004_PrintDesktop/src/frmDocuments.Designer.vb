@@ -89,7 +89,7 @@ Partial Class frmDocuments
         'btnAddDocument
         '
         Me.btnAddDocument.AlwaysSelected = False
-        Me.btnAddDocument.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnAddDocument.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.btnAddDocument.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnAddDocument.BackColorDisabled = System.Drawing.Color.Gainsboro
         Me.btnAddDocument.BorderColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
@@ -101,12 +101,12 @@ Partial Class frmDocuments
         Me.btnAddDocument.HighlightBackcolor = System.Drawing.Color.Black
         Me.btnAddDocument.HighlightBorderColor = System.Drawing.Color.Black
         Me.btnAddDocument.HighlightForeColor = System.Drawing.Color.White
-        Me.btnAddDocument.Location = New System.Drawing.Point(50, 521)
+        Me.btnAddDocument.Location = New System.Drawing.Point(7, 37)
         Me.btnAddDocument.Name = "btnAddDocument"
-        Me.btnAddDocument.Size = New System.Drawing.Size(104, 32)
+        Me.btnAddDocument.Size = New System.Drawing.Size(130, 32)
         Me.btnAddDocument.SlidePanel = Nothing
         Me.btnAddDocument.Style = DalbeRex.Globals.eStyleType.Horizontal
-        Me.btnAddDocument.TabIndex = 300
+        Me.btnAddDocument.TabIndex = 200
         Me.btnAddDocument.Text = "Add document"
         Me.btnAddDocument.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnAddDocument.UnderLineWhenFocused = False
@@ -178,9 +178,9 @@ Partial Class frmDocuments
         Me.pnlDocumentsMain.HandleShadowColor = System.Drawing.Color.Silver
         Me.pnlDocumentsMain.HandleShadowWidth = 2
         Me.pnlDocumentsMain.HandleWidth = 10
-        Me.pnlDocumentsMain.Location = New System.Drawing.Point(7, 37)
+        Me.pnlDocumentsMain.Location = New System.Drawing.Point(7, 77)
         Me.pnlDocumentsMain.Name = "pnlDocumentsMain"
-        Me.pnlDocumentsMain.Size = New System.Drawing.Size(390, 473)
+        Me.pnlDocumentsMain.Size = New System.Drawing.Size(390, 433)
         Me.pnlDocumentsMain.Style = DalbeRex.Globals.eStyleType.Horizontal
         Me.pnlDocumentsMain.TabIndex = 3
         '
@@ -192,7 +192,7 @@ Partial Class frmDocuments
         Me.fpDocuments.AutoScroll = True
         Me.fpDocuments.Location = New System.Drawing.Point(1, 1)
         Me.fpDocuments.Name = "fpDocuments"
-        Me.fpDocuments.Size = New System.Drawing.Size(388, 471)
+        Me.fpDocuments.Size = New System.Drawing.Size(388, 431)
         Me.fpDocuments.TabIndex = 2
         Me.fpDocuments.TabStop = True
         '
