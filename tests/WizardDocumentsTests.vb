@@ -43,8 +43,10 @@ Public Class WizardDocumentsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        oWizard.Close()
+        If Not oWizard.IsDisposed Then oWizard.Close()
         oWizard.Dispose()
+        File.Delete(Path.Combine(sDataFolder, "maintenance"))
+        Globals.MaintenanceMode = False
         DrariRiaSettings("ApiURL") = sPreviousApiUrl
         Directory.Delete(Path.GetDirectoryName(sPdf), True)
     End Sub
@@ -186,6 +188,39 @@ Public Class WizardDocumentsTests
         Assert.Equal("Spring flyer", oDocument.ID)
         Assert.Equal("Company letterhead", oDocument.Background)
         Assert.Equal({"Report (printed)", "Spring flyer (uploaded)"}, Entries())
+    End Sub
+
+    <Fact>
+    Public Sub AMaintenanceReplyToALibraryListLeavesOnlyTheUploadAndShutsTheWizard()
+        File.WriteAllText(Path.Combine(sDataFolder, "maintenance"), "Back at six.")
+        Globals.ApiMainCache.Clear(0)
+        Globals.Inserts.Refresh()
+        Dim dUntil As Date = Now.AddSeconds(20)
+        While Not Globals.MaintenanceMode AndAlso Now < dUntil
+            Application.DoEvents()
+        End While
+        Assert.True(Globals.MaintenanceMode)
+
+        ' The panel offers only the upload; the wizard tells the user once, then closes.
+        Dim sTiles As String() = Nothing, sPrompt As String = Nothing
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oPrompt = Application.OpenForms.OfType(Of frmMessageBox)().FirstOrDefault()
+                                    If oPrompt Is Nothing Then Exit Sub
+                                    oTimer.Stop()
+                                    Dim oAdd As frmAddDocument = oWizard.pnlOptions.Controls.OfType(Of frmAddDocument)().Single()
+                                    sTiles = oAdd.fpAddDocument.Controls.Cast(Of Control).Select(Function(c) c.Name).Concat({oAdd.AddDocument_lbl_Maintenance.Visible.ToString}).ToArray()
+                                    sPrompt = String.Join(" ", oPrompt.Controls.Cast(Of Control).Select(Function(c) c.Text))
+                                    oPrompt.DialogResult = DialogResult.OK
+                                End Sub
+        oTimer.Start()
+        Click(Panel(Of frmDocuments)().btnAddDocument)
+        Application.DoEvents()
+        oTimer.Dispose()
+
+        Assert.Equal({"btnImage_Upload", "True"}, sTiles)
+        Assert.Contains("maintenance", sPrompt)
+        Assert.True(oWizard.IsDisposed)
     End Sub
 
 End Class

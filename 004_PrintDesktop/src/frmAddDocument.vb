@@ -100,9 +100,7 @@ Public Class frmAddDocument
         ' In maintenance the library cannot be read, so only the upload is offered.
         Dim bMaintenance As Boolean = DrariRia.Globals.MaintenanceMode
         AddDocument_lbl_Maintenance.Visible = bMaintenance
-        If bMaintenance Then
-            PanelDataHandler.SetMaintenanceMode("AddDocument")
-        Else
+        If Not bMaintenance Then
             AddTile(TileLibraryDocument, "Library document", If(oData.Profile.Product = clsProfile.eProduct.Posters, My.Resources.A3Sheet_Small, My.Resources.A4Document_Small))
             AddTile(TileInsert, "Insert", My.Resources.Insert_small)
             AddTile(TileReplyEnvelope, "Reply envelope", My.Resources.ReplyEnvelope_Small)
@@ -116,6 +114,7 @@ Public Class frmAddDocument
         fpAddDocument.Controls(0).Focus()
         AssignHelpText()
         PanelDataHandler.SetInitialHelpText(DrariRia.HelpText.PageContent_PrintDriver, "AddDocumentType", "Help")
+        If bMaintenance Then PanelDataHandler.SetMaintenanceMode("AddDocument")
     End Sub
 
     Private Sub AddTile(sID As String, sText As String, oImage As Image)
