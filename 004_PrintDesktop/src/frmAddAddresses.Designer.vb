@@ -110,6 +110,7 @@ Partial Class frmAddAddresses
         '
         'lblName
         '
+        Me.lblName.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblName.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblName.ForeColor = System.Drawing.Color.Black
         Me.lblName.Location = New System.Drawing.Point(12, 42)
@@ -120,6 +121,8 @@ Partial Class frmAddAddresses
         '
         'txtName
         '
+        Me.txtName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtName.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtName.Location = New System.Drawing.Point(110, 40)
         Me.txtName.Name = "txtName"
@@ -128,6 +131,7 @@ Partial Class frmAddAddresses
         '
         'lblAddress
         '
+        Me.lblAddress.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblAddress.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAddress.ForeColor = System.Drawing.Color.Black
         Me.lblAddress.Location = New System.Drawing.Point(12, 69)
@@ -138,6 +142,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress1
         '
+        Me.txtAddress1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress1.Location = New System.Drawing.Point(110, 67)
         Me.txtAddress1.Name = "txtAddress1"
@@ -146,6 +152,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress2
         '
+        Me.txtAddress2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress2.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress2.Location = New System.Drawing.Point(110, 94)
         Me.txtAddress2.Name = "txtAddress2"
@@ -154,6 +162,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress3
         '
+        Me.txtAddress3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress3.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress3.Location = New System.Drawing.Point(110, 121)
         Me.txtAddress3.Name = "txtAddress3"
@@ -162,6 +172,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress4
         '
+        Me.txtAddress4.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress4.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress4.Location = New System.Drawing.Point(110, 148)
         Me.txtAddress4.Name = "txtAddress4"
@@ -170,6 +182,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress5
         '
+        Me.txtAddress5.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress5.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress5.Location = New System.Drawing.Point(110, 175)
         Me.txtAddress5.Name = "txtAddress5"
@@ -178,6 +192,8 @@ Partial Class frmAddAddresses
         '
         'txtAddress6
         '
+        Me.txtAddress6.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtAddress6.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress6.Location = New System.Drawing.Point(110, 202)
         Me.txtAddress6.Name = "txtAddress6"
@@ -187,7 +203,7 @@ Partial Class frmAddAddresses
         'btnAdd
         '
         Me.btnAdd.AlwaysSelected = False
-        Me.btnAdd.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnAdd.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnAdd.BackColorDisabled = System.Drawing.Color.Gainsboro
         Me.btnAdd.BorderColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
@@ -211,6 +227,8 @@ Partial Class frmAddAddresses
         '
         'lblImport
         '
+        Me.lblImport.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblImport.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblImport.ForeColor = System.Drawing.Color.Black
         Me.lblImport.Location = New System.Drawing.Point(12, 282)
@@ -221,6 +239,7 @@ Partial Class frmAddAddresses
         '
         'chkHasHeader
         '
+        Me.chkHasHeader.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkHasHeader.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkHasHeader.Location = New System.Drawing.Point(12, 318)
         Me.chkHasHeader.Name = "chkHasHeader"
@@ -232,7 +251,7 @@ Partial Class frmAddAddresses
         'btnImport
         '
         Me.btnImport.AlwaysSelected = False
-        Me.btnImport.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnImport.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnImport.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
         Me.btnImport.BackColorDisabled = System.Drawing.Color.Gainsboro
         Me.btnImport.BorderColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(221, Byte), Integer))
@@ -256,6 +275,8 @@ Partial Class frmAddAddresses
         '
         'lblAddressCount
         '
+        Me.lblAddressCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblAddressCount.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAddressCount.ForeColor = System.Drawing.Color.Black
         Me.lblAddressCount.Location = New System.Drawing.Point(12, 392)

@@ -92,6 +92,8 @@ Partial Class frmExtractAddresses
         '
         'lblInstructions
         '
+        Me.lblInstructions.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblInstructions.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblInstructions.ForeColor = System.Drawing.Color.Black
         Me.lblInstructions.Location = New System.Drawing.Point(12, 40)
@@ -102,6 +104,8 @@ Partial Class frmExtractAddresses
         '
         'lblExtractedAddress
         '
+        Me.lblExtractedAddress.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblExtractedAddress.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblExtractedAddress.ForeColor = System.Drawing.Color.Black
         Me.lblExtractedAddress.Location = New System.Drawing.Point(12, 92)
@@ -112,6 +116,8 @@ Partial Class frmExtractAddresses
         '
         'txtExtractedAddress
         '
+        Me.txtExtractedAddress.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtExtractedAddress.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtExtractedAddress.Location = New System.Drawing.Point(12, 112)
         Me.txtExtractedAddress.Name = "txtExtractedAddress"
@@ -122,6 +128,8 @@ Partial Class frmExtractAddresses
         '
         'lblAddressCount
         '
+        Me.lblAddressCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblAddressCount.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAddressCount.ForeColor = System.Drawing.Color.Black
         Me.lblAddressCount.Location = New System.Drawing.Point(12, 252)

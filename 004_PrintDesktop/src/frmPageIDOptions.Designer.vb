@@ -91,6 +91,8 @@ Partial Class frmPageIDOptions
         '
         'lblPagesPerRecipient
         '
+        Me.lblPagesPerRecipient.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblPagesPerRecipient.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPagesPerRecipient.ForeColor = System.Drawing.Color.Black
         Me.lblPagesPerRecipient.Location = New System.Drawing.Point(12, 40)
@@ -101,6 +103,8 @@ Partial Class frmPageIDOptions
         '
         'cboIdentifierLogic
         '
+        Me.cboIdentifierLogic.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboIdentifierLogic.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboIdentifierLogic.Location = New System.Drawing.Point(12, 78)
         Me.cboIdentifierLogic.Name = "cboIdentifierLogic"
@@ -110,6 +114,7 @@ Partial Class frmPageIDOptions
         '
         'nudFixedPageCount
         '
+        Me.nudFixedPageCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.nudFixedPageCount.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.nudFixedPageCount.Location = New System.Drawing.Point(272, 78)
         Me.nudFixedPageCount.Name = "nudFixedPageCount"
@@ -121,6 +126,8 @@ Partial Class frmPageIDOptions
         '
         'lblPageCount
         '
+        Me.lblPageCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblPageCount.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPageCount.ForeColor = System.Drawing.Color.Black
         Me.lblPageCount.Location = New System.Drawing.Point(12, 112)
