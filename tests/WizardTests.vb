@@ -17,6 +17,7 @@ Public Class WizardTests
     Private ReadOnly sPreviousApiUrl As String
     Private ReadOnly sPdf As String
     Private oWizard As frmNewProfiler
+    Private oMain As FrmMain
 
     Shared Sub New()
         sApiUrl = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
@@ -33,9 +34,11 @@ Public Class WizardTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If TypeOf oForm Is frmNewProfiler OrElse TypeOf oForm Is FrmMain Then oForm.Dispose()
+        For Each oForm As Form In Application.OpenForms.OfType(Of frmNewProfiler).ToList()
+            oForm.Dispose()
         Next
+        If oWizard IsNot Nothing Then oWizard.Dispose()
+        If oMain IsNot Nothing Then oMain.Dispose()
         File.Delete(sPdf)
         Globals.GlobalUserSettings.PreviewScale = 40
         Globals.GlobalUserSettings.Save()
@@ -75,7 +78,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub PdfInTheWatchFolderOpensTheWizardOnItsItem()
-        Dim oMain As New FrmMain()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sPrinted As String = Path.Combine(Support.WatchDirectory, "Letter.-mr-.42." & Guid.NewGuid.ToString("N") & ".pdf")
@@ -146,8 +149,8 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub DroppedNonPdfIsListedAsAFailure()
-        Dim oMain As New FrmMain()
+    Public Sub DroppedPdfOpensTheWizardAndANonPdfIsListedAsAFailure()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sText As String = Path.ChangeExtension(sPdf, ".txt")
@@ -165,13 +168,20 @@ Public Class WizardTests
                                 End Sub
         oTimer.Start()
         Try
-            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sPdf, sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Finally
             oTimer.Dispose()
             File.Delete(sText)
         End Try
         Assert.Equal({Path.GetFileName(sText) & ": Only PDF files can be made into a mailing."}, oFailures)
-        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sText))))
+
+        ' The PDF goes the way of a printed one.
+        Dim oOpened As frmNewProfiler = WaitFor(Function() Application.OpenForms.OfType(Of frmNewProfiler)().FirstOrDefault())
+        Assert.NotNull(oOpened)
+        Assert.EndsWith(Path.GetFileName(sPdf), oOpened.Text)
+        oOpened.Close()
+        Application.DoEvents()
+        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sPdf))))
     End Sub
 
     <Fact>
