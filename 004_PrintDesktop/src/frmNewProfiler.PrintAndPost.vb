@@ -167,14 +167,19 @@ Partial Public Class frmNewProfiler
     ''' <summary>
     ''' Creates the mailing on the service from the document, its addresses and the options. The
     ''' service's first proof is fetched and shown, or, with bSubmit, the mailing is approved at
-    ''' once. Either way the wizard then finishes; a refusal of the service stays on the panel.
+    ''' once. Either way the wizard then finishes; a refusal of the service stays on the panel, and
+    ''' a service in maintenance shuts the wizard as the other panels do.
     ''' </summary>
     Private Sub SendMailing(bSubmit As Boolean)
-        SetCursor(Cursors.WaitCursor)
+        ShowPleaseWait("Sending the mailing to the service ...")
         Try
             Using oWS As New WebService(apiCache)
                 Dim oReply = oWS.CreateFileMailing(CurrentUsername, CurrentPassword, BuildMailingZip())
-                If oReply.HasError Then
+                If oReply.IsMaintenance Then
+                    MaintenanceMode = True
+                    SetMaintenanceMode("PrintAndPost")
+                    Exit Sub
+                ElseIf oReply.HasError Then
                     FormLoaded("The mailing could not be created", oReply.ErrorMessage)
                     Exit Sub
                 End If
@@ -183,6 +188,7 @@ Partial Public Class frmNewProfiler
                 Dim eStatus As DataFile.Item.StatusEnum = DataFile.Item.StatusEnum.Proofed
                 If bSubmit Then
                     oReply = oWS.UserApproveMailing(CurrentUsername, CurrentPassword, gMailing)
+                    HidePleaseWait()
                     If oReply.HasError Then
                         ShowPrompt("OK", "", "The mailing was created but not submitted: " & oReply.ErrorMessage, "Submit", IconType.Warning)
                     Else
@@ -191,6 +197,7 @@ Partial Public Class frmNewProfiler
                 Else
                     Dim sProof As String = Path.Combine(Path.GetDirectoryName(DataFile2.Filename), gMailing.ToString & ".pdf")
                     oReply = oWS.GetProofFile(CurrentUsername, CurrentPassword, gMailing, 1, sProof)
+                    HidePleaseWait()
                     If oReply.HasError Then
                         ShowPrompt("OK", "", "The mailing was created, but its proof could not be fetched: " & oReply.ErrorMessage, "View proof", IconType.Warning)
                     Else
@@ -201,7 +208,7 @@ Partial Public Class frmNewProfiler
                 FinishMailing(eStatus)
             End Using
         Finally
-            SetCursor(Cursors.Default)
+            If Not IsDisposed Then HidePleaseWait()
         End Try
     End Sub
 
