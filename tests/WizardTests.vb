@@ -58,12 +58,11 @@ Public Class WizardTests
         Return sFile
     End Function
 
-    Private Function OpenWizard() As frmNewProfiler
+    Private Sub OpenWizard()
         oWizard = New frmNewProfiler(Guid.NewGuid.ToString, sPdf, Globals.ApiMainCache)
         oWizard.Show()
         Application.DoEvents()
-        Return oWizard
-    End Function
+    End Sub
 
     Private Shared Function WaitFor(Of T)(oFind As Func(Of T)) As T
         Dim oWatch As Stopwatch = Stopwatch.StartNew()
@@ -118,9 +117,17 @@ Public Class WizardTests
             Assert.Equal("3 DOCUMENTS", oWizard.btnMenuBar_DocumentsMain.Text)
             Assert.True(oPanel.chkPrintMono.Checked)
 
-            ' Another product drops the library items; the choice is saved as the panel closes.
+            ' Another product drops the library items.
             oPanel.cmbProduct.SelectedIndex = CInt(clsProfile.eProduct.A4Letter)
             Assert.Equal("1 DOCUMENT", oWizard.btnMenuBar_DocumentsMain.Text)
+
+            ' The bar loads the panel again: the one shown closes first, which saves the choices.
+            Click(oWizard.btnMenuBar_MailingOptionsMain)
+            Dim oReloaded As frmMailingOptions = CType(oWizard.pnlOptions.Controls(0), frmMailingOptions)
+            Assert.NotSame(oPanel, oReloaded)
+            Assert.True(oPanel.IsDisposed)
+            Assert.Equal("Wizard test posters", oReloaded.cmbProfile.SelectedItem)
+            Assert.Equal(frmNewProfiler.GetProductName(clsProfile.eProduct.A4Letter), oReloaded.cmbProduct.SelectedItem)
         Finally
             File.Delete(sProfile)
         End Try
