@@ -72,6 +72,7 @@ Public Class WizardPrintAndPostTests
         If Not oWizard.IsDisposed Then oWizard.Dispose()
         Directory.Delete(sFolder, True)
         File.Delete(Path.Combine(Support.SentDirectory, Path.GetFileName(oItem.SourceTemplateFilename)))
+        If oItem.ProofFilename <> "" Then File.Delete(oItem.ProofFilename)
         DrariRiaSettings("ApiURL") = sPreviousApiUrl
     End Sub
 
@@ -169,8 +170,10 @@ Public Class WizardPrintAndPostTests
         Try
             Open(True)
         Finally
+            ' The wizard saved the settings as it closed.
             oSettings.Automation = False
             oSettings.DefaultProfile = sDefault
+            oSettings.Save()
             File.Delete(sProfile)
         End Try
 
