@@ -86,6 +86,18 @@ Public Class DataFile
     End Function
 
     ''' <summary>
+    ''' The job the service's mailing was created from; Nothing when no job has that mailing.
+    ''' </summary>
+    Public Function FindItemByMailingGuid(ByVal gMailing As Guid) As Item
+        Lock("DataFile.FindItemByMailingGuid")
+        Try
+            Return oItems.FirstOrDefault(Function(o) o.MailingGUID = gMailing AndAlso gMailing <> Guid.Empty)
+        Finally
+            Unlock("DataFile.FindItemByMailingGuid")
+        End Try
+    End Function
+
+    ''' <summary>
     ''' The newest job (by DateCreated) whose source document is this file, names compared ignoring case;
     ''' Nothing when there is none.
     ''' </summary>
@@ -153,6 +165,10 @@ Public Class DataFile
         End Enum
 
         Public Property ItemGUID As Guid = Guid.NewGuid
+        ''' <summary>
+        ''' The service's mailing made from this job (Guid.Empty until it is created).
+        ''' </summary>
+        Public Property MailingGUID As Guid = Guid.Empty
         Public Property DateCreated As Date = Now
         Public Property Status As StatusEnum = StatusEnum.Undefined
         Public Property DocumentName As String = ""

@@ -126,6 +126,8 @@ Partial Public Class FrmMain
 
     Public Sub New()
         InitializeComponent()
+        ' The mailing view scrolls within the area LayoutViews gives it.
+        pnlViewMailing.AutoSize = False
 
         apiCache = DrariRia.Globals.ApiMainCache
         OWS = New WebService(apiCache)
@@ -501,6 +503,8 @@ Partial Public Class FrmMain
             .Tooltip = oMailing.MailingName & " (" & .Status_Friendly & ")"
             .ToolTipEnabled = DrariRia.Globals.GlobalUserSettings.DisplayTooltipMessages
         End With
+        AddHandler oTile.MouseClickWithStatus, AddressOf OImagebutton_MouseClickWithStatus
+        AddHandler oTile.KeyDownWithStatus, AddressOf OImagebutton_KeyDownWithStatus
         Return oTile
     End Function
 
