@@ -240,6 +240,7 @@ Public Class Service
                 Dim iPack As Integer = CInt(Arg(a, "packNumber", "0"))
                 If iPack < 1 OrElse iPack > ProofCount(oM) Then Throw New ApiError($"Mailing {oM("Order reference")} has no proof {iPack}.")
                 Dim sFile As String = Path.Combine(MailingFolder(oM), $"proof{iPack}.pdf")
+                Directory.CreateDirectory(MailingFolder(oM))
                 If Not File.Exists(sFile) Then File.WriteAllBytes(sFile, BuildProof(oM, iPack))
                 Return Ok("File name", Path.GetFileName(sFile)) & vbLf & vbLf & Convert.ToBase64String(File.ReadAllBytes(sFile))
         End Select
