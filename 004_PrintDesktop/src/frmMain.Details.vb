@@ -43,6 +43,7 @@ Partial Public Class FrmMain
             oLabel.Height = Math.Max(oLabel.Height, oLabel.PreferredHeight)
         Next
         ShowView(pnlViewMailing)
+        pnlViewMailing.AutoScrollPosition = Point.Empty
         GetMailingDetails()
     End Sub
 
@@ -108,6 +109,9 @@ Partial Public Class FrmMain
             CurrentMailing IsNot Nothing AndAlso File.Exists(CurrentMailing.DestTemplateFilename)
 
         LoadProofs(oReply)
+        ' Mono leaves what hidden controls drew on a scrolled panel until it is drawn again.
+        pnlViewMailing.PerformLayout()
+        pnlViewMailing.Invalidate(True)
     End Sub
 
     ''' <summary>
@@ -135,6 +139,13 @@ Partial Public Class FrmMain
         If CurrentMailing Is Nothing Then Exit Sub
         CurrentMailing.Status = eStatus
         DrariRia.Globals.DataFile2.Write()
+    End Sub
+
+    ''' <summary>
+    ''' Mono scrolls by copying what the panel showed, hidden controls included; it is drawn again.
+    ''' </summary>
+    Private Sub pnlViewMailing_Scroll(sender As Object, e As ScrollEventArgs) Handles pnlViewMailing.Scroll
+        pnlViewMailing.Invalidate(True)
     End Sub
 
     Private Sub CloseMailingInfo()
@@ -290,7 +301,7 @@ Partial Public Class FrmMain
             bCanApprove = False
             sMessage = "Please check every proof before continuing."
         End If
-        lblWarningMessage.Text = If(bCanApprove, "", sMessage)
+        lblWarningMessage.Text = If(bCanApprove OrElse Not btnApproveAndSubmit.Visible, "", sMessage)
         btnApproveAndSubmit.Enabled = bCanApprove
     End Sub
 
