@@ -189,6 +189,7 @@ Partial Public Class FrmMain
         pnlError.IsCollapsed = True
         pnlError.IsCollapsed = False
         pnlError.BringToFront()
+        pnlViewMailing.AutoScrollPosition = Point.Empty
     End Sub
 
     Private Sub ClearMailingError()
