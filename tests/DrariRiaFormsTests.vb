@@ -87,4 +87,24 @@ Public Class DrariRiaFormsTests
         Assert.Equal("https://127.0.0.1/download/driver|https://127.0.0.1/download/driver|1", sLink)
     End Sub
 
+    ''' <summary>
+    ''' P16: System Info is sized by its own scale factor, so its trace-route and OK buttons show; OK
+    ''' closes it. The permission prompt RefreshValues may raise first is answered OK.
+    ''' </summary>
+    <Fact>
+    Public Sub SystemInfoShowsItsButtonsAndOKClosesIt()
+        Dim sOutside As String = ""
+        AfterDelay("frmSystemInfo", 300, Sub(f)
+                                             For Each sButton In {"btnTraceRoute", "btnOK"}
+                                                 Dim oButton As Control = f.Controls.Find(sButton, True)(0)
+                                                 If Not f.ClientRectangle.Contains(f.RectangleToClient(oButton.RectangleToScreen(oButton.ClientRectangle))) Then sOutside &= sButton
+                                             Next
+                                             Press(f, "btnOK")
+                                         End Sub)
+        Using oPrompt As Timer = AfterDelay("frmMessageBox", 300, Sub(f) Press(f, "btnHoverOK")), oCaller As New Form
+            Assert.Equal(DialogResult.OK, Globals.ShowSystemInfo(oCaller, "System Info", False))
+        End Using
+        Assert.Equal("", sOutside)
+    End Sub
+
 End Class

@@ -22,8 +22,9 @@ Public Class PDPostTests
     End Function
 
     ''' <summary>
-    ''' Q1 as the printer driver runs it: PDPost.exe with the print file. Run from a folder without
-    ''' PrintDesktop.exe, and with XDG_DATA_HOME (LocalApplicationData) pointing into a temp folder.
+    ''' Q1 as the printer driver runs it: PDPost.exe with the print file, with XDG_DATA_HOME
+    ''' (LocalApplicationData) pointing into a temp folder. Beside it, the prninst stand-in plays
+    ''' PrintDesktop.exe: its log shows that PDPost started it from PDPost's own folder.
     ''' </summary>
     <Fact>
     Public Sub PrintedFileIsHandedToWatchFolder()
@@ -37,6 +38,7 @@ Public Class PDPostTests
             Dim sExe As String = GetType(PDPost.frmMain).Assembly.Location
             File.Copy(sExe, Path.Combine(sApp, "PDPost.exe"))
             If File.Exists(sExe & ".config") Then File.Copy(sExe & ".config", Path.Combine(sApp, "PDPost.exe.config"))
+            File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(PDPostTests).Assembly.CodeBase).LocalPath), "prninst.exe"), Path.Combine(sApp, "PrintDesktop.exe"))
             File.WriteAllText(Path.Combine(sSpool, "Report-0042.pdf"), "%PDF-1.4 test")
             File.WriteAllText(Path.Combine(sSpool, "Report-0042.ini"), "[Document]" & vbCrLf & "DocumentName=Microsoft Word - Report.docx" & vbCrLf)
 
@@ -57,6 +59,12 @@ Public Class PDPostTests
             Assert.Matches("^Report\.-mr-\.42\.\d{7}\.pdf$", Path.GetFileName(sFiles(0)))
             Assert.Equal("%PDF-1.4 test", File.ReadAllText(sFiles(0)))
             Assert.Empty(Directory.GetFiles(sSpool))
+            ' PrintDesktop is started without waiting; its log appears once it has run.
+            Dim oWatch As Stopwatch = Stopwatch.StartNew()
+            Do Until File.Exists(Path.Combine(sApp, "prninst.log")) OrElse oWatch.ElapsedMilliseconds > 30000
+                Threading.Thread.Sleep(200)
+            Loop
+            Assert.True(File.Exists(Path.Combine(sApp, "prninst.log")), "PrintDesktop.exe was not started from PDPost's folder")
         Finally
             Directory.Delete(sDir, True)
         End Try

@@ -1,6 +1,24 @@
 Public Class frmSystemInfo
 
     ''' <summary>
+    ''' The factor by which the form's font scaling has enlarged its contents. RefreshValues' fixed
+    ''' sizes are design pixels and are scaled by it.
+    ''' </summary>
+    Private oScale As New SizeF(1, 1)
+
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        oScale = New SizeF(oScale.Width * factor.Width, oScale.Height * factor.Height)
+        ' Mono scales no MaximumSize, so the container's design maximum would stop it growing with its
+        ' contents, which then spill past its bottom edge. It is set before the contents are scaled.
+        pnlMainContainer.MaximumSize = Scaled(585, 640)
+        MyBase.ScaleControl(factor, specified)
+    End Sub
+
+    Private Function Scaled(iWidth As Integer, iHeight As Integer) As Size
+        Return New Size(CInt(iWidth * oScale.Width), CInt(iHeight * oScale.Height))
+    End Function
+
+    ''' <summary>
     ''' Sends the calling form behind before showing this dialog, so the two windows do not overlap
     ''' in a ghosted state. The dialog is shown without an owner.
     ''' </summary>
@@ -20,10 +38,10 @@ Public Class frmSystemInfo
     Public Sub RefreshValues(Title As String, ShowUserDetails As Boolean)
         ' Size the form
 
-        MinimumSize = New Size(350, 300)
-        MaximumSize = New Size(608, 560)
-        Size = New Size(608, 560)
-        pnlMainContainer.Size = New Size(585, 514)
+        MinimumSize = Scaled(350, 300)
+        MaximumSize = Scaled(608, 560)
+        Size = Scaled(608, 560)
+        pnlMainContainer.Size = Scaled(585, 514)
         pnlUserDetails.Visible = False
 
         Me.Text = Title
@@ -35,12 +53,12 @@ Public Class frmSystemInfo
         ' The user details panel adds 126 pixels to the height: the container goes from 514 to 640
         ' and the form from 560 to 686.
         If ShowUserDetails Then
-            MinimumSize = New Size(350, 300)
-            MaximumSize = New Size(608, 686)
-            Size = New Size(608, 686)
-            pnlMainContainer.Size = New Size(585, 640)
+            MinimumSize = Scaled(350, 300)
+            MaximumSize = Scaled(608, 686)
+            Size = Scaled(608, 686)
+            pnlMainContainer.Size = Scaled(585, 640)
             pnlUserDetails.Visible = True
-            pnlUserDetails.Size = New Size(577, 119)
+            pnlUserDetails.Size = Scaled(577, 119)
 
             ' Show corporate setting
             If EnableMailingFilters Then
@@ -95,11 +113,11 @@ Public Class frmSystemInfo
                 lblSyratoEnabledTitle.Visible = False
                 lblCanAddCampaignsTitle.Visible = False
                 lblCanAddCampaigns.Visible = False
-                pnlMainContainer.Size = New Size(585, 620)
-                pnlUserDetails.Size = New Size(577, 97)
-                MinimumSize = New Size(350, 300)
-                MaximumSize = New Size(608, 666)
-                Size = New Size(608, 666)
+                pnlMainContainer.Size = Scaled(585, 620)
+                pnlUserDetails.Size = Scaled(577, 97)
+                MinimumSize = Scaled(350, 300)
+                MaximumSize = Scaled(608, 666)
+                Size = Scaled(608, 666)
             Else
                 lblSyratoEnabled.Visible = True
                 lblSyratoEnabledTitle.Visible = True
