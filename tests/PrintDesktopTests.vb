@@ -137,7 +137,7 @@ Public Class PrintDesktopTests
         Assert.True(oMain.IsDisposed)
     End Sub
 
-    Private Shared Sub Click(oControl As Control)
+    Friend Shared Sub Click(oControl As Control)
         Raise(oControl, "OnClick", EventArgs.Empty)
     End Sub
 

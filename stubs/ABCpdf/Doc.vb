@@ -1,12 +1,14 @@
 ' Stands in for WebSupergoo ABCpdf 12 (namespace WebSupergoo.ABCpdf12: Doc, XRect, XRendering), which no
-' package registry serves. Only the members PrintDesktop and DrariRia call are here. Page count and page
-' boxes come from the PdfPig package; page rendering runs Debian's pdftoppm (poppler-utils).
+' package registry serves. Only the members PrintDesktop and DrariRia call are here. Page count, page
+' boxes and merging (Append, AddPage, Save) come from the PdfPig package; page rendering runs Debian's
+' pdftoppm (poppler-utils).
 Imports System.Collections.Generic
 Imports System.Diagnostics
 Imports System.Globalization
 Imports System.IO
 Imports UglyToad.PdfPig
 Imports UglyToad.PdfPig.Core
+Imports UglyToad.PdfPig.Writer
 
 Namespace WebSupergoo.ABCpdf12
 
@@ -20,6 +22,9 @@ Namespace WebSupergoo.ABCpdf12
         Private sPath As String
         Private sPassword As String
         Private oMediaBoxes As New List(Of PdfRectangle)
+        ' Where each page comes from, for Save: a file's bytes, its password and the page number
+        ' there; Nothing for a blank page AddPage made.
+        Private oPageSources As New List(Of Tuple(Of Byte(), String, Integer))
         Private iPageNumber As Integer
 
         Public Property TopDown As Boolean
@@ -39,9 +44,11 @@ Namespace WebSupergoo.ABCpdf12
             Clear()
             Dim oOptions As New ParsingOptions
             If password <> "" Then oOptions.Password = password
-            Using oPdf As PdfDocument = PdfDocument.Open(File.ReadAllBytes(path), oOptions)
+            Dim oBytes As Byte() = File.ReadAllBytes(path)
+            Using oPdf As PdfDocument = PdfDocument.Open(oBytes, oOptions)
                 For i As Integer = 1 To oPdf.NumberOfPages
                     oMediaBoxes.Add(oPdf.GetPage(i).MediaBox.Bounds)
+                    oPageSources.Add(Tuple.Create(oBytes, password, i))
                 Next
             End Using
             sPath = System.IO.Path.GetFullPath(path)
@@ -81,8 +88,54 @@ Namespace WebSupergoo.ABCpdf12
             End Get
         End Property
 
+        ''' <summary>Adds the pages of another document after the last page.</summary>
+        Public Sub Append(doc As Doc)
+            oMediaBoxes.AddRange(doc.oMediaBoxes)
+            oPageSources.AddRange(doc.oPageSources)
+            If iPageNumber = 0 AndAlso oMediaBoxes.Count > 0 Then iPageNumber = 1
+        End Sub
+
+        ''' <summary>
+        ''' Adds a blank page, the size of the last page, after the last page and returns its number.
+        ''' The current page stays as it is.
+        ''' </summary>
+        Public Function AddPage() As Integer
+            If oMediaBoxes.Count = 0 Then Throw New InvalidOperationException("No page to take the size from.")
+            oMediaBoxes.Add(oMediaBoxes(oMediaBoxes.Count - 1))
+            oPageSources.Add(Nothing)
+            Return oMediaBoxes.Count
+        End Function
+
+        ''' <summary>Writes the pages, in their order, to a new PDF file.</summary>
+        Public Sub Save(path As String)
+            Dim oOpened As New Dictionary(Of Byte(), PdfDocument)
+            Try
+                Using oBuilder As New PdfDocumentBuilder
+                    For i As Integer = 0 To oMediaBoxes.Count - 1
+                        Dim oSource = oPageSources(i)
+                        If oSource Is Nothing Then
+                            oBuilder.AddPage(oMediaBoxes(i).Width, oMediaBoxes(i).Height)
+                            Continue For
+                        End If
+                        If Not oOpened.ContainsKey(oSource.Item1) Then
+                            Dim oOptions As New ParsingOptions
+                            If oSource.Item2 <> "" Then oOptions.Password = oSource.Item2
+                            oOpened(oSource.Item1) = PdfDocument.Open(oSource.Item1, oOptions)
+                        End If
+                        oBuilder.AddPage(oOpened(oSource.Item1), oSource.Item3)
+                    Next
+                    File.WriteAllBytes(path, oBuilder.Build())
+                End Using
+            Finally
+                For Each oPdf As PdfDocument In oOpened.Values
+                    oPdf.Dispose()
+                Next
+            End Try
+        End Sub
+
         Public Sub Clear()
             oMediaBoxes.Clear()
+            oPageSources.Clear()
             sPath = Nothing
             sPassword = Nothing
             iPageNumber = 0
