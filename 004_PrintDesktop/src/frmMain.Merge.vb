@@ -21,7 +21,7 @@ Partial Public Class FrmMain
         ApplyMergeMode()
     End Sub
 
-    Private Sub FrmMain_ClosedMergeMode(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub FrmMain_DisposedMergeMode(sender As Object, e As EventArgs) Handles MyBase.Disposed
         MergeTimer?.Dispose()
     End Sub
 
