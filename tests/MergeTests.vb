@@ -31,7 +31,7 @@ Public Class MergeTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm As frmSimpleMerge In Application.OpenForms.OfType(Of frmSimpleMerge)().ToList()
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f Is frmSimpleMerge OrElse TypeOf f Is frmNewProfiler).ToList()
             oForm.Close()
         Next
         oMain.Dispose()
@@ -65,6 +65,17 @@ Public Class MergeTests
     Private Shared Function MergeTool() As frmSimpleMerge
         Return Application.OpenForms.OfType(Of frmSimpleMerge)().SingleOrDefault()
     End Function
+
+    ''' <summary>
+    ''' The wizard the watcher opens, closed once checked (which cancels its mailing).
+    ''' </summary>
+    Private Shared Sub CheckWizard(sDocument As String, sPage As String)
+        Dim oWizard As frmNewProfiler = WizardTests.WaitFor(Function() Application.OpenForms.OfType(Of frmNewProfiler)().FirstOrDefault())
+        Assert.EndsWith(sDocument, oWizard.Text)
+        Assert.Equal(sPage, oWizard.txtCurrentPage.Text)
+        oWizard.Close()
+        Application.DoEvents()
+    End Sub
 
     Private Shared Function Listed(oTool As frmSimpleMerge) As String()
         Return oTool.dgFiles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, clsFileInfo).ShortName).ToArray()
@@ -125,6 +136,8 @@ Public Class MergeTests
         Assert.Equal({"B1", "B2", "B3", "", "A1", "A2"}, PageTexts(sMergedFile))
         Assert.Null(MergeTool())
         Assert.Equal({"Other"}, frmSimpleMerge.GetWaitingPrints().Select(Function(s) Utils.SplitMailingName(Path.GetFileNameWithoutExtension(s), False)))
+        ' The watcher of merge mode opens the wizard on it, with all its pages.
+        CheckWizard("Together.pdf", "1 of 6")
 
         ' The print left over opens the tool again; once closed, only a new print does.
         oMain.CheckMergeFolder()
@@ -151,8 +164,7 @@ Public Class MergeTests
         Assert.False(oMain.MergeSeparatorLine.Visible)
         Assert.Equal(Support.WatchDirectory, Globals.DirWatcher.WatchFolder)
         Assert.Null(MergeTool())
-        oMain.CheckMergeFolder()
-        Assert.Null(MergeTool())
+        CheckWizard("Letter.-mr-.42.0507123.pdf", "1 of 2")
     End Sub
 
     <Fact>

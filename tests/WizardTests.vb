@@ -62,7 +62,7 @@ Public Class WizardTests
         Return oWizard
     End Function
 
-    Private Shared Function WaitFor(Of T)(oFind As Func(Of T)) As T
+    Friend Shared Function WaitFor(Of T)(oFind As Func(Of T)) As T
         Dim oWatch As Stopwatch = Stopwatch.StartNew()
         Dim oFound As T = oFind()
         While oFound Is Nothing AndAlso oWatch.Elapsed.TotalSeconds < 30

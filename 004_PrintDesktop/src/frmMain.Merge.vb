@@ -12,7 +12,10 @@ Partial Public Class FrmMain
     ''' </summary>
     Private MergeFilesDismissed As New List(Of String)
 
-    Private Sub FrmMain_LoadMergeMode(sender As Object, e As EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' Runs as the window loads, after the watcher has started: merge mode as the settings keep it.
+    ''' </summary>
+    Private Sub InitMergeMode()
         ' Every few seconds the watch folder is looked at for prints waiting to be merged.
         MergeTimer = New Timers.Timer(5000) With {.AutoReset = True}
         UpdatingMergeMode = True
@@ -46,7 +49,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ApplyMergeMode()
         Dim bEnabled As Boolean = DrariRia.Globals.GlobalUserSettings.EnableMergeMode
-        DrariRia.Globals.DirWatcher.SetWatcherFolder(bEnabled)
+        Watcher.SetWatcherFolder(bEnabled)
         chkMergeFileDoNotPrintOnBackOfPreviousDocument.Visible = bEnabled
         MergeSeparatorLine.Visible = bEnabled
         MergeFilesDismissed.Clear()

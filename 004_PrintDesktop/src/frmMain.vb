@@ -183,6 +183,7 @@ Partial Public Class FrmMain
         RefreshMailingList()
         DefaultTimer.Start()
         StartWatcher()
+        InitMergeMode()
         bLoadFired = True
     End Sub
 
