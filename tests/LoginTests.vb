@@ -38,11 +38,21 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>
-    ''' Runs Logon while a timer answers each form as it opens with the next step; a form beyond
-    ''' the steps is closed. oSeen gets the names of the forms shown (and a failed step's error).
+    ''' Runs Logon while Answering answers its forms.
     ''' </summary>
     Private Shared Function Logon(bForce As Boolean, sUser As String, oSeen As List(Of String), ParamArray oSteps() As Action(Of Form)) As LogOnRequestResponse
-        Dim oDone As New HashSet(Of Form), iNext As Integer = 0
+        Dim eResponse As LogOnRequestResponse
+        Answering(Sub() eResponse = New LoginOrSignOn().Logon(bForce, sUser, "", Nothing), oSeen, oSteps)
+        Return eResponse
+    End Function
+
+    ''' <summary>
+    ''' Runs oAction while a timer answers each form as it opens (other than those open before) with
+    ''' the next step; a form beyond the steps is closed. oSeen gets the names of the forms shown
+    ''' (and a failed step's error).
+    ''' </summary>
+    Friend Shared Sub Answering(oAction As Action, oSeen As List(Of String), ParamArray oSteps() As Action(Of Form))
+        Dim oDone As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)()), iNext As Integer = 0
         Using oTimer As New Timer With {.Interval = 300}
             AddHandler oTimer.Tick, Sub()
                                         Dim oForm = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not oDone.Contains(f))
@@ -62,15 +72,15 @@ Public Class LoginTests
                                                                      End Sub))
                                     End Sub
             oTimer.Start()
-            Return New LoginOrSignOn().Logon(bForce, sUser, "", Nothing)
+            oAction()
         End Using
-    End Function
+    End Sub
 
-    Private Shared Sub Press(oForm As Form, sControl As String)
+    Friend Shared Sub Press(oForm As Form, sControl As String)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oForm.Controls.Find(sControl, True)(0), {EventArgs.Empty})
     End Sub
 
-    Private Shared Sub LogIn(oForm As Form, sUser As String, sPassword As String)
+    Friend Shared Sub LogIn(oForm As Form, sUser As String, sPassword As String)
         oForm.Controls.Find("txtUsername", True)(0).Text = sUser
         oForm.Controls.Find("txtPassword", True)(0).Text = sPassword
         Press(oForm, "btnLoginLogin")

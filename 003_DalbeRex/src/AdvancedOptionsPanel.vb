@@ -64,6 +64,17 @@ Public Class AdvancedOptionsPanel
         End Get
     End Property
 
+    ''' <summary>True while the panel is folded up to its box; setting it folds or opens the panel.</summary>
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+    Public Property Collapsed As Boolean
+        Get
+            Return bCollapsed
+        End Get
+        Set(ByVal value As Boolean)
+            If value <> bCollapsed Then ToggleCollapse()
+        End Set
+    End Property
+
     ''' <summary>Folds the panel up to its box, or opens it to the height it had.</summary>
     Private Sub ToggleCollapse()
         bCollapsed = Not bCollapsed

@@ -173,6 +173,7 @@ Partial Public Class FrmMain
         DrariRia.Globals.ApplyFont(Me, 0, True)
 
         AddFilterCombo()
+        InitOptions()
         LayoutViews()
         ShowView(pnlMailings)
         lblUsername.Text = DrariRia.Globals.CurrentUsername
@@ -212,7 +213,7 @@ Partial Public Class FrmMain
         Me.Activate()
     End Sub
 
-    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click
+    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click, btnChangeCredentials.Click, btnCredentialsLogin.Click
         If CurrentlyloggingIn Then Exit Sub
         CurrentlyloggingIn = True
         Try
@@ -230,11 +231,11 @@ Partial Public Class FrmMain
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, btnCredentialsQuit.Click
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown
+    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown, btnCredentialsQuit.KeyDown
         If e.KeyCode = Keys.Enter Then ExitApplication()
     End Sub
 
@@ -299,11 +300,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnOptions_Click(sender As Object, e As EventArgs) Handles btnOptions.Click
-        ShowView(pnlOptions)
+        ShowOptions()
     End Sub
 
     Private Sub btnOptions_KeyDown(sender As Object, e As KeyEventArgs) Handles btnOptions.KeyDown
-        If e.KeyCode = Keys.Enter Then ShowView(pnlOptions)
+        If e.KeyCode = Keys.Enter Then ShowOptions()
     End Sub
 
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click

@@ -146,7 +146,8 @@ Public Class Server
     ''' The single sign-on service. /sso/jwks.json: the signing key as a JWK set. /sso/login?callback=
     ''' asks for username and password (a GET form); with the right ones it sends the browser to
     ''' callback?token=, a JWT signed RS256 with claims sub, LoginToken (the password for the API)
-    ''' and LoginExpiryDateTime. The key is made at start, so tokens of an earlier run fail.
+    ''' and LoginExpiryDateTime (settings.txt's SignOnTokenSeconds after the sign-in). The key is
+    ''' made at start, so tokens of an earlier run fail.
     ''' </summary>
     Private Sub SignOn(oContext As HttpListenerContext)
         Dim oQuery = oContext.Request.QueryString

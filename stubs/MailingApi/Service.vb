@@ -260,12 +260,13 @@ Public Class Service
 
     ''' <summary>
     ''' The sign-in page's check: for the right password a new login token, kept as a login key so
-    ''' every call takes it as the password, and its expiry (UTC); Nothing for a wrong one.
+    ''' every call takes it as the password, and its expiry (UTC, SignOnTokenSeconds from now);
+    ''' Nothing for a wrong one.
     ''' </summary>
     Public Function SignOn(sUser As String, sPassword As String, ByRef dExpires As Date) As String
         Dim oUser = Accounts.Rows.FirstOrDefault(Function(r) Same(r("Username"), sUser.Trim()))
         If oUser Is Nothing OrElse oUser("Password") <> sPassword Then Return Nothing
-        dExpires = Date.UtcNow.AddMinutes(CInt(Setting("LoginKeyMinutes")))
+        dExpires = Date.UtcNow.AddSeconds(CInt(Setting("SignOnTokenSeconds")))
         Dim sToken As String = Guid.NewGuid().ToString("N")
         LoginKeys.Add(oUser("Username"), sToken, dExpires.ToString(Stamp, Inv))
         LoginKeys.Save()
