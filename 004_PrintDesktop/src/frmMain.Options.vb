@@ -16,12 +16,15 @@ Partial Public Class FrmMain
     Private Const SSOExpiryWarningMinutes As Integer = 10
 
     ''' <summary>
-    ''' Called on Load: the temp folder's registry value and display length, and the timer that
-    ''' watches the single sign-on token.
+    ''' Called by the constructor: the temp folder's registry value and display length, the
+    ''' advanced panel as last left (set before the window exists, as Mono leaves the first
+    ''' windows of a control behind when Load recreates the form's), and the timer that watches
+    ''' the single sign-on token.
     ''' </summary>
     Private Sub InitOptions()
         defaultActmaskOutputFolderId = "OutputFolder"
         maxOutputFolderDisplayChars = txtActmaskTempFolder.MaxLength
+        ShowAdvancedOptions(DrariRia.Globals.GlobalUserSettings.OptionsAdvancedOptions)
         If components Is Nothing Then components = New System.ComponentModel.Container()
         CredentialsTimer = New Windows.Forms.Timer(components) With {.Interval = 1000}
         CredentialsTimer.Start()

@@ -142,6 +142,7 @@ Partial Public Class FrmMain
 
         CurrentMailingFilter = FilterOptions.All
         bAllowVisible = True
+        InitOptions()
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -173,7 +174,6 @@ Partial Public Class FrmMain
         DrariRia.Globals.ApplyFont(Me, 0, True)
 
         AddFilterCombo()
-        InitOptions()
         LayoutViews()
         ShowView(pnlMailings)
         lblUsername.Text = DrariRia.Globals.CurrentUsername
