@@ -111,7 +111,7 @@ Partial Class frmCredentialsExired
         Me.Controls.Add(Me.btnExpiredLogin)
         Me.Controls.Add(Me.lblExpiredMessage)
         Me.Controls.Add(Me.pbExpiredLogo)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmCredentialsExired"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
