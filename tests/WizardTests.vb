@@ -17,6 +17,7 @@ Public Class WizardTests
     Private ReadOnly sPreviousApiUrl As String
     Private ReadOnly sPdf As String
     Private oWizard As frmNewProfiler
+    Private oMain As FrmMain
 
     Shared Sub New()
         sApiUrl = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
@@ -33,9 +34,11 @@ Public Class WizardTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If TypeOf oForm Is frmNewProfiler OrElse TypeOf oForm Is FrmMain Then oForm.Dispose()
+        For Each oForm As Form In Application.OpenForms.OfType(Of frmNewProfiler).ToList()
+            oForm.Dispose()
         Next
+        If oWizard IsNot Nothing Then oWizard.Dispose()
+        If oMain IsNot Nothing Then oMain.Dispose()
         File.Delete(sPdf)
         Globals.GlobalUserSettings.PreviewScale = 40
         Globals.GlobalUserSettings.Save()
@@ -55,12 +58,11 @@ Public Class WizardTests
         Return sFile
     End Function
 
-    Private Function OpenWizard() As frmNewProfiler
+    Private Sub OpenWizard()
         oWizard = New frmNewProfiler(Guid.NewGuid.ToString, sPdf, Globals.ApiMainCache)
         oWizard.Show()
         Application.DoEvents()
-        Return oWizard
-    End Function
+    End Sub
 
     Friend Shared Function WaitFor(Of T)(oFind As Func(Of T)) As T
         Dim oWatch As Stopwatch = Stopwatch.StartNew()
@@ -75,7 +77,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub PdfInTheWatchFolderOpensTheWizardOnItsItem()
-        Dim oMain As New FrmMain()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sPrinted As String = Path.Combine(Support.WatchDirectory, "Letter.-mr-.42." & Guid.NewGuid.ToString("N") & ".pdf")
@@ -115,9 +117,17 @@ Public Class WizardTests
             Assert.Equal("3 DOCUMENTS", oWizard.btnMenuBar_DocumentsMain.Text)
             Assert.True(oPanel.chkPrintMono.Checked)
 
-            ' Another product drops the library items; the choice is saved as the panel closes.
+            ' Another product drops the library items.
             oPanel.cmbProduct.SelectedIndex = CInt(clsProfile.eProduct.A4Letter)
             Assert.Equal("1 DOCUMENT", oWizard.btnMenuBar_DocumentsMain.Text)
+
+            ' The bar loads the panel again: the one shown closes first, which saves the choices.
+            Click(oWizard.btnMenuBar_MailingOptionsMain)
+            Dim oReloaded As frmMailingOptions = CType(oWizard.pnlOptions.Controls(0), frmMailingOptions)
+            Assert.NotSame(oPanel, oReloaded)
+            Assert.True(oPanel.IsDisposed)
+            Assert.Equal("Wizard test posters", oReloaded.cmbProfile.SelectedItem)
+            Assert.Equal(frmNewProfiler.GetProductName(clsProfile.eProduct.A4Letter), oReloaded.cmbProduct.SelectedItem)
         Finally
             File.Delete(sProfile)
         End Try
@@ -146,8 +156,8 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub DroppedNonPdfIsListedAsAFailure()
-        Dim oMain As New FrmMain()
+    Public Sub DroppedPdfOpensTheWizardAndANonPdfIsListedAsAFailure()
+        oMain = New FrmMain()
         oMain.Show()
         Application.DoEvents()
         Dim sText As String = Path.ChangeExtension(sPdf, ".txt")
@@ -165,13 +175,20 @@ Public Class WizardTests
                                 End Sub
         oTimer.Start()
         Try
-            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Raise(oMain, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {sPdf, sText}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Finally
             oTimer.Dispose()
             File.Delete(sText)
         End Try
         Assert.Equal({Path.GetFileName(sText) & ": Only PDF files can be made into a mailing."}, oFailures)
-        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sText))))
+
+        ' The PDF goes the way of a printed one.
+        Dim oOpened As frmNewProfiler = WaitFor(Function() Application.OpenForms.OfType(Of frmNewProfiler)().FirstOrDefault())
+        Assert.NotNull(oOpened)
+        Assert.EndsWith(Path.GetFileName(sPdf), oOpened.Text)
+        oOpened.Close()
+        Application.DoEvents()
+        Assert.False(File.Exists(Path.Combine(Support.WatchDirectory, Path.GetFileName(sPdf))))
     End Sub
 
     <Fact>
