@@ -16,8 +16,6 @@ Partial Public Class FrmMain
     ''' switches between the watch folders.
     ''' </summary>
     Private Sub StartWatcher()
-        ' Once: Mono raises Load again when it re-creates the window.
-        If Watcher IsNot Nothing Then Exit Sub
         Me.AllowDrop = True
         Watcher = New DirWatcher(Support.WatchDirectory)
         DrariRia.Globals.DirWatcher = Watcher

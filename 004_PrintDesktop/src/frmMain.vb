@@ -166,6 +166,9 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Once: Mono raises Load again when setting ShowInTaskbar re-creates the window.
+        If bLoadFired Then Exit Sub
+        bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
         Me.ShowInTaskbar = True
@@ -185,7 +188,6 @@ Partial Public Class FrmMain
         DefaultTimer.Start()
         StartWatcher()
         InitMergeMode()
-        bLoadFired = True
     End Sub
 
     Protected Overrides Sub SetVisibleCore(value As Boolean)
