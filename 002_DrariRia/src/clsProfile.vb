@@ -2,8 +2,8 @@
 ''' A mailing's settings as the wizard builds them: product, print options, the documents, inserts and
 ''' envelopes added, and auto-submit. Save and Load keep them as a "*.profile" file, a DataSet XML named
 ''' after the ProfileDataSetName setting with one row in table "Profile" (the form Profiles.ReadDirectory
-''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The page count and the
-''' addresses belong to one mailing and are not saved.
+''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The page count, the
+''' addresses and the extraction boxes belong to one mailing and are not saved.
 ''' </summary>
 Public Class clsProfile
 
@@ -55,6 +55,14 @@ Public Class clsProfile
     Public Property PrintComanyInsertList As New List(Of String)
     Public Property PDFPageCount As Integer = 0
     Public oAddresses As New Addresses
+    ''' <summary>
+    ''' The box drawn round the address on the printed document, and the lines it read on the page shown.
+    ''' </summary>
+    Public Property AddressExtraction As New ExtractionItem With {.ExtractionType = ObjectType.Address, .FixedPageCount = "1"}
+    ''' <summary>
+    ''' How the printed pages are grouped per recipient (FixedPageCount, IdentifierLogic).
+    ''' </summary>
+    Public Property PageIDExtraction As New ExtractionItem With {.ExtractionType = ObjectType.PageID, .FixedPageCount = "1"}
 
     Public Class OuterEnvelopeSettings
         Public Property EnvelopeGUID As Guid = Guid.Empty
@@ -82,6 +90,10 @@ Public Class clsProfile
         Public Property DocumentGUID As Guid
         Public Property DocumentType As eAddedDocumentType
         Public Property IsUploaded As Boolean
+        ''' <summary>
+        ''' The library background printed behind the document; "" for none.
+        ''' </summary>
+        Public Property Background As String = ""
 
         Public Sub New(ByVal sID As String, ByVal sFilePath As String, ByVal gDocumentGUID As Guid, ByVal eDocumentType As eAddedDocumentType, ByVal bIsUploaded As Boolean)
             ID = sID
@@ -116,11 +128,11 @@ Public Class clsProfile
                     ReplyEnvelope.EnvelopeName, ReplyEnvelope.EnvelopeGUID.ToString, ReplyEnvelope.Description, ReplyEnvelope.FilePath, ReplyEnvelope.IsLibraryItem)
 
         dt = ds.Tables.Add("AddedDocument")
-        For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded"}
+        For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded", "Background"}
             dt.Columns.Add(sColumn)
         Next
         For Each oDocument As AddedDocument In AddedDocuments
-            dt.Rows.Add(oDocument.ID, oDocument.FilePath, oDocument.DocumentGUID.ToString, oDocument.DocumentType.ToString, oDocument.IsUploaded)
+            dt.Rows.Add(oDocument.ID, oDocument.FilePath, oDocument.DocumentGUID.ToString, oDocument.DocumentType.ToString, oDocument.IsUploaded, oDocument.Background)
         Next
 
         dt = ds.Tables.Add("Insert")
@@ -153,7 +165,7 @@ Public Class clsProfile
         AddedDocuments.Clear()
         For Each dr In ds.Tables("AddedDocument").Rows
             AddedDocuments.Add(New AddedDocument(dr("ID"), dr("FilePath"), New Guid(CStr(dr("DocumentGUID"))),
-                                                 CType([Enum].Parse(GetType(eAddedDocumentType), dr("DocumentType")), eAddedDocumentType), CBool(dr("IsUploaded"))))
+                                                 CType([Enum].Parse(GetType(eAddedDocumentType), dr("DocumentType")), eAddedDocumentType), CBool(dr("IsUploaded"))) With {.Background = dr("Background")})
         Next
 
         PrintComanyInsertList.Clear()

@@ -144,6 +144,7 @@ Partial Public Class FrmMain
 
         CurrentMailingFilter = FilterOptions.All
         bAllowVisible = True
+        InitOptions()
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -151,6 +152,7 @@ Partial Public Class FrmMain
             If disposing Then
                 If components IsNot Nothing Then components.Dispose()
                 If DefaultTimer IsNot Nothing Then DefaultTimer.Dispose()
+                If Watcher IsNot Nothing Then Watcher.Enabled = False
                 ' The tray icon stays on screen until it is disposed.
                 If MainNotifyIcon IsNot Nothing Then MainNotifyIcon.Dispose()
                 If MainContextMenu IsNot Nothing Then MainContextMenu.Dispose()
@@ -166,6 +168,9 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Once: Mono raises Load again when setting ShowInTaskbar re-creates the window.
+        If bLoadFired Then Exit Sub
+        bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
         Me.ShowInTaskbar = True
@@ -183,7 +188,8 @@ Partial Public Class FrmMain
         UpdateNotificationPanel()
         RefreshMailingList()
         DefaultTimer.Start()
-        bLoadFired = True
+        StartWatcher()
+        InitMergeMode()
     End Sub
 
     Protected Overrides Sub SetVisibleCore(value As Boolean)
@@ -214,7 +220,7 @@ Partial Public Class FrmMain
         Me.Activate()
     End Sub
 
-    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click
+    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click, btnChangeCredentials.Click, btnCredentialsLogin.Click
         If CurrentlyloggingIn Then Exit Sub
         CurrentlyloggingIn = True
         Try
@@ -232,11 +238,11 @@ Partial Public Class FrmMain
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, btnCredentialsQuit.Click
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown
+    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown, btnCredentialsQuit.KeyDown
         If e.KeyCode = Keys.Enter Then ExitApplication()
     End Sub
 
@@ -301,11 +307,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnOptions_Click(sender As Object, e As EventArgs) Handles btnOptions.Click
-        ShowView(pnlOptions)
+        ShowOptions()
     End Sub
 
     Private Sub btnOptions_KeyDown(sender As Object, e As KeyEventArgs) Handles btnOptions.KeyDown
-        If e.KeyCode = Keys.Enter Then ShowView(pnlOptions)
+        If e.KeyCode = Keys.Enter Then ShowOptions()
     End Sub
 
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
