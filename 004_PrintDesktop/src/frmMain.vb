@@ -126,6 +126,8 @@ Partial Public Class FrmMain
 
     Public Sub New()
         InitializeComponent()
+        ' The mailing view scrolls within the area LayoutViews gives it.
+        pnlViewMailing.AutoSize = False
 
         apiCache = DrariRia.Globals.ApiMainCache
         OWS = New WebService(apiCache)
@@ -142,6 +144,7 @@ Partial Public Class FrmMain
 
         CurrentMailingFilter = FilterOptions.All
         bAllowVisible = True
+        InitOptions()
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -165,6 +168,9 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Once: Mono raises Load again when setting ShowInTaskbar re-creates the window.
+        If bLoadFired Then Exit Sub
+        bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
         Me.ShowInTaskbar = True
@@ -183,7 +189,7 @@ Partial Public Class FrmMain
         RefreshMailingList()
         DefaultTimer.Start()
         StartWatcher()
-        bLoadFired = True
+        InitMergeMode()
     End Sub
 
     Protected Overrides Sub SetVisibleCore(value As Boolean)
@@ -214,7 +220,7 @@ Partial Public Class FrmMain
         Me.Activate()
     End Sub
 
-    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click
+    Private Sub MenuItemCredentials_Click(sender As Object, e As EventArgs) Handles MenuItemCredentials.Click, btnChangeCredentials.Click, btnCredentialsLogin.Click
         If CurrentlyloggingIn Then Exit Sub
         CurrentlyloggingIn = True
         Try
@@ -232,11 +238,11 @@ Partial Public Class FrmMain
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, btnCredentialsQuit.Click
         ExitApplication()
     End Sub
 
-    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown
+    Private Sub btnClose_KeyDown(sender As Object, e As KeyEventArgs) Handles btnClose.KeyDown, btnCredentialsQuit.KeyDown
         If e.KeyCode = Keys.Enter Then ExitApplication()
     End Sub
 
@@ -301,11 +307,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnOptions_Click(sender As Object, e As EventArgs) Handles btnOptions.Click
-        ShowView(pnlOptions)
+        ShowOptions()
     End Sub
 
     Private Sub btnOptions_KeyDown(sender As Object, e As KeyEventArgs) Handles btnOptions.KeyDown
-        If e.KeyCode = Keys.Enter Then ShowView(pnlOptions)
+        If e.KeyCode = Keys.Enter Then ShowOptions()
     End Sub
 
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
@@ -503,6 +509,8 @@ Partial Public Class FrmMain
             .Tooltip = oMailing.MailingName & " (" & .Status_Friendly & ")"
             .ToolTipEnabled = DrariRia.Globals.GlobalUserSettings.DisplayTooltipMessages
         End With
+        AddHandler oTile.MouseClickWithStatus, AddressOf OImagebutton_MouseClickWithStatus
+        AddHandler oTile.KeyDownWithStatus, AddressOf OImagebutton_KeyDownWithStatus
         Return oTile
     End Function
 
