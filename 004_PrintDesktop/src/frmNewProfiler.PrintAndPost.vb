@@ -185,6 +185,7 @@ Partial Public Class frmNewProfiler
                 End If
                 bHasGeneratedOutput = True
                 Dim gMailing As New Guid(oReply.GetHashValue("Mailing GUID"))
+                If DataFileItem IsNot Nothing Then DataFileItem.MailingGUID = gMailing
                 Dim eStatus As DataFile.Item.StatusEnum = DataFile.Item.StatusEnum.Proofed
                 If bSubmit Then
                     oReply = oWS.UserApproveMailing(CurrentUsername, CurrentPassword, gMailing)
