@@ -163,7 +163,11 @@ Public Class WizardPrintAndPostTests
     Public Sub AnAutomatedProfileCreatesTheMailingWithNoFurtherPanel()
         Dim oSettings As UserSettings = Globals.GlobalUserSettings
         Dim sProfile As String = Path.Combine(Support.ProfilesDirectory, "First class letters.profile")
-        Call New clsProfile With {.DeliveryType = clsProfile.eDeliveryType.First}.Save(sProfile)
+        ' Its address box lies round each page's first line: one recipient a page, not the two set.
+        Dim oSaved As New clsProfile With {.DeliveryType = clsProfile.eDeliveryType.First}
+        oSaved.AddressExtraction.MainRect = New TextExtractionRect(0.9, 1.7, 3, 0.5)
+        oSaved.Save(sProfile)
+        Dim sPrevious As String = Path.Combine(Support.ProfilesDirectory, PDGlobal.Support.RemoveBracketsFromProfileName(Globals.DefaultPreviousMailingProfilename) & ".profile")
         Dim sDefault As String = oSettings.DefaultProfile
         oSettings.DefaultProfile = "First class letters"
         oSettings.Automation = True
@@ -176,13 +180,18 @@ Public Class WizardPrintAndPostTests
             oSettings.Save()
             File.Delete(sProfile)
         End Try
+        ' The finished mailing is offered as the previous one, with its box.
+        Dim oPrevious As New clsProfile
+        oPrevious.Load(sPrevious)
+        File.Delete(sPrevious)
+        Assert.Equal(3.0, oPrevious.AddressExtraction.MainRect.Width)
 
         Assert.True(bFinished)
         ' No confirmation, and no panel after the mailing options: only the proof viewer opened.
         Assert.DoesNotContain("frmMessageBoxConfirm", oDialogs)
         Assert.Equal({"frmMailingOptions"}, oPanels)
         Dim oMailing = LastMailing()
-        Assert.Equal({"Awaiting approval", "First", "2"}, {"Status", "Delivery type", "Addresses"}.Select(Function(k) oMailing.GetHashValue(k)))
+        Assert.Equal({"Awaiting approval", "First", "4"}, {"Status", "Delivery type", "Addresses"}.Select(Function(k) oMailing.GetHashValue(k)))
     End Sub
 
     <Fact>

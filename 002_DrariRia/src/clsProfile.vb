@@ -2,8 +2,9 @@
 ''' A mailing's settings as the wizard builds them: product, print options, the documents, inserts and
 ''' envelopes added, and auto-submit. Save and Load keep them as a "*.profile" file, a DataSet XML named
 ''' after the ProfileDataSetName setting with one row in table "Profile" (the form Profiles.ReadDirectory
-''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The page count, the
-''' addresses and the extraction boxes belong to one mailing and are not saved.
+''' lists) and the documents and inserts in tables "AddedDocument" and "Insert". The address box and the
+''' page grouping are saved, so that a profile can extract the addresses of the next print; the page count
+''' and the addresses belong to one mailing and are not saved.
 ''' </summary>
 Public Class clsProfile
 
@@ -148,13 +149,16 @@ Public Class clsProfile
         Dim dt As DataTable = ds.Tables.Add("Profile")
         For Each sColumn As String In {"Product", "PrintMono", "PrintDuplex", "AutoSubmit", "OuterEnvelope", "CFEName", "CFEGUID",
                                        "ReplyEnvelopeName", "ReplyEnvelopeGUID", "ReplyEnvelopeDescription", "ReplyEnvelopeFilePath", "ReplyEnvelopeIsLibraryItem",
-                                       "DeliveryType", "MinEnvelopeSize", "ReturnAddress", "SyratoCampaignGUID", "SyratoCampaignName"}
+                                       "DeliveryType", "MinEnvelopeSize", "ReturnAddress", "SyratoCampaignGUID", "SyratoCampaignName",
+                                       "AddressBox", "PageGrouping", "PagesPerRecipient"}
             dt.Columns.Add(sColumn)
         Next
         dt.Rows.Add(Product.ToString, PrintCompany_PrintMono, PrintCompany_PrintDuplex, AutoSubmit, OuterEnvelope.ToString,
                     If(CFE Is Nothing, "", CFE.EnvelopeName), If(CFE Is Nothing, Guid.Empty, CFE.EnvelopeGUID).ToString,
                     ReplyEnvelope.EnvelopeName, ReplyEnvelope.EnvelopeGUID.ToString, ReplyEnvelope.Description, ReplyEnvelope.FilePath, ReplyEnvelope.IsLibraryItem,
-                    DeliveryType.ToString, MinEnvelopeSize, ReturnAddress, SyratoCampaignGUID, SyratoCampaignName)
+                    DeliveryType.ToString, MinEnvelopeSize, ReturnAddress, SyratoCampaignGUID, SyratoCampaignName,
+                    String.Join(";", {AddressExtraction.MainRect.X, AddressExtraction.MainRect.Y, AddressExtraction.MainRect.Width, AddressExtraction.MainRect.Height}.Select(Function(d) d.ToString(Globalization.CultureInfo.InvariantCulture))),
+                    PageIDExtraction.IdentifierLogic.ToString, PageIDExtraction.FixedPageCount)
 
         dt = ds.Tables.Add("AddedDocument")
         For Each sColumn As String In {"ID", "FilePath", "DocumentGUID", "DocumentType", "IsUploaded", "Background"}
@@ -195,6 +199,10 @@ Public Class clsProfile
         ReturnAddress = dr("ReturnAddress")
         SyratoCampaignGUID = dr("SyratoCampaignGUID")
         SyratoCampaignName = dr("SyratoCampaignName")
+        Dim dBox() As Double = CStr(dr("AddressBox")).Split(";"c).Select(Function(v) Double.Parse(v, Globalization.CultureInfo.InvariantCulture)).ToArray()
+        AddressExtraction.MainRect = New TextExtractionRect(dBox(0), dBox(1), dBox(2), dBox(3))
+        PageIDExtraction.IdentifierLogic = CType([Enum].Parse(GetType(IdentifierLogic.IdentifierLogicEnum), dr("PageGrouping")), IdentifierLogic.IdentifierLogicEnum)
+        PageIDExtraction.FixedPageCount = dr("PagesPerRecipient")
 
         AddedDocuments.Clear()
         For Each dr In ds.Tables("AddedDocument").Rows

@@ -126,6 +126,11 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private Sub IMailingOptionsHandler_StartAutomation(item As ifMailingOptions) Implements IMailingOptionsHandler(Of ifMailingOptions).StartAutomation
         oProfile = item.Profile
+        ' The profile's address box reads the addresses of this print.
+        If oProfile.AddressExtraction.MainRect.Width > 0 Then
+            ExtractAddresses()
+            ResetPDFOutput()
+        End If
         bAutomationStoppedDueToError = Not ShowPanelWithError()
         If Not bAutomationStoppedDueToError Then SendMailing(AllowUserToAutoSubmit AndAlso oProfile.AutoSubmit)
     End Sub
@@ -244,6 +249,8 @@ Partial Public Class frmNewProfiler
             DirWatcher.MoveFiles(oItem, True, Path.GetDirectoryName(oItem.SourceTemplateFilename), Support.SentDirectory)
             DataFile2.Write()
         End If
+        ' The mailing's settings are offered again as "(previous mailing)".
+        oProfile.Save(Path.Combine(DrariRia.Globals.Profiles.DirectoryName, PDGlobal.Support.RemoveBracketsFromProfileName(DefaultPreviousMailingProfilename) & ".profile"))
         bFinished = True
         RaiseEvent Finished(Me, EventArgs.Empty)
         Close()
