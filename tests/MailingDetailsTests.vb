@@ -236,13 +236,17 @@ Public Class MailingDetailsTests
     Public Sub ResubmittingACancelledJobHandsItsDocumentToTheWatchFolder()
         Dim sDataFile As String = Globals.DataFile2.Filename
         Dim oSaved() As Byte = If(File.Exists(sDataFile), File.ReadAllBytes(sDataFile), Nothing)
-        Dim sCancelled As String = Path.Combine(Support.CancelledDirectory, "Letter-" & Guid.NewGuid().ToString("N") & ".pdf")
-        Dim sWatched As String = Path.Combine(Support.WatchDirectory, Path.GetFileName(sCancelled))
+        ' Where the finished wizard leaves the job's document; cancelling the mailing moves it on.
+        Dim sSent As String = Path.Combine(Support.SentDirectory, "Letter-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim sCancelled As String = Path.Combine(Support.CancelledDirectory, Path.GetFileName(sSent))
+        Dim sWatched As String = Path.Combine(Support.WatchDirectory, Path.GetFileName(sSent))
         Try
-            File.WriteAllText(sCancelled, "%PDF-1.4")
-            Dim oItem As New DataFile.Item With {.DestTemplateFilename = sCancelled, .Status = DataFile.Item.StatusEnum.Cancelled, .MailingGUID = Tile("PD100004").ItemGuid}
+            File.WriteAllText(sSent, "%PDF-1.4")
+            Dim oItem As New DataFile.Item With {.DestTemplateFilename = sSent, .Status = DataFile.Item.StatusEnum.Proofed, .MailingGUID = Tile("PD100002").ItemGuid}
             Globals.DataFile2.Add(oItem)
-            OpenMailing("PD100004")
+            OpenMailing("PD100002")
+            Answering(Sub() Click(oMain.btnCancelMailing))
+            Assert.True(File.Exists(sCancelled))
             Assert.True(oMain.btnResubmitMailing.Visible)
             Answering(Sub() Click(oMain.btnResubmitMailing))
 
@@ -252,6 +256,7 @@ Public Class MailingDetailsTests
             Assert.Equal(sWatched, oItem.SourceTemplateFilename)
             Assert.Equal(DataFile.Item.StatusEnum.Profiler, oItem.Status)
         Finally
+            File.Delete(sSent)
             File.Delete(sCancelled)
             File.Delete(sWatched)
             If oSaved IsNot Nothing Then File.WriteAllBytes(sDataFile, oSaved) Else File.Delete(sDataFile)

@@ -354,7 +354,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Cancels the mailing on the service (an approved one is refunded) and moves the job's files
-    ''' to the cancelled folder.
+    ''' from where the wizard left them (sent) to the cancelled folder.
     ''' </summary>
     Private Sub CancelMailing()
         Dim sRefund As String = If(GetTileStatus(lblMailingDetailsStatus.Text) = AdvancedImageButtonWithStatus.AdvancedStatusEnum.Approved, " Its cost of " & lblMailingDetailsTotalCost.Text & " will be refunded to your balance.", "")
@@ -364,7 +364,7 @@ Partial Public Class FrmMain
             ShowMailingError("Unable to cancel the mailing: " & oReply.ErrorMessage)
             Exit Sub
         End If
-        If CurrentMailing IsNot Nothing Then DirWatcher.CancelFiles(CurrentMailing, True)
+        If CurrentMailing IsNot Nothing Then DirWatcher.MoveFiles(CurrentMailing, True, Path.GetDirectoryName(CurrentMailing.DestTemplateFilename), Support.CancelledDirectory)
         UpdateMailingItem(Item.StatusEnum.Cancelled)
         ReadMailingAgain()
     End Sub
