@@ -258,7 +258,7 @@ Partial Public Class frmNewProfiler
 
     ''' <summary>
     ''' The zip CreateFileMailing takes: the printed PDF, the addresses in the program's CSV layout,
-    ''' and the manifest with the mailing's options.
+    ''' the manifest with the mailing's options and library items, and each uploaded PDF under Documents/.
     ''' </summary>
     Private Function BuildMailingZip() As Byte()
         Dim sName As String = Utils.SplitMailingName(Path.GetFileNameWithoutExtension(sCurrentPDFFile), False)
@@ -278,6 +278,9 @@ Partial Public Class frmNewProfiler
                 <EnvelopeName><%= If(oProfile.OuterEnvelope = clsProfile.eOuterEnvelopes.ClosedFaceEnvelope AndAlso oProfile.CFE IsNot Nothing, oProfile.CFE.EnvelopeName, "") %></EnvelopeName>
                 <ReturnAddress><%= oProfile.ReturnAddress %></ReturnAddress>
                 <SyratoCampaign><%= oProfile.SyratoCampaignGUID %></SyratoCampaign>
+                <LibraryDocuments><%= From oDocument In oProfile.AddedDocuments Where oDocument.DocumentType = clsProfile.eAddedDocumentType.Library Select <LibraryDocument Background=<%= oDocument.Background %>><%= oDocument.ID %></LibraryDocument> %></LibraryDocuments>
+                <Inserts><%= From sInsert In oProfile.PrintComanyInsertList Select <Insert><%= sInsert %></Insert> %></Inserts>
+                <ReplyEnvelopeName><%= oProfile.ReplyEnvelope.EnvelopeName %></ReplyEnvelopeName>
             </Mailing>
         Try
             oProfile.oAddresses.WriteFile(sCsv, True, False)
@@ -285,6 +288,9 @@ Partial Public Class frmNewProfiler
                 Using oArchive As New ZipArchive(oZip, ZipArchiveMode.Create, True)
                     oArchive.CreateEntryFromFile(sCurrentPDFFile, sName & ".pdf")
                     oArchive.CreateEntryFromFile(sCsv, sName & ".csv")
+                    For Each oDocument In oProfile.AddedDocuments.Where(Function(d) d.DocumentType = clsProfile.eAddedDocumentType.Upload)
+                        oArchive.CreateEntryFromFile(oDocument.FilePath, "Documents/" & Path.GetFileName(oDocument.FilePath))
+                    Next
                     Using oWriter As New StreamWriter(oArchive.CreateEntry(sName & ".xml").Open())
                         oWriter.Write(oManifest.ToString())
                     End Using

@@ -53,18 +53,22 @@
 ' Cancelled. Paging: pages of pageSize numbered from 1.
 '
 ' Uploaded zip: one *.pdf (the document), optionally one *.csv (addresses, header row, one record
-' per recipient) and one *.xml manifest whose elements (any namespace) MailingName,
+' per recipient), any Documents/*.pdf (uploaded documents sent to every recipient) and one *.xml
+' manifest whose elements (any namespace) MailingName,
 ' MailingDescription, ProductType, IsMono, IsDuplex, DeliveryType (First, Second, Standard,
 ' Airmail), DespatchASAP, DespatchDate (dd/MM/yyyy), DiscountCode, AddressNamePrefix,
 ' AddressNameFormat, MinEnvelopeSize, PagesPerAddress, EnvelopeName (closed-face envelope),
-' ReturnAddress and SyratoCampaign are read where present.
-' Cost per address = PerPack + pages per address * PerPageMono or PerPageColour (prices.txt for the
-' product and delivery type), less the discount code's percent, plus VAT (settings.txt).
+' ReturnAddress, SyratoCampaign, ReplyEnvelopeName, LibraryDocument (library document, attribute
+' Background: its library background) and Insert are read where present; the last two may repeat
+' (GetMailingDetails: Library documents, Inserts, Reply envelope, Uploaded documents, Uploaded pages).
+' Cost per address = PerPack + (pages per address + uploaded pages) * PerPageMono or PerPageColour
+' (prices.txt for the product and delivery type), less the discount code's percent, plus VAT
+' (settings.txt). Library documents and inserts carry no pages in library.txt and add no cost.
 '
 ' Data folder: tab-separated text tables with a header row (same escapes as reply values):
 ' accounts, loginkeys, mailings, library, replyenvelopes, closedfaceenvelopes, syratocampaigns,
 ' mailingfilters, prices, discounts, driverversions, settings; mailings/<GUID>/ holds each mailing's
-' document.pdf, addresses.csv and proofs. State is saved back after every change.
+' document.pdf, addresses.csv, Documents/ (uploaded documents) and proofs. State is saved back after every change.
 Imports System.Net
 Imports System.Xml
 

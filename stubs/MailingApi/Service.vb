@@ -23,6 +23,7 @@ Public Class Table
         Dim sLines As New List(Of String)
         If File.Exists(sPath) Then sLines.AddRange(File.ReadAllLines(sPath).Where(Function(s) s.Trim() <> "" AndAlso Not s.StartsWith("#")))
         Columns.AddRange(If(sLines.Count > 0, sLines(0).Split(ControlChars.Tab), sColumns))
+        Columns.AddRange(sColumns.Except(Columns).ToList())
         For Each sLine As String In sLines.Skip(1)
             Dim sFields() As String = sLine.Split(ControlChars.Tab)
             Dim oRow As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -85,7 +86,7 @@ Public Class Service
         Directory.CreateDirectory(Path.Combine(sData, "mailings"))
         Accounts = Load("accounts", "Username", "Password", "Balance", "Terms agreed", "Contact preferences", "User return address", "Account return address")
         LoginKeys = Load("loginkeys", "Username", "Key", "Expires")
-        Mailings = Load("mailings", "Mailing GUID", "Order reference", "Username", "Mailing name", "Mailing description", "Product", "Is mono", "Is duplex", "Delivery type", "Despatch ASAP", "Despatch date", "Address name prefix", "Address name format", "Min envelope size", "Discount code", "PO reference", "Status", "Created", "Submitted", "Pages", "Addresses", "Pages per address", "Envelope", "Return address", "Syrato campaign")
+        Mailings = Load("mailings", "Mailing GUID", "Order reference", "Username", "Mailing name", "Mailing description", "Product", "Is mono", "Is duplex", "Delivery type", "Despatch ASAP", "Despatch date", "Address name prefix", "Address name format", "Min envelope size", "Discount code", "PO reference", "Status", "Created", "Submitted", "Pages", "Addresses", "Pages per address", "Envelope", "Return address", "Syrato campaign", "Library documents", "Inserts", "Reply envelope", "Uploaded documents", "Uploaded pages")
         Library = Load("library", "Kind", "Name", "Product", "Addressed")
         ReplyEnvelopes = Load("replyenvelopes", "Name")
         ClosedFace = Load("closedfaceenvelopes", "GUID", "Name", "Small image GUID", "Large image GUID", "Return address")
@@ -339,6 +340,7 @@ Public Class Service
 
     Private Function CreateMailing(sUser As String, oZip() As Byte) As Dictionary(Of String, String)
         Dim oPdf() As Byte = Nothing
+        Dim oUploads As New Dictionary(Of String, Byte())
         Dim sCsv As String = Nothing
         Dim oManifest As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         Using oArchive As New ZipArchive(New MemoryStream(oZip), ZipArchiveMode.Read)
@@ -346,13 +348,16 @@ Public Class Service
                 Using oStream As New MemoryStream()
                     oEntry.Open().CopyTo(oStream)
                     Select Case Path.GetExtension(oEntry.Name).ToLowerInvariant()
-                        Case ".pdf" : oPdf = oStream.ToArray()
+                        Case ".pdf" : If oEntry.FullName.StartsWith("Documents/") Then oUploads(oEntry.Name) = oStream.ToArray() Else oPdf = oStream.ToArray()
                         Case ".csv" : sCsv = Encoding.UTF8.GetString(oStream.ToArray())
                         Case ".xml"
                             Dim oXml As New Xml.XmlDocument()
                             oXml.LoadXml(Encoding.UTF8.GetString(oStream.ToArray()).TrimStart(ChrW(&HFEFF)))
                             For Each oNode As Xml.XmlElement In oXml.GetElementsByTagName("*")
-                                If Not oNode.HasChildNodes OrElse oNode.FirstChild.NodeType = Xml.XmlNodeType.Text Then oManifest(oNode.LocalName) = oNode.InnerText.Trim()
+                                If Not oNode.HasChildNodes OrElse oNode.FirstChild.NodeType = Xml.XmlNodeType.Text Then
+                                    Dim sValue As String = oNode.InnerText.Trim() & If(oNode.GetAttribute("Background") = "", "", $" (on {oNode.GetAttribute("Background")})")
+                                    oManifest(oNode.LocalName) = If(oManifest.ContainsKey(oNode.LocalName), oManifest(oNode.LocalName) & "; " & sValue, sValue)
+                                End If
                             Next
                     End Select
                 End Using
@@ -360,10 +365,7 @@ Public Class Service
         End Using
         If oPdf Is Nothing Then Throw New ApiError("The mailing zip holds no PDF document.")
 
-        Dim iPages As Integer
-        Using oDoc = PdfDocument.Open(oPdf)
-            iPages = oDoc.NumberOfPages
-        End Using
+        Dim iPages As Integer = PageCount(oPdf)
         Dim iAddresses As Integer = If(sCsv Is Nothing, 0, CsvRecords(sCsv).Count - 1)
         Dim iPerAddress As Integer = CInt(Arg(oManifest, "PagesPerAddress", "0"))
         If iAddresses > 0 Then
@@ -387,22 +389,32 @@ Public Class Service
                               Bool(Arg(oManifest, "IsMono")).ToString(), Bool(Arg(oManifest, "IsDuplex")).ToString(), sDelivery, Bool(Arg(oManifest, "DespatchASAP", "True")).ToString(), sDespatch,
                               Arg(oManifest, "AddressNamePrefix"), Arg(oManifest, "AddressNameFormat"), Arg(oManifest, "MinEnvelopeSize"), sCode.ToUpperInvariant(), "",
                               "Awaiting approval", Now.ToString(Stamp, Inv), "", iPages.ToString(), iAddresses.ToString(), iPerAddress.ToString(),
-                              Arg(oManifest, "EnvelopeName"), Arg(oManifest, "ReturnAddress"), Arg(oManifest, "SyratoCampaign"))
-        Directory.CreateDirectory(MailingFolder(oM))
+                              Arg(oManifest, "EnvelopeName"), Arg(oManifest, "ReturnAddress"), Arg(oManifest, "SyratoCampaign"),
+                              Arg(oManifest, "LibraryDocument"), Arg(oManifest, "Insert"), Arg(oManifest, "ReplyEnvelopeName"), String.Join("; ", oUploads.Keys), oUploads.Values.Sum(Function(b) PageCount(b)).ToString())
+        Directory.CreateDirectory(Path.Combine(MailingFolder(oM), "Documents"))
         File.WriteAllBytes(Path.Combine(MailingFolder(oM), "document.pdf"), oPdf)
+        For Each oUpload In oUploads
+            File.WriteAllBytes(Path.Combine(MailingFolder(oM), "Documents", oUpload.Key), oUpload.Value)
+        Next
         If sCsv IsNot Nothing Then File.WriteAllText(Path.Combine(MailingFolder(oM), "addresses.csv"), sCsv)
         Mailings.Save()
         Return oM
     End Function
 
+    Private Shared Function PageCount(oPdf() As Byte) As Integer
+        Using oDoc = PdfDocument.Open(oPdf)
+            Return oDoc.NumberOfPages
+        End Using
+    End Function
+
     ''' <summary>
-    ''' Pre-discount cost, discount, cost, VAT and total.
+    ''' Pre-discount cost, discount, cost, VAT and total; each pack carries the uploaded documents' pages too.
     ''' </summary>
     Private Function Costs(oM As Dictionary(Of String, String)) As Decimal()
         Dim oPrice = Prices.Rows.FirstOrDefault(Function(r) Same(r("Product"), oM("Product")) AndAlso Same(r("Delivery type"), oM("Delivery type")))
         If oPrice Is Nothing Then Return {0D, 0D, 0D, 0D, 0D}
         Dim dPerPage As Decimal = Decimal.Parse(oPrice(If(Bool(oM("Is mono")), "Per page mono", "Per page colour")), Inv)
-        Dim dPre As Decimal = Math.Round(CInt(oM("Addresses")) * (Decimal.Parse(oPrice("Per pack"), Inv) + CInt(oM("Pages per address")) * dPerPage), 2)
+        Dim dPre As Decimal = Math.Round(CInt(oM("Addresses")) * (Decimal.Parse(oPrice("Per pack"), Inv) + (CInt(oM("Pages per address")) + CInt(Val(oM("Uploaded pages")))) * dPerPage), 2)
         Dim dDiscount As Decimal = Math.Round(dPre * DiscountPercent(oM("Discount code")) / 100D, 2)
         Dim dVat As Decimal = Math.Round((dPre - dDiscount) * Decimal.Parse(Setting("VatRate"), Inv) / 100D, 2)
         Return {dPre, dDiscount, dPre - dDiscount, dVat, dPre - dDiscount + dVat}
