@@ -144,6 +144,8 @@ Partial Public Class FrmMain
 
         CurrentMailingFilter = FilterOptions.All
         bAllowVisible = True
+        ' Set before the window exists: changed later, Mono re-creates it and leaves the first windows of the controls behind.
+        Me.ShowInTaskbar = True
         InitOptions()
     End Sub
 
@@ -173,7 +175,6 @@ Partial Public Class FrmMain
         bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
-        Me.ShowInTaskbar = True
         Me.Bounds = oSettings.EnsureVisible(New Rectangle(oSettings.DashboardLocation, oSettings.ScreenAdjustedDashboardSize()))
 
         Config.ApplyStyle(Me, True)
