@@ -188,6 +188,7 @@ Partial Public Class FrmMain
         ' Shut first, so that opening sizes the panel to the new text.
         pnlError.IsCollapsed = True
         pnlError.IsCollapsed = False
+        pnlError.Visible = True
         pnlError.BringToFront()
         pnlViewMailing.AutoScrollPosition = Point.Empty
     End Sub
@@ -195,6 +196,8 @@ Partial Public Class FrmMain
     Private Sub ClearMailingError()
         pnlError.HTMLLabel.Text = ""
         pnlError.IsCollapsed = True
+        ' Hidden too: Mono shows a shut panel's window again, one text line high, when the view scrolls.
+        pnlError.Visible = False
     End Sub
 
 #End Region
