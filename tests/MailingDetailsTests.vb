@@ -19,6 +19,8 @@ Public Class MailingDetailsTests
     ''' For each frmPreview answered: whether Close was offered before paging.
     ''' </summary>
     Private ReadOnly oPreviewCloseAtStart As New List(Of Boolean)
+    ''' <summary>Whether frmProfileName, sized by its own scale factor, showed its Cancel button whole.</summary>
+    Private bProfileNameFits As Boolean
 
     Public Sub New()
         Dim sDataFolder As String = Nothing
@@ -81,6 +83,7 @@ Public Class MailingDetailsTests
                                                 ' Once only: OK's own prompts run while the form is still open,
                                                 ' after this tick (Mono runs no tick of a timer inside its own).
                                                 Dim oName As frmProfileName = CType(oForm, frmProfileName)
+                                                bProfileNameFits = oName.ClientRectangle.Contains(oName.btnProfileNameCancel.Bounds)
                                                 oName.txtProfileName.Text = sProfileName
                                                 oName.BeginInvoke(New MethodInvoker(Sub() Click(oName.btnProfileNameOK)))
                                             ElseIf TypeOf oForm Is frmMessageBox Then
@@ -221,6 +224,7 @@ Public Class MailingDetailsTests
         Try
             OpenMailing("PD100002")
             Answering(Sub() Click(oMain.btnSaveProfile), sName)
+            Assert.True(bProfileNameFits)
             Assert.True(Globals.Profiles.ContainsKey(sName))
             Dim oProfile As New clsProfile
             oProfile.Load(sFile)

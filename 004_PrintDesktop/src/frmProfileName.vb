@@ -10,6 +10,16 @@ Public Class frmProfileName
     Public Event OK(sProfileName As String)
     Public Event Cancel()
     Private sProfileDirectory As String = ""
+    ''' <summary>
+    ''' The factor by which the form's font scaling has enlarged its contents. SetVisibility's sizes
+    ''' are design pixels and are scaled by it.
+    ''' </summary>
+    Private oScale As New SizeF(1, 1)
+
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        oScale = New SizeF(oScale.Width * factor.Width, oScale.Height * factor.Height)
+        MyBase.ScaleControl(factor, specified)
+    End Sub
 
     Public Sub New()
 
@@ -51,7 +61,7 @@ Public Class frmProfileName
             lblProfileDate.Text = oitem.SavedProfileModifiedDateUK
             ' The input and buttons are anchored to the bottom, so this height (241 against 145)
             ' leaves room for the four labels above them.
-            Size = New System.Drawing.Size(309, 241)
+            Size = New System.Drawing.Size(CInt(309 * oScale.Width), CInt(241 * oScale.Height))
         Else
             lblProfileName.Text = ""
             lblProfileDate.Text = ""
@@ -61,7 +71,7 @@ Public Class frmProfileName
             lblProfileDateLabel.Visible = False
             ' 96 pixels shorter than the shown layout. The bottom-anchored input and buttons move
             ' up over the hidden labels.
-            Size = New System.Drawing.Size(309, 145)
+            Size = New System.Drawing.Size(CInt(309 * oScale.Width), CInt(145 * oScale.Height))
         End If
     End Sub
     ''' <summary>
