@@ -170,7 +170,7 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Once: Mono raises Load again when setting ShowInTaskbar re-creates the window.
+        ' Once: Mono raises Load again when the window is re-created.
         If bLoadFired Then Exit Sub
         bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
