@@ -144,6 +144,8 @@ Partial Public Class FrmMain
 
         CurrentMailingFilter = FilterOptions.All
         bAllowVisible = True
+        ' Set before the window exists: changed later, Mono re-creates it and leaves the first windows of the controls behind.
+        Me.ShowInTaskbar = True
         InitOptions()
     End Sub
 
@@ -168,12 +170,11 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Once: Mono raises Load again when setting ShowInTaskbar re-creates the window.
+        ' Once: Mono raises Load again when the window is re-created.
         If bLoadFired Then Exit Sub
         bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
-        Me.ShowInTaskbar = True
         Me.Bounds = oSettings.EnsureVisible(New Rectangle(oSettings.DashboardLocation, oSettings.ScreenAdjustedDashboardSize()))
 
         Config.ApplyStyle(Me, True)
