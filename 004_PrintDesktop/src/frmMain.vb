@@ -170,9 +170,6 @@ Partial Public Class FrmMain
 #Region "Form lifecycle and tray"
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Once: Mono raises Load again when the window is re-created.
-        If bLoadFired Then Exit Sub
-        bLoadFired = True
         Dim oSettings As UserSettings = DrariRia.Globals.GlobalUserSettings
         Me.WindowState = FormWindowState.Normal
         Me.Bounds = oSettings.EnsureVisible(New Rectangle(oSettings.DashboardLocation, oSettings.ScreenAdjustedDashboardSize()))
@@ -191,6 +188,7 @@ Partial Public Class FrmMain
         DefaultTimer.Start()
         StartWatcher()
         InitMergeMode()
+        bLoadFired = True
     End Sub
 
     Protected Overrides Sub SetVisibleCore(value As Boolean)
