@@ -124,6 +124,9 @@ Public Class WizardAddressesTests
         Next
         Dim oPanel As frmExtractAddresses = Panel(Of frmExtractAddresses)("oExtractAddresses")
         Assert.Equal(Letter(1), oPanel.txtExtractedAddress.Lines)
+        ' paging shows each page's address
+        Click(oWizard.btnPreviewNext)
+        Assert.Equal(Letter(2), oPanel.txtExtractedAddress.Lines)
         Assert.Equal("3 addresses", oPanel.lblAddressCount.Text)
         Assert.Equal("3 ADDRESSES", oWizard.btnMenuBar_AddressesMain.Text)
         ' the mailing's address file holds them

@@ -109,6 +109,23 @@ Public Class WizardDocumentsTests
     End Sub
 
     <Fact>
+    Public Sub TheLibraryListsTheMailingsProductOnly()
+        ' The stand-in's library holds three A4 documents and an A5 leaflet.
+        AddFromMenu("LibraryDocument")
+        Assert.Equal("Showing 3 A4 documents", Panel(Of frmAddLibraryDocument)().pnlLibraryDocuments.Text)
+
+        ' Posters have none: another product reads the list again.
+        Click(oWizard.btnMenuBar_MailingOptionsMain)
+        Panel(Of frmMailingOptions)().cmbProduct.SelectedIndex = clsProfile.eProduct.Posters
+        Click(oWizard.btnMenuBar_DocumentsMain)
+        Dim dUntil As Date = Now.AddSeconds(20)
+        While frmAddDocument.DocumentNames().Count > 0 AndAlso Now < dUntil
+            Application.DoEvents()
+        End While
+        Assert.Empty(frmAddDocument.DocumentNames())
+    End Sub
+
+    <Fact>
     Public Sub UploadingAPdfAddsItWithItsPages()
         Dim sUpload As String = MakePdf("Price list.pdf", 3)
         AddFromMenu("Upload")

@@ -107,10 +107,10 @@ Public Class WizardPrintAndPostTests
     <Fact>
     Public Sub ViewProofCreatesTheMailingWithItsAddressesPagesAndCostAndFinishes()
         Open()
-        ' The documents step's additions: a library document on its background, an insert, a reply envelope and the letter uploaded again.
+        ' The documents step's additions: a library document on its background, an insert, a reply envelope and the letter uploaded again, named and on a background.
         With oWizard.oProfile
             .AddedDocuments.Add(New clsProfile.AddedDocument("Welcome letter", "", Guid.NewGuid, clsProfile.eAddedDocumentType.Library, False) With {.Background = "Company letterhead"})
-            .AddedDocuments.Add(New clsProfile.AddedDocument("Letter", oItem.SourceTemplateFilename, Guid.NewGuid, clsProfile.eAddedDocumentType.Upload, True))
+            .AddedDocuments.Add(New clsProfile.AddedDocument("Letter again", oItem.SourceTemplateFilename, Guid.NewGuid, clsProfile.eAddedDocumentType.Upload, True) With {.Background = "Invoice background"})
             .PrintComanyInsertList.Add("Return form")
             .ReplyEnvelope.EnvelopeName = "DL business reply"
         End With
@@ -122,7 +122,7 @@ Public Class WizardPrintAndPostTests
         Assert.Equal("frmMessageBoxConfirm", oDialogs.First())
         Dim oMailing = LastMailing()
         Assert.Equal({"Letter", "Awaiting approval", "4", "2", "2"}, {"Mailing name", "Status", "Pages", "Addresses", "Pages per address"}.Select(Function(k) oMailing.GetHashValue(k)))
-        Assert.Equal({"Welcome letter (on Company letterhead)", "Return form", "DL business reply", Path.GetFileName(oItem.SourceTemplateFilename), "4"}, {"Library documents", "Inserts", "Reply envelope", "Uploaded documents", "Uploaded pages"}.Select(Function(k) oMailing.GetHashValue(k)))
+        Assert.Equal({"Welcome letter (on Company letterhead)", "Return form", "DL business reply", "Letter again (on Invoice background)", "4"}, {"Library documents", "Inserts", "Reply envelope", "Uploaded documents", "Uploaded pages"}.Select(Function(k) oMailing.GetHashValue(k)))
         ' 2 x (0.75 + (2 + 4 uploaded) pages x 0.20) = 3.90 second class in colour, plus 20% VAT = 4.68.
         Assert.Equal("4.68", oMailing.GetHashValue("Total cost"))
         Assert.Contains("Ann Lee,1 Oak Road,Bath,BA1 1AA", oMailing.ListData)

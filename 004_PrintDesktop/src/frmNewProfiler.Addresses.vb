@@ -142,6 +142,23 @@ Partial Public Class frmNewProfiler
     End Sub
 
     ''' <summary>
+    ''' The preview moved to another page while the box can be drawn: the box shows the lines read for
+    ''' the recipient of the page shown, and the addresses stay as they are.
+    ''' </summary>
+    Private Sub ShowAddressLinesOfPageShown()
+        Dim oBox As ExtractionItem = oProfile.AddressExtraction
+        If oBox.MainRect.Width <= 0 OrElse oBox.MainRect.Height <= 0 Then Exit Sub
+        Dim oExtraction As ITextExtraction = New TextExtraction
+        Try
+            oExtraction.LoadPdfFile(sCurrentPDFFile, "", True)
+            oBox.OutputArray = oExtraction.ExtractData(oBox.MainRect, FirstPagesOfRecipients(oExtraction.PageCount).Last(Function(p) p <= iCurrentPage), oBox.IgnoreBlankLines)
+        Finally
+            oExtraction.Dispose()
+        End Try
+        oBox.OutputArrayToTextBox(oExtractAddresses.txtExtractedAddress, True)
+    End Sub
+
+    ''' <summary>
     ''' Writes the mailing's addresses to its address file (CreatedCSVFilename, named after the
     ''' data-file item and kept beside the data file, so the watch folder never sees it).
     ''' </summary>

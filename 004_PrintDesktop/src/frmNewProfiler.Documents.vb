@@ -32,6 +32,8 @@ Partial Public Class frmNewProfiler
         AddHandler oLibraryReplyEnvelopes.SetMaintenanceMode, AddressOf LibraryMaintenanceMode
         AddHandler oBackgrounds.SetMaintenanceMode, AddressOf LibraryMaintenanceMode
 
+        ' The library documents are the mailing's product's, named as the service names it.
+        oLibraryDocuments.Product = ProductTypeName(oProfile.Product)
         oLibraryDocuments.Refresh()
         oLibraryInserts.Refresh()
         oLibraryReplyEnvelopes.Refresh()

@@ -258,7 +258,7 @@ Partial Public Class frmNewProfiler
 
     ''' <summary>
     ''' The zip CreateFileMailing takes: the printed PDF, the addresses in the program's CSV layout,
-    ''' the manifest with the mailing's options and library items, and each uploaded PDF under Documents/.
+    ''' the manifest with the mailing's options, library items and uploads' names, and each uploaded PDF under Documents/.
     ''' </summary>
     Private Function BuildMailingZip() As Byte()
         Dim sName As String = Utils.SplitMailingName(Path.GetFileNameWithoutExtension(sCurrentPDFFile), False)
@@ -279,6 +279,7 @@ Partial Public Class frmNewProfiler
                 <ReturnAddress><%= oProfile.ReturnAddress %></ReturnAddress>
                 <SyratoCampaign><%= oProfile.SyratoCampaignGUID %></SyratoCampaign>
                 <LibraryDocuments><%= From oDocument In oProfile.AddedDocuments Where oDocument.DocumentType = clsProfile.eAddedDocumentType.Library Select <LibraryDocument Background=<%= oDocument.Background %>><%= oDocument.ID %></LibraryDocument> %></LibraryDocuments>
+                <UploadedDocuments><%= From oDocument In oProfile.AddedDocuments Where oDocument.DocumentType = clsProfile.eAddedDocumentType.Upload Select <UploadedDocument Background=<%= oDocument.Background %>><%= oDocument.ID %></UploadedDocument> %></UploadedDocuments>
                 <Inserts><%= From sInsert In oProfile.PrintComanyInsertList Select <Insert><%= sInsert %></Insert> %></Inserts>
                 <ReplyEnvelopeName><%= oProfile.ReplyEnvelope.EnvelopeName %></ReplyEnvelopeName>
             </Mailing>

@@ -192,8 +192,6 @@ Partial Public Class frmNewProfiler
 
     ''' <summary>
     ''' Shows the panel in pnlOptions. The current panel closes first, and its Closing saves it.
-    ''' A panel that is still to be written throws NotImplementedException and the current panel
-    ''' stays.
     ''' </summary>
     Private Sub LoadPanel(Panel As ePanelType)
         Dim oPanel As Form = CreatePanel(Panel)
@@ -230,35 +228,25 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private Function CreatePanel(Panel As ePanelType) As Form
         Select Case Panel
-            Case ePanelType.MailingOptions : oMailingOptions = NewPanel(Of frmMailingOptions)() : Return oMailingOptions
-            Case ePanelType.Documents : oDocuments = NewPanel(Of frmDocuments)() : Return oDocuments
-            Case ePanelType.AddDocument : oAddDocument = NewPanel(Of frmAddDocument)() : Return oAddDocument
-            Case ePanelType.AddLibraryDocument : oAddLibraryDocument = NewPanel(Of frmAddLibraryDocument)() : Return oAddLibraryDocument
-            Case ePanelType.AddLibraryInsert : oAddLibraryInsert = NewPanel(Of frmAddLibraryInsert)() : Return oAddLibraryInsert
-            Case ePanelType.AddLibraryReplyEnvelope : oAddLibraryReplyEnvelope = NewPanel(Of frmAddLibraryReplyEnvelope)() : Return oAddLibraryReplyEnvelope
-            Case ePanelType.AddLibraryOuterEnvelope : oAddLibraryOuterEnvelope = NewPanel(Of frmAddLibraryOuterEnvelope)() : Return oAddLibraryOuterEnvelope
-            Case ePanelType.UploadDocument : oUploadDocument = NewPanel(Of frmUploadDocument)() : Return oUploadDocument
-            Case ePanelType.EditDocument : oEditDocument = NewPanel(Of frmEditDocument)() : Return oEditDocument
-            Case ePanelType.DeleteLibraryItem : oDeleteLibraryItem = NewPanel(Of frmDeleteLibraryItem)() : Return oDeleteLibraryItem
-            Case ePanelType.Addresses : oAddresses = NewPanel(Of frmAddresses)() : Return oAddresses
-            Case ePanelType.ExtractAddresses : oExtractAddresses = NewPanel(Of frmExtractAddresses)() : Return oExtractAddresses
-            Case ePanelType.PageIDOptions : oPageIDOptions = NewPanel(Of frmPageIDOptions)() : Return oPageIDOptions
-            Case ePanelType.AddAddresses : oAddAddresses = NewPanel(Of frmAddAddresses)() : Return oAddAddresses
-            Case ePanelType.EditAddresses : oEditAddresses = NewPanel(Of frmEditAddresses)() : Return oEditAddresses
-            Case ePanelType.PrintAndPost : oPrintAndPost = NewPanel(Of frmPrintAndPost)() : Return oPrintAndPost
-            Case ePanelType.EnvelopePreference : oEnvelopePreference = NewPanel(Of frmEnvelopePreference)() : Return oEnvelopePreference
-            Case Else : oSyrato = NewPanel(Of frmSyrato)() : Return oSyrato
+            Case ePanelType.MailingOptions : oMailingOptions = New frmMailingOptions(Me) : Return oMailingOptions
+            Case ePanelType.Documents : oDocuments = New frmDocuments(Me) : Return oDocuments
+            Case ePanelType.AddDocument : oAddDocument = New frmAddDocument(Me) : Return oAddDocument
+            Case ePanelType.AddLibraryDocument : oAddLibraryDocument = New frmAddLibraryDocument(Me) : Return oAddLibraryDocument
+            Case ePanelType.AddLibraryInsert : oAddLibraryInsert = New frmAddLibraryInsert(Me) : Return oAddLibraryInsert
+            Case ePanelType.AddLibraryReplyEnvelope : oAddLibraryReplyEnvelope = New frmAddLibraryReplyEnvelope(Me) : Return oAddLibraryReplyEnvelope
+            Case ePanelType.AddLibraryOuterEnvelope : oAddLibraryOuterEnvelope = New frmAddLibraryOuterEnvelope(Me) : Return oAddLibraryOuterEnvelope
+            Case ePanelType.UploadDocument : oUploadDocument = New frmUploadDocument(Me) : Return oUploadDocument
+            Case ePanelType.EditDocument : oEditDocument = New frmEditDocument(Me) : Return oEditDocument
+            Case ePanelType.DeleteLibraryItem : oDeleteLibraryItem = New frmDeleteLibraryItem(Me) : Return oDeleteLibraryItem
+            Case ePanelType.Addresses : oAddresses = New frmAddresses(Me) : Return oAddresses
+            Case ePanelType.ExtractAddresses : oExtractAddresses = New frmExtractAddresses(Me) : Return oExtractAddresses
+            Case ePanelType.PageIDOptions : oPageIDOptions = New frmPageIDOptions(Me) : Return oPageIDOptions
+            Case ePanelType.AddAddresses : oAddAddresses = New frmAddAddresses(Me) : Return oAddAddresses
+            Case ePanelType.EditAddresses : oEditAddresses = New frmEditAddresses(Me) : Return oEditAddresses
+            Case ePanelType.PrintAndPost : oPrintAndPost = New frmPrintAndPost(Me) : Return oPrintAndPost
+            Case ePanelType.EnvelopePreference : oEnvelopePreference = New frmEnvelopePreference(Me) : Return oEnvelopePreference
+            Case Else : oSyrato = New frmSyrato(Me) : Return oSyrato
         End Select
-    End Function
-
-    ''' <summary>
-    ''' Every panel is built as the frmAddLibrary* panels are, New(_PanelDataHandler), with this
-    ''' form as its handler. A panel still pending has no such constructor yet.
-    ''' </summary>
-    Private Function NewPanel(Of T As Form)() As T
-        Dim oConstructor As Reflection.ConstructorInfo = GetType(T).GetConstructors().FirstOrDefault(Function(c) c.GetParameters().Length = 1)
-        If oConstructor Is Nothing Then Throw New NotImplementedException(GetType(T).Name & " is not written yet.")
-        Return CType(oConstructor.Invoke({Me}), T)
     End Function
 
     ''' <summary>
@@ -349,11 +337,10 @@ Partial Public Class frmNewProfiler
 
     ''' <summary>
     ''' As UpdateMainButtonStatusAndImages, for a change made on the mailing-options panel, which can
-    ''' touch any group: a group whose panels are still to be written keeps the caption it has. The
-    ''' chosen profile names the mailing-options sub-button.
+    ''' touch any group. The chosen profile names the mailing-options sub-button.
     ''' </summary>
     Private Sub UpdateMainButtonStatusAndImagesFromMailingOptionsPanel(Group As eButtonGroup, Profile As DrariRia.clsProfile)
-        RunMailingBarAction(Group, Sub() UpdateMainButtonStatusAndImages(Group, Profile), False)
+        UpdateMainButtonStatusAndImages(Group, Profile)
         If Group = eButtonGroup.MailingOptions Then
             oTooltip.SetToolTip(btnMenuBar_MailingOptionsMain, sCurrentProfileName)
             btnMenuBar_MailingOptionsSub.Text = If(sCurrentProfileName = DrariRia.Globals.BlankProfileIdentifier OrElse sCurrentProfileName = "", "Mailing options", sCurrentProfileName)
@@ -384,37 +371,21 @@ Partial Public Class frmNewProfiler
     End Sub
 
     ''' <summary>
-    ''' Runs an action of the mailing bar for a group. While that group's part of the wizard is
-    ''' still to be written it throws NotImplementedException; the error panel then says so when
-    ''' bReport is set.
-    ''' </summary>
-    Private Sub RunMailingBarAction(Group As eButtonGroup, oAction As Action, bReport As Boolean)
-        Try
-            oAction()
-        Catch ex As NotImplementedException
-            If bReport Then SetFormattedErrorMessage(SubButton(Group).Text, "This part of the wizard is not available yet.", True, False)
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' What a group's buttons open: the group's first panel, or for the print-and-post sub-button
     ''' reading "View proof" or "Submit", the proof.
     ''' </summary>
     Private Sub OpenMailingBarGroup(Group As eButtonGroup, oButton As Control)
-        RunMailingBarAction(Group,
-            Sub()
-                Select Case Group
-                    Case eButtonGroup.MailingOptions : LoadPanel(ePanelType.MailingOptions)
-                    Case eButtonGroup.Document : LoadPanel(ePanelType.Documents)
-                    Case eButtonGroup.Addresses : LoadPanel(ePanelType.Addresses)
-                    Case Else
-                        If oButton Is btnMenuBar_PrintAndPostSub AndAlso btnMenuBar_PrintAndPostSub.Text <> "Print And post" Then
-                            CType(Me, IPrintAndPostHandler(Of ifPrintAndPost)).GenerateProof(New ifPrintAndPost With {.Profile = oProfile})
-                        Else
-                            LoadPanel(ePanelType.PrintAndPost)
-                        End If
-                End Select
-            End Sub, True)
+        Select Case Group
+            Case eButtonGroup.MailingOptions : LoadPanel(ePanelType.MailingOptions)
+            Case eButtonGroup.Document : LoadPanel(ePanelType.Documents)
+            Case eButtonGroup.Addresses : LoadPanel(ePanelType.Addresses)
+            Case Else
+                If oButton Is btnMenuBar_PrintAndPostSub AndAlso btnMenuBar_PrintAndPostSub.Text <> "Print And post" Then
+                    CType(Me, IPrintAndPostHandler(Of ifPrintAndPost)).GenerateProof(New ifPrintAndPost With {.Profile = oProfile})
+                Else
+                    LoadPanel(ePanelType.PrintAndPost)
+                End If
+        End Select
     End Sub
 
     Private Sub btnMenuBar_Click(sender As Object, e As EventArgs) Handles btnMenuBar_MailingOptionsMain.Click, btnMenuBar_MailingOptionsSub.Click,
@@ -636,6 +607,7 @@ Partial Public Class frmNewProfiler
         Dim oOldImage As Image = imageBox.Image
         imageBox.Image = oPreviewImaging.ConvertPageToBitmap(oPreviewDoc, iCurrentPage, iDpi)
         If oOldImage IsNot Nothing Then oOldImage.Dispose()
+        If bAddressDrawingEnabled Then ShowAddressLinesOfPageShown()
     End Sub
 
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreviewFirst.Click, btnPreviewPrevious.Click, btnPreviewNext.Click, btnPreviewLast.Click
@@ -694,6 +666,11 @@ Partial Public Class frmNewProfiler
         oProfile = item.Profile
         sCurrentProfileName = item.Profilename
         bBlankProfileNoExtractionSelected = Not item.AddressExtractionSelected
+        ' Another product (chosen, or a profile's) has other library documents.
+        If oLibraryDocuments.Product <> ProductTypeName(oProfile.Product) Then
+            oLibraryDocuments.Product = ProductTypeName(oProfile.Product)
+            oLibraryDocuments.Refresh()
+        End If
     End Sub
 
     ''' <summary>

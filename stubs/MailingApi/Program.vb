@@ -59,7 +59,8 @@
 ' Airmail), DespatchASAP, DespatchDate (dd/MM/yyyy), DiscountCode, AddressNamePrefix,
 ' AddressNameFormat, MinEnvelopeSize, PagesPerAddress, EnvelopeName (closed-face envelope),
 ' ReturnAddress, SyratoCampaign, ReplyEnvelopeName, LibraryDocument (library document, attribute
-' Background: its library background) and Insert are read where present; the last two may repeat
+' Background: its library background), UploadedDocument (an uploaded document's name, attribute
+' Background) and Insert are read where present; the last three may repeat
 ' (GetMailingDetails: Library documents, Inserts, Reply envelope, Uploaded documents, Uploaded pages).
 ' Cost per address = PerPack + (pages per address + uploaded pages) * PerPageMono or PerPageColour
 ' (prices.txt for the product and delivery type), less the discount code's percent, plus VAT

@@ -390,7 +390,7 @@ Public Class Service
                               Arg(oManifest, "AddressNamePrefix"), Arg(oManifest, "AddressNameFormat"), Arg(oManifest, "MinEnvelopeSize"), sCode.ToUpperInvariant(), "",
                               "Awaiting approval", Now.ToString(Stamp, Inv), "", iPages.ToString(), iAddresses.ToString(), iPerAddress.ToString(),
                               Arg(oManifest, "EnvelopeName"), Arg(oManifest, "ReturnAddress"), Arg(oManifest, "SyratoCampaign"),
-                              Arg(oManifest, "LibraryDocument"), Arg(oManifest, "Insert"), Arg(oManifest, "ReplyEnvelopeName"), String.Join("; ", oUploads.Keys), oUploads.Values.Sum(Function(b) PageCount(b)).ToString())
+                              Arg(oManifest, "LibraryDocument"), Arg(oManifest, "Insert"), Arg(oManifest, "ReplyEnvelopeName"), Arg(oManifest, "UploadedDocument"), oUploads.Values.Sum(Function(b) PageCount(b)).ToString())
         Directory.CreateDirectory(Path.Combine(MailingFolder(oM), "Documents"))
         File.WriteAllBytes(Path.Combine(MailingFolder(oM), "document.pdf"), oPdf)
         For Each oUpload In oUploads
