@@ -21,9 +21,10 @@ Public Class MailingDetailsTests
     Private ReadOnly oPreviewCloseAtStart As New List(Of Boolean)
     ''' <summary>Whether frmProfileName, sized by its own scale factor, showed its Cancel button whole.</summary>
     Private bProfileNameFits As Boolean
+    ''' <summary>The stand-in's data folder of this test.</summary>
+    Private sDataFolder As String
 
     Public Sub New()
-        Dim sDataFolder As String = Nothing
         sPreviousApiUrl = CStr(DrariRiaSettings("ApiURL"))
         DrariRiaSettings("ApiURL") = StandIn.Start(sDataFolder) & "Api/DMWS.asmx"
         Globals.Init()
@@ -176,6 +177,26 @@ Public Class MailingDetailsTests
         Assert.Null(Tile("PD100004"))
         Assert.Equal(3, oMain.pnlDetails.Controls.Count)
         Assert.False(File.Exists(Path.Combine(sProofsFolder, "6f1c2a10-0001-4c6b-9a51-2d4f3e000004", "proof1.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub AMailingThatCannotBeReadOffersNoActionOnTheOneShownBefore()
+        Dim gBroken As Guid = Tile("PD100001").ItemGuid
+        Dim gShown As Guid = Tile("PD100004").ItemGuid
+        ' A recipient of PD100001's address file lacks its fields: the stand-in cannot read its details.
+        File.WriteAllText(Path.Combine(sDataFolder, "mailings", gBroken.ToString(), "addresses.csv"), "FullName,CompanyName,Address1,Address2,Address3,Address4,Address5,Address6" & vbLf & "Mr A Smith" & vbLf)
+        OpenMailing("PD100004")
+        OpenMailing("PD100001")
+        Assert.Contains("Unable to read the mailing", oMain.pnlError.HTMLLabel.Text)
+        Assert.False(oMain.lblMailingDetailsMailingName.Visible)
+
+        ' Delete, pressed as a user can (only while it is shown), deletes nothing.
+        Answering(Sub() If oMain.btnDeleteMailing.Visible Then Click(oMain.btnDeleteMailing))
+        Assert.True(oMain.pnlError.Visible)
+        Using oWS As New WebService(Nothing)
+            Assert.False(oWS.GetStatus("demo", "demo123", gBroken).HasError)
+            Assert.False(oWS.GetStatus("demo", "demo123", gShown).HasError)
+        End Using
     End Sub
 
     <Fact>

@@ -53,6 +53,10 @@ Partial Public Class FrmMain
     ''' </summary>
     Friend Sub GetMailingDetails()
         Dim oReply = OWS.GetMailingDetails(DrariRia.Globals.CurrentUsername, DrariRia.Globals.CurrentPassword, CurrentMailingGuid)
+        ' A mailing that cannot be read shows nothing of the one shown before, nor its actions.
+        For Each oControl As Control In {pnlMailingDetails, pnlMailingProofs, btnApproveAndSubmit, btnCancelMailing, btnDeleteMailing, btnResubmitMailing, btnSaveProfile}
+            oControl.Visible = Not oReply.HasError
+        Next
         If oReply.HasError Then
             ShowMailingError("Unable to read the mailing: " & oReply.ErrorMessage)
             Exit Sub
