@@ -89,20 +89,38 @@ Public Class DrariRiaFormsTests
 
     ''' <summary>
     ''' P16: System Info is sized by its own scale factor, so its trace-route and OK buttons show; OK
-    ''' closes it. The permission prompt RefreshValues may raise first is answered OK.
+    ''' closes it. The permission prompt RefreshValues may raise first is answered OK. Confirm details
+    ''' and the merge name are sized so too: their text and buttons show whole.
     ''' </summary>
     <Fact>
     Public Sub SystemInfoShowsItsButtonsAndOKClosesIt()
         Dim sOutside As String = ""
+        ' Notes each named control that the form's client area or its container does not hold whole.
+        Dim CheckInside = Sub(f As Form, sControls() As String)
+                              For Each sName In sControls
+                                  Dim oControl As Control = f.Controls.Find(sName, True)(0)
+                                  If Not f.ClientRectangle.Contains(f.RectangleToClient(oControl.RectangleToScreen(oControl.ClientRectangle))) OrElse Not oControl.Parent.ClientRectangle.Contains(oControl.Bounds) Then sOutside &= sName
+                              Next
+                          End Sub
         AfterDelay("frmSystemInfo", 300, Sub(f)
-                                             For Each sButton In {"btnTraceRoute", "btnOK"}
-                                                 Dim oButton As Control = f.Controls.Find(sButton, True)(0)
-                                                 If Not f.ClientRectangle.Contains(f.RectangleToClient(oButton.RectangleToScreen(oButton.ClientRectangle))) Then sOutside &= sButton
-                                             Next
+                                             CheckInside(f, {"btnTraceRoute", "btnOK"})
                                              Press(f, "btnOK")
                                          End Sub)
         Using oPrompt As Timer = AfterDelay("frmMessageBox", 300, Sub(f) Press(f, "btnHoverOK")), oCaller As New Form
             Assert.Equal(DialogResult.OK, Globals.ShowSystemInfo(oCaller, "System Info", False))
+        End Using
+
+        AfterDelay("frmMessageBoxConfirm", 300, Sub(f)
+                                                    CheckInside(f, {"pnlMain", "Label5", "chkConfirm", "btnHoverOK", "btnHoverCancel"})
+                                                    Press(f, "btnHoverCancel")
+                                                End Sub)
+        Assert.Equal(DialogResult.Cancel, Globals.ShowConfirmation("OK", "Cancel", New clsProfile With {.PDFPageCount = 6}, New ExtractionItem With {.FixedPageCount = "2"}, True))
+        AfterDelay("frmEnterMergeName", 300, Sub(f)
+                                                 CheckInside(f, {"btnOK", "btnCancel"})
+                                                 Press(f, "btnCancel")
+                                             End Sub)
+        Using oName As New frmEnterMergeName
+            Assert.Equal(DialogResult.Cancel, oName.ShowDialog("", "Merged letters"))
         End Using
         Assert.Equal("", sOutside)
     End Sub

@@ -8,6 +8,17 @@ Public Class frmEnterMergeName
 
     Dim UpdatingTextField As Boolean = False
 
+    ''' <summary>
+    ''' The factor by which the form's font scaling has enlarged its contents. ShowDialog's fixed
+    ''' sizes are design pixels and are scaled by it.
+    ''' </summary>
+    Dim oScale As New SizeF(1, 1)
+
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        oScale = New SizeF(oScale.Width * factor.Width, oScale.Height * factor.Height)
+        MyBase.ScaleControl(factor, specified)
+    End Sub
+
     Public Shadows Function ShowDialog(ByVal InfoText As String, ByVal DefaultFilename As String) As Windows.Forms.DialogResult
         Try
 
@@ -30,9 +41,9 @@ Public Class frmEnterMergeName
             ApplyFont(Me, 0, True)
 
             If IsSelveTor() Then
-                Me.Size = New Size(470, 161)
+                Me.Size = New Size(CInt(470 * oScale.Width), CInt(161 * oScale.Height))
             Else
-                Me.Size = New Size(470, 141)
+                Me.Size = New Size(CInt(470 * oScale.Width), CInt(141 * oScale.Height))
             End If
 
             ' A blank InfoText keeps the designer prompt.

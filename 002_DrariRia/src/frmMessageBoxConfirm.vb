@@ -3,6 +3,21 @@ Public Class frmMessageBoxConfirm
     Public Declare Function HideCaret Lib "user32" (ByVal hwnd As Int32) As Int32
 
     ''' <summary>
+    ''' The factor by which the form's font scaling has enlarged its contents. ShowDialog's fixed
+    ''' sizes are design pixels and are scaled by it.
+    ''' </summary>
+    Private oScale As New SizeF(1, 1)
+
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        oScale = New SizeF(oScale.Width * factor.Width, oScale.Height * factor.Height)
+        MyBase.ScaleControl(factor, specified)
+    End Sub
+
+    Private Function Scaled(iWidth As Integer, iHeight As Integer) As Size
+        Return New Size(CInt(iWidth * oScale.Width), CInt(iHeight * oScale.Height))
+    End Function
+
+    ''' <summary>
     ''' Fills the summary labels and, when bEnableTick is True, keeps OK disabled until the user
     ''' ticks the confirmation. An empty sOKText or sCancelText hides that button.
     ''' </summary>
@@ -28,30 +43,30 @@ Public Class frmMessageBoxConfirm
         End Select
         If bEnableTick Then
             chkConfirm.Visible = True
-            Me.MaximumSize = New Size(580, 325)
-            Me.MinimumSize = New Size(580, 325)
-            Me.Size = New Size(580, 325)
-            pnlMain.Size = New Size(540, 230)
+            Me.MaximumSize = Scaled(580, 325)
+            Me.MinimumSize = Scaled(580, 325)
+            Me.Size = Scaled(580, 325)
+            pnlMain.Size = Scaled(540, 230)
             ' Setting Checked to False raises CheckedChanged only if it was True, so OK is also
             ' disabled explicitly on the next line.
             chkConfirm.Checked = False
             btnHoverOK.Enabled = False
-            btnHoverCancel.Location = New Size(477, 254)
-            btnHoverOK.Location = New Size(396, 254)
+            btnHoverCancel.Location = Scaled(477, 254)
+            btnHoverOK.Location = Scaled(396, 254)
         Else
             chkConfirm.Visible = False
             ' Without the tick the dialog drops by its 25 px row: form 325 to 300, panel 230 to
             ' 205, buttons 254 to 229. Equal minimum and maximum fix the size.
-            Me.MaximumSize = New Size(580, 300)
-            Me.MinimumSize = New Size(580, 300)
-            Me.Size = New Size(580, 300)
-            pnlMain.Size = New Size(540, 205)
+            Me.MaximumSize = Scaled(580, 300)
+            Me.MinimumSize = Scaled(580, 300)
+            Me.Size = Scaled(580, 300)
+            pnlMain.Size = Scaled(540, 205)
             ' Keeps OK.Enabled equal to chkConfirm.Checked, the rule that
             ' chkConfirm_CheckedChanged maintains.
             chkConfirm.Checked = True
             btnHoverOK.Enabled = True
-            btnHoverCancel.Location = New Size(477, 229)
-            btnHoverOK.Location = New Size(396, 229)
+            btnHoverCancel.Location = Scaled(477, 229)
+            btnHoverOK.Location = Scaled(396, 229)
         End If
 
         With btnHoverCancel
