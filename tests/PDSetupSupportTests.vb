@@ -117,7 +117,7 @@ Public Class PDSetupSupportTests
                 Assert.False(KeyExists(Registry.LocalMachine, sKey))
                 Assert.False(KeyExists(Registry.ClassesRoot, sSso))
                 Assert.False(KeyExists(Registry.LocalMachine, sSdkKey))
-                Assert.False(KeyExists(Registry.LocalMachine, sListKey))
+                Assert.Equal(DrariRia.Globals.PrinterName, ValueOf(Registry.LocalMachine, sListKey, "InstalledPrinters"))
             End Sub)
     End Sub
 
@@ -159,7 +159,7 @@ Public Class PDSetupSupportTests
                 Assert.False(KeyExists(Registry.CurrentUser, sKey))
                 Assert.False(KeyExists(Registry.ClassesRoot, sSso))
                 Assert.False(KeyExists(Registry.LocalMachine, sSdkKey))
-                Assert.False(KeyExists(Registry.LocalMachine, sListKey))
+                Assert.Equal(DrariRia.Globals.PrinterName, ValueOf(Registry.LocalMachine, sListKey, "InstalledPrinters"))
             End Sub)
     End Sub
 
@@ -187,13 +187,13 @@ Public Class PDSetupSupportTests
                 Assert.Equal("X;" & sName.ToUpper() & " Pro", ValueOf(Registry.LocalMachine, sListKey, "InstalledPrinters"))
                 Assert.True(KeyExists(Registry.CurrentUser, "SOFTWARE\" & sCompany))
 
-                ' RemoveRegKeys takes the hive from AllUsers and removes the list key only when the list is not blank.
+                ' RemoveRegKeys takes the hive from AllUsers and removes the list key only when the list is blank.
                 Registry.LocalMachine.CreateSubKey(sListKey).SetValue("InstalledPrinters", " ")
                 Assert.False(oInstaller.RemoveRegKeys(oState, sCompany, sSso, "InstalledPrinters").HasError)
                 Assert.False(KeyExists(Registry.CurrentUser, "SOFTWARE\" & sCompany))
                 Assert.False(KeyExists(Registry.ClassesRoot, sSso))
                 Assert.False(KeyExists(Registry.LocalMachine, sSdkKey))
-                Assert.True(KeyExists(Registry.LocalMachine, sListKey))
+                Assert.False(KeyExists(Registry.LocalMachine, sListKey))
 
                 ' Without the company part only the callback keys are written.
                 oInstaller.AddRegKeys(False, False, oState)

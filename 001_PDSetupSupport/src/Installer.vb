@@ -78,9 +78,9 @@ Imports Globals = DrariRia.Globals
             Throw New Exception("Unable to determine OS version. Installation could be corrupted!")
         End If
 
-        Dim commandLine As String = String.Format("{0} /VERYSILENT /PASSWORD={1}", Globals.ActMaskInstallerApp, Globals.ActMaskPassword)
+        Dim commandLine As String = String.Format("""{0}{1}"" /VERYSILENT /PASSWORD={2}", targetDir, Globals.ActMaskInstallerApp, Globals.ActMaskPassword)
         ' Wait is True, so this blocks until the installer exits or 600000 ms (10 minutes) pass.
-        Shell(targetDir + commandLine, AppWinStyle.Hide, True, 600000)
+        Shell(commandLine, AppWinStyle.Hide, True, 600000)
 
         Try
             Dim printers As String = ""
@@ -151,7 +151,7 @@ Imports Globals = DrariRia.Globals
             ' An unrecognised INSTALLPATH is ignored and falls through to the config value or the
             ' prompt instead of failing.
             If ValidateInstallPath(installPathParam) Then
-                installPathParam = installPathParam.Replace("\\", "\")
+                installPathParam = CollapseBackslashes(installPathParam)
                 UpdateConfigurationFiles(targetDir, installPathParam)
                 Return
             End If
@@ -159,7 +159,7 @@ Imports Globals = DrariRia.Globals
 
         If IsRoaming(installPath) OrElse IsSpecificPath(installPath) Then
             If IsSpecificPath(installPath) Then
-                installPath = installPath.Replace("\\", "\")
+                installPath = CollapseBackslashes(installPath)
             End If
             UpdateConfigurationFiles(targetDir, installPath)
         Else
@@ -239,7 +239,7 @@ Imports Globals = DrariRia.Globals
         End If
     End Sub
     Private Sub TryToCreateFolder(folderName As String, errorMessage As String)
-        folderName = folderName.Replace("\\", "\")
+        folderName = CollapseBackslashes(folderName)
         If Not IO.Directory.Exists(folderName) Then
             Try
                 IO.Directory.CreateDirectory(folderName)
@@ -249,6 +249,12 @@ Imports Globals = DrariRia.Globals
             End Try
         End If
     End Sub
+    Private Function CollapseBackslashes(path As String) As String
+        If path.StartsWith("\\") Then
+            Return "\\" & path.Substring(2).Replace("\\", "\")
+        End If
+        Return path.Replace("\\", "\")
+    End Function
 
     ''' <summary>
     ''' Accepts "ApplicationData", "LocalApplicationData" or a drive or UNC path, trimmed and
@@ -566,8 +572,8 @@ Imports Globals = DrariRia.Globals
             reg = New RegistryManager(Microsoft.Win32.RegistryHive.LocalMachine, "SOFTWARE\PrintDesktop\")
             Dim regValue As Object = reg.GetValue(printerListRegValue, result)
             ' The list value is read from the fixed key SOFTWARE\PrintDesktop\, and the whole key
-            ' is deleted only when that list is not blank.
-            If regValue IsNot Nothing AndAlso regValue.trim <> String.Empty Then
+            ' is deleted only when that list is blank.
+            If regValue Is Nothing OrElse regValue.trim = String.Empty Then
                 reg.DeleteSubKeyTree(result)
             End If
             If result.HasError Then
@@ -606,8 +612,8 @@ Imports Globals = DrariRia.Globals
             ForceRemoveRegKeys()
             ' The merged list comes back through the ByRef argument and is written to the SDK's
             ' InstallPrinters value on the next line.
-            UpdatePrinterList(Microsoft.Win32.RegistryHive.LocalMachine, Globals.PrinterName, previousActMaskPrinterList)
-            CreateActmaskPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, "SOFTWARE\Actmask Virtual Printer SDK\", "InstallPrinters", previousActMaskPrinterList)
+            result = UpdatePrinterList(Microsoft.Win32.RegistryHive.LocalMachine, Globals.PrinterName, previousActMaskPrinterList)
+            If Not result.HasError Then result = CreateActmaskPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, "SOFTWARE\Actmask Virtual Printer SDK\", "InstallPrinters", previousActMaskPrinterList)
             If result.HasError Then
                 Return result
             Else
