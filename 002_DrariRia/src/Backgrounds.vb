@@ -61,6 +61,7 @@ Public Class Backgrounds
     Private Sub ActionRefresh()
         Dim bMorePages As Boolean = True
         Dim oWebService As New WebService(apiCache)
+        AddHandler oWebService.SetMaintenanceMode, AddressOf oWS_SetMaintenanceMode
         oWebService.SetupWS()
 
         LockBackgrounds("Backgrounds Object.Initialise")
@@ -95,8 +96,7 @@ Public Class Backgrounds
     End Sub
 
     ''' <summary>
-    ''' Only events from oWS are forwarded. The WebService created inside ActionRefresh has no
-    ''' handler.
+    ''' Forwards events from oWS and from the WebService created inside ActionRefresh.
     ''' </summary>
     Private Sub oWS_SetMaintenanceMode(requestName As String) Handles oWS.SetMaintenanceMode
         RaiseEvent SetMaintenanceMode(requestName)
