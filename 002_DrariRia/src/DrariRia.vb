@@ -149,10 +149,8 @@ Public Class Profiles : Inherits SortedList
                             'added check here: quick and dirty altho probably 
                             'should not get this far - don't add Previous Mailing Profile since 
                             'it is added by OpenMailings in a way that does not vet an invalid or deselected profile
-                            If Not Globals.DefaultPreviousMailingProfilename Is Nothing Then
-                                If UCase(sProfileName) <> UCase(RemoveBracketsFromProfileName(Globals.DefaultPreviousMailingProfilename)) Then
-                                    Me.Add(sProfileName, fi.FullName)
-                                End If
+                            If Globals.DefaultPreviousMailingProfilename Is Nothing OrElse UCase(sProfileName) <> UCase(RemoveBracketsFromProfileName(Globals.DefaultPreviousMailingProfilename)) Then
+                                Me.Add(sProfileName, fi.FullName)
                             End If
                         End If
                         Dim dr As DataRow = dsProfile.Tables("Profile").Rows(0)
