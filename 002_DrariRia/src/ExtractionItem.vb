@@ -60,7 +60,7 @@ Public Class ExtractionItem
             Dim _OutputArray As New ArrayList
             Dim TrimmedArray As New ArrayList
 
-            TrimmedArray = internalOutputArray
+            TrimmedArray = New ArrayList(internalOutputArray)
 
             Do While TrimmedArray.Count > 0 AndAlso TrimmedArray(0).trim = ""
                 TrimmedArray.RemoveAt(0)
