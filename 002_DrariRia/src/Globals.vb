@@ -592,7 +592,7 @@ Public Module Globals
         If registrySection = ActmaskRegistrySection.LocalMachine Then
             rm = New PDGlobal.RegistryManager(Microsoft.Win32.RegistryHive.LocalMachine, $"SOFTWARE\{RegistryKeyCompanyName}\")
 
-            resultValue = rm.GetValue(DefaultActmaskSearchKey, result)
+            resultValue = rm.GetValue(key, result)
             If (Not result.HasError) Then
                 Return resultValue
             Else
@@ -601,7 +601,7 @@ Public Module Globals
 
         Else
             rm = New PDGlobal.RegistryManager(Microsoft.Win32.RegistryHive.CurrentUser, $"SOFTWARE\{RegistryKeyCompanyName}\")
-            resultValue = rm.GetValue(DefaultActmaskSearchKey, result)
+            resultValue = rm.GetValue(key, result)
             If (Not result.HasError) Then
                 Return resultValue
             Else
@@ -700,7 +700,7 @@ Public Module Globals
         ' ten characters are parsed, so a trailing time such as " 10:30" is ignored. Text not in
         ' dd/MM/yyyy layout makes ParseExact throw.
         If ukDate.Trim = "" OrElse ukDate.Length < 10 Then
-            ukDate = Format(Now, "dd/MM/yyyy")
+            ukDate = Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         Return GetDateBasedOnUkFormattedString(ukDate)
@@ -1020,11 +1020,11 @@ Public Module Globals
     End Sub
 
     Public Sub LockSyratoCampaigns(ByVal sSub As String)
-        Monitor.Enter(oSyratoCampaigns)
+        Monitor.Enter(oSyratoCampaignsLock)
     End Sub
 
     Public Sub UnlockSyratoCampaigns(ByVal sSub As String)
-        Monitor.Exit(oSyratoCampaigns)
+        Monitor.Exit(oSyratoCampaignsLock)
     End Sub
 
     Public Sub LockInserts(ByVal sSub As String)
@@ -1044,11 +1044,11 @@ Public Module Globals
     End Sub
 
     Public Sub LockDocuments(ByVal sSub As String)
-        Monitor.Enter(oDocuments)
+        Monitor.Enter(oDocumentsLock)
     End Sub
 
     Public Sub UnlockDocuments(ByVal sSub As String)
-        Monitor.Exit(oDocuments)
+        Monitor.Exit(oDocumentsLock)
     End Sub
 
     Public Sub LockLogFile(ByVal sSub As String)
@@ -1437,11 +1437,11 @@ Public Module Globals
 #Region "CSV & XML"
 
     Public Function UnescapeText(ByVal sEscapedText As String) As String
-        Dim sText As String = Regex.Replace(sEscapedText, "&amp;", "&")
-        sText = Regex.Replace(sText, "&lt;", "<")
+        Dim sText As String = Regex.Replace(sEscapedText, "&lt;", "<")
         sText = Regex.Replace(sText, "&gt;", ">")
         sText = Regex.Replace(sText, "&quot;", """")
-        Return Regex.Replace(sText, "&apos;", "'")
+        sText = Regex.Replace(sText, "&apos;", "'")
+        Return Regex.Replace(sText, "&amp;", "&")
     End Function
 
     Public Function EscapeText(ByVal sText As String) As String
