@@ -76,7 +76,6 @@ Public Class Inserts
             UnlockInserts("Inserts Object.Initialise")
             ' Handlers run on the refresh thread, not the UI thread.
             RaiseEvent RefreshDone()
-            If oThread.IsAlive Then oThread.Abort()
         End Try
     End Sub
 
