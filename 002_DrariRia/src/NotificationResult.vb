@@ -43,6 +43,8 @@ Public Class NotificationResult
         Dim matches As MatchCollection
         matches = rgx.Matches(str)
         Dim cleanedURL As String = ""
+        Dim lastIndex As Integer = 0
+        str = ""
         For Each match As Match In matches
             cleanedURL = match.Value
             ' Trailing periods belong to the sentence, not the URL. A match ending in "page." is
@@ -50,10 +52,12 @@ Public Class NotificationResult
             While cleanedURL.Trim().EndsWith(".")
                 cleanedURL = cleanedURL.Remove(cleanedURL.Length - 1)
             End While
-            str = str.Replace(cleanedURL, "<a href='" & cleanedURL & "'>" & cleanedURL & "</a>")
-            ' This runs inside the loop, so CrLf becomes <br> only when at least one URL matched.
-            str = str.Replace(vbCrLf, "<br>")
+            str &= message.Substring(lastIndex, match.Index - lastIndex) & "<a href='" & cleanedURL & "'>" & cleanedURL & "</a>"
+            lastIndex = match.Index + cleanedURL.Length
         Next
+        str &= message.Substring(lastIndex)
+        ' This runs after the loop, so CrLf becomes <br> whether or not any URL matched.
+        str = str.Replace(vbCrLf, "<br>")
         Return str
     End Function
     Public Enum DriverVersionNotificationType
