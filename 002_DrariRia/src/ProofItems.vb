@@ -465,6 +465,7 @@ Public Class ProofItems
             Dim oRow As DataRow = Nothing
             Dim iPrintedCount As Integer = 0
             Dim iSyratoCount As Integer = 0
+            If oData.Tables("Proof") Is Nothing Then Return
             For Each oRow In oData.Tables("Proof").Rows
                 Dim newItem As New ProofItem(oRow)
                 ' Rows with DespatchType 0 are skipped, and only the first three rows of each
@@ -546,12 +547,12 @@ Public Class ProofItems
 
             Next
 
-            LogFile.WriteCsv(item.MailingGUID, "ProofItems.ExportToFile", $"Saving proof list file with {oProofs.Count} items as {sProofFilename}")
+            LogFile.WriteCsv(If(item Is Nothing, "", item.MailingGUID), "ProofItems.ExportToFile", $"Saving proof list file with {oProofs.Count} items as {sProofFilename}")
 
             ' WriteXml replaces any existing file at this path.
             oData.WriteXml(sProofFilename)
 
-            LogFile.WriteCsv(item.MailingGUID, "ProofItems.ExportToFile", $"Writing to proof list file completed")
+            LogFile.WriteCsv(If(item Is Nothing, "", item.MailingGUID), "ProofItems.ExportToFile", $"Writing to proof list file completed")
 
 
         Finally
