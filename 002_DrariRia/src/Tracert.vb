@@ -37,6 +37,7 @@ Public Class Tracert
         Try
 
             'Set up a new process to execute tracert.exe
+            If tracert IsNot Nothing Then StopTraceRoute()
             tracert = New Process()
             Dim StartInfo As New ProcessStartInfo
 
@@ -68,6 +69,7 @@ Public Class Tracert
             ' Must follow Start; from here lines arrive on a background thread, which is why the
             ' handler may need Invoke.
             tracert.BeginOutputReadLine()
+            tracert.BeginErrorReadLine()
 
         Catch ex As Exception
             ' A failed start, such as tracert not being found, is shown to the user instead of
@@ -86,6 +88,12 @@ Public Class Tracert
             ''release the event handlers
             RemoveHandler tracert.ErrorDataReceived, AddressOf proc_OutputDataReceived
             RemoveHandler tracert.OutputDataReceived, AddressOf proc_OutputDataReceived
+            RemoveHandler tracert.Exited, AddressOf proc_ProcessCompleted
+            Try
+                If Not tracert.HasExited Then tracert.Kill()
+            Catch
+                'ignore errors
+            End Try
             ''close the process
             tracert.Close()
         Catch
