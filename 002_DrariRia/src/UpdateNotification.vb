@@ -50,7 +50,11 @@ Public Class UpdateNotification
 
         Try
             json = IO.File.ReadAllText(Filename)
-            messages = JsonConvert.DeserializeObject(Of List(Of NotificationMessage))(json)
+            Dim loaded = JsonConvert.DeserializeObject(Of List(Of NotificationMessage))(json)
+            If loaded Is Nothing Then
+                Return False
+            End If
+            messages = loaded
         Catch
             Return False
 
