@@ -195,11 +195,11 @@ Public Class UserSettings
     fileMutex.WaitOne()
     Try
       'load the file into XmlDocument
-      Dim reader As XmlTextReader = New XmlTextReader(UserConfigFile)
-      reader.XmlResolver = Nothing
       Dim document As XmlDocument = New XmlDocument()
-      document.Load(reader)
-      reader.Close()
+      Using reader As XmlTextReader = New XmlTextReader(UserConfigFile)
+        reader.XmlResolver = Nothing
+        document.Load(reader)
+      End Using
 
       'navigate to the wanted setting node
       Dim root As XmlElement = document.DocumentElement
