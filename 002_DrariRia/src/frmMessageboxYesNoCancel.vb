@@ -45,7 +45,7 @@ Public Class frmMessageboxYesNoCancel
 
         ApplyFont(Me, 0, True)
 
-        btnHoverNo.Focus()
+        Me.ActiveControl = btnHoverNo
 
         Return MyBase.ShowDialog()
 
@@ -72,6 +72,7 @@ Public Class frmMessageboxYesNoCancel
                 iWidest = CInt(sfText.Width)
             End If
         Next
+        gfxCalc.Dispose()
 
         ' Example: a widest line of 250 px is raised to 300, giving a 400 px form.
         If iWidest < iMinWidth Then
