@@ -328,10 +328,11 @@ Public Class frmSystemInfo
         Try
             ' Append is False, so an existing file is replaced. Encoding.Default writes in the
             ' system ANSI code page.
-            Dim lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
+            Using lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
 
-            lWriter.Write(lTextToOutput)
-            lWriter.Close()
+                lWriter.Write(lTextToOutput)
+                lWriter.Close()
+            End Using
 
         Catch ex As Exception
             ShowPrompt("OK", "", $"Unable to save the access requirements list.Reported error:{vbCrLf}{vbCrLf}{ex.Message}", "Unable to save access requirements list", IconType.Warning, False)
@@ -369,10 +370,11 @@ Public Class frmSystemInfo
         lTextToOutput = GetAccessFailureList()
 
         Try
-            Dim lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
+            Using lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
 
-            lWriter.Write(lTextToOutput)
-            lWriter.Close()
+                lWriter.Write(lTextToOutput)
+                lWriter.Close()
+            End Using
 
         Catch ex As Exception
             ShowPrompt("OK", "", $"Unable to save the access failure report.Reported error:{vbCrLf}{vbCrLf}{ex.Message}", "Unable to save access failure list", IconType.Warning, False)
