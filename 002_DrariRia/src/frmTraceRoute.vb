@@ -31,7 +31,7 @@ Public Class frmTraceRoute
     End Sub
 
     Private Sub txtURL_KeyDown(sender As Object, e As KeyEventArgs) Handles txtURL.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Me.txtURL.Text.Trim <> "" Then
             StartTrace()
         End If
     End Sub
