@@ -206,6 +206,7 @@ Public Class FlatComboBox
                 If DropDownStyle = ComboBoxStyle.Simple Then Exit Select
                 g = CreateGraphics()
                 DrawBorder(g)
+                g.Dispose()
         End Select
         Me.ResumeLayout(False)
     End Sub
@@ -295,6 +296,7 @@ Public Class FlatComboBox
         Else
             g.DrawRectangle(BorderPen, New Rectangle(1, 1, Me.Width - _BorderWidth, Me.Height - _BorderWidth))
         End If
+        BorderPen.Dispose()
 
     End Sub
 
@@ -575,6 +577,7 @@ Public Class FlatComboBoxNew
                 If DropDownStyle = ComboBoxStyle.Simple Then Return
                 g = CreateGraphics()
                 DrawBorder(g)
+                g.Dispose()
         End Select
     End Sub
 
@@ -646,6 +649,7 @@ Public Class FlatComboBoxNew
         Else
             g.DrawRectangle(BorderPen, New Rectangle(1, 1, Me.Width - _BorderWidth, Me.Height - _BorderWidth))
         End If
+        BorderPen.Dispose()
 
     End Sub
 
