@@ -934,6 +934,7 @@ Public Class SimpleImageButtonWithStatus
             Using sb As New SolidBrush(oTextColor)
                 e.DrawString(sString, Me.Font, sb, oRectangleF, oAlign)
             End Using
+            oAlign.Dispose()
         End If
     End Sub
     Private Sub DrawImage(ByRef e As Graphics)
