@@ -183,9 +183,13 @@ Public Class TabImage
             ' The -1 keeps the 1-pixel pen inside the client area; a rectangle of full Width and
             ' Height would lose its right and bottom edges. The focus border is drawn even when
             ' DisplayBorder is False.
-            e.Graphics.DrawRectangle(New Pen(_FocusBorderColor, 1), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using oPen As New Pen(_FocusBorderColor, 1)
+                e.Graphics.DrawRectangle(oPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         ElseIf Me.Focused = False AndAlso Me.DisplayBorder = True AndAlso Not _BorderColor = Color.Transparent Then
-            e.Graphics.DrawRectangle(New Pen(_BorderColor, 1), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using oPen As New Pen(_BorderColor, 1)
+                e.Graphics.DrawRectangle(oPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
     End Sub
 
