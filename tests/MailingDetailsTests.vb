@@ -144,6 +144,16 @@ Public Class MailingDetailsTests
     End Sub
 
     <Fact>
+    Public Sub AProofSeenInTheViewerThatStandsInForTheExternalOneCounts()
+        Globals.GlobalUserSettings.RequiresAllProofsToBeViewed = False
+        Globals.GlobalUserSettings.UseInternalViewer = False
+        OpenMailing("PD100001")
+        ' No external PDF viewer starts on this machine (no xdg-open), so the internal one opens.
+        ViewProof(oMain.ppPrinted2)
+        Assert.True(oMain.btnApproveAndSubmit.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub WhereTheOptionSaysSoApprovalWaitsForEveryProof()
         Globals.GlobalUserSettings.RequiresAllProofsToBeViewed = True
         OpenMailing("PD100001")

@@ -235,7 +235,10 @@ Public Class ProofPreviewControl
             'Draw the original bitmap and pasted text onto the empty canvas
 
             If Me.DesignMode Then g.DrawString(Me.Name, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Gray, New RectangleF(80, 90, mImageWithoutText.Height, mImageWithoutText.Width))
+            g.Dispose()
+            Dim oOldImage As Image = pbMain.Image
             pbMain.Image = mBitmapImage
+            If oOldImage IsNot Nothing Then oOldImage.Dispose()
         Finally
         End Try
 
@@ -374,9 +377,9 @@ Public Class ProofPreviewControl
         End Try
 
         If Not bSuccess Then
-            ' The fallback's result is ignored, so a proof seen only through this fallback is
-            ' never stamped as viewed.
-            ShowPreviewUsingInternalViewer(filename, False)
+            ' The fallback's result is returned, so a proof seen through this fallback is
+            ' stamped as viewed when all its pages were viewed.
+            bSuccess = ShowPreviewUsingInternalViewer(filename, False)
         End If
 
         Return bSuccess
