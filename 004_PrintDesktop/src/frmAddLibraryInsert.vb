@@ -89,8 +89,9 @@ Public Class frmAddLibraryInsert
             AssignHelpText()
 
         Else
-            ' Hiding this panel also hides its children, the Back button and the empty-list label.
-            pnlLibraryInserts.Visible = False
+            ' The header panel stays, with its Back button; the empty-list label takes the list's place.
+            pnlAddLibraryDocumentMain.Visible = False
+            AddLibraryInsert_lbl_NoDocuments.Visible = True
         End If
     End Sub
 
