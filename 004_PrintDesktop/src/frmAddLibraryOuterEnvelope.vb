@@ -45,7 +45,7 @@ Partial Public Class frmAddLibraryOuterEnvelope
         ' Leave the profile's current envelope out of the count so the header agrees with the
         ' buttons the loop skips. For example, 5 stored envelopes with one already chosen gives
         ' "Showing 4 outer envelopes".
-        If Not oData.Profile.CFE Is Nothing AndAlso oData.ClosedFaceEnvelopes.EnvelopeExists(oData.Profile.CFE.EnvelopeName) = True Then
+        If Not oData.Profile.CFE Is Nothing AndAlso oData.Profile.CFE.EnvelopeGUID <> Guid.Empty AndAlso oData.ClosedFaceEnvelopes.EnvelopeExists(oData.Profile.CFE.EnvelopeName) = True Then
             EnvelopeCount -= 1
         End If
         If EnvelopeCount = 1 Then
@@ -126,9 +126,10 @@ Partial Public Class frmAddLibraryOuterEnvelope
             AssignHelpText()
 
         Else
-            ' With nothing to show, the whole header panel is hidden, and the Back button and the
-            ' no-envelopes label inside it are hidden with it.
-            pnlLibraryOuterEnvelopes.Visible = False
+            ' With nothing to show, the header panel stays, with its Back button; the no-envelopes
+            ' label takes the list's place.
+            pnlAddLibraryDocumentMain.Visible = False
+            AddLibraryInsert_lbl_NoDocuments.Visible = True
         End If
 
     End Sub
