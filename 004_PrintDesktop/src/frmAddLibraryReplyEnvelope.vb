@@ -25,7 +25,7 @@ Public Class frmAddLibraryReplyEnvelope
 
         ' The profile's current reply envelope gets no button, so it is left out of the count.
         ' Five entries including the current one shows "Showing 4 reply envelopes".
-        If oData.Profile.ReplyEnvelope IsNot Nothing AndAlso oData.LibraryList IsNot Nothing AndAlso oData.LibraryList.Contains(oData.Profile.ReplyEnvelope.EnvelopeName) Then
+        If oData.Profile.ReplyEnvelope IsNot Nothing AndAlso oData.LibraryList IsNot Nothing AndAlso oData.LibraryList.Contains(oData.Profile.ReplyEnvelope.EnvelopeName, StringComparer.OrdinalIgnoreCase) Then
             intNumberOfItems = intNumberOfItems - 1
         End If
 
