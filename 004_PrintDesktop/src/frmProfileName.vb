@@ -130,6 +130,7 @@ Public Class frmProfileName
 
         If sProfileDirectory = "" Then
             MyBase.Close()
+            Exit Sub
         End If
 
         If txtProfileName.Text = "" Then
