@@ -179,7 +179,7 @@ Public Class frmMain
 
         ' The name is per user and in the session's Local namespace, so different users never
         ' block each other.
-        oMutex = New Mutex(True, sMutex)
+        oMutex = New Mutex(False, sMutex)
 
         ' Runs once in practice. An AbandonedMutexException from WaitOne skips the file steps and
         ' leaves bMutexWait False, so the wait and the move are retried.
