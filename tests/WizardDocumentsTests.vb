@@ -123,6 +123,10 @@ Public Class WizardDocumentsTests
             Application.DoEvents()
         End While
         Assert.Empty(frmAddDocument.DocumentNames())
+        ' With none to show, the panel says so and keeps its Back button.
+        AddFromMenu("LibraryDocument")
+        Dim oEmpty As frmAddLibraryDocument = Panel(Of frmAddLibraryDocument)()
+        Assert.True(oEmpty.AddLibraryDocument_lbl_NoDocuments.Visible AndAlso oEmpty.btnBack.Visible)
     End Sub
 
     <Fact>

@@ -39,9 +39,6 @@ Public Class frmAddLibraryDocument
         End If
 
 
-        ' With no documents the whole header panel is hidden.
-        pnlLibraryDocuments.Visible = lCount > 0
-
         If lCount > 0 Then
             pnlLibraryDocuments.Visible = True
 
@@ -121,7 +118,9 @@ Public Class frmAddLibraryDocument
 
             AssignHelpText()
         Else
-            pnlLibraryDocuments.Visible = False
+            ' The header panel stays, with its Back button; the empty-list label takes the list's place.
+            pnlAddLibraryDocumentMain.Visible = False
+            AddLibraryDocument_lbl_NoDocuments.Visible = True
         End If
 
     End Sub

@@ -36,7 +36,7 @@ Public Class frmAddLibraryReplyEnvelope
             pnlLibraryReplyEnvelopes.Text = String.Format("Showing {0} reply envelopes", intNumberOfItems, oData.Profile.Product.ToString.Substring(0, 2))
         End If
 
-        ' With nothing to show, the whole panel is hidden and the flow panel is left as it was.
+        ' With nothing to show, the empty-list label takes the flow panel's place.
         If intNumberOfItems > 0 Then
             pnlLibraryReplyEnvelopes.Visible = True
 
@@ -105,7 +105,8 @@ Public Class frmAddLibraryReplyEnvelope
             Next
             AssignHelpText()
         Else
-            pnlLibraryReplyEnvelopes.Visible = False
+            pnlAddLibraryDocumentMain.Visible = False
+            AddLibraryInsert_lbl_NoDocuments.Visible = True
         End If
     End Sub
 
