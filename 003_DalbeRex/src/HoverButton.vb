@@ -167,6 +167,7 @@ Public Class HoverButton
                 e.Graphics.DrawString(Text, oFont, b, New RectangleF(iPad, iPad, Width - 2 * iPad, Height - 2 * iPad), oFormat)
             End Using
         End Using
+        oFormat.Dispose()
         MyBase.OnPaint(e)
     End Sub
 

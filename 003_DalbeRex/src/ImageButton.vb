@@ -335,6 +335,7 @@ Public Class ImageButton
         Using b As New SolidBrush(If(IsSelected, _HoverForeColor, ForeColor))
             g.DrawString(sText, Font, b, oRect, oFormat)
         End Using
+        oFormat.Dispose()
     End Sub
 
     ''' <summary>

@@ -174,6 +174,7 @@ Public Class TextHeaderPanel
                 oFormat.Alignment = StringAlignment.Center
         End Select
         g.DrawString(sText, Font, b, New RectangleF(iPadding, 0, Width - 2 * iPadding, oHeader.Height), oFormat)
+        oFormat.Dispose()
     End Sub
 
 End Class
