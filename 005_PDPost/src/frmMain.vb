@@ -194,7 +194,7 @@ Public Class frmMain
                 ' moved after a timeout, and also when AppToRun cannot be started (Shell throws
                 ' FileNotFoundException when it is not beside PDPost.exe).
                 Try
-                    If WaitOK Then Shell(Path.Combine(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location), My.Settings.AppToRun))
+                    If WaitOK Then Shell("""" & Path.Combine(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location), My.Settings.AppToRun) & """")
                 Catch ex As FileNotFoundException
                 End Try
 
