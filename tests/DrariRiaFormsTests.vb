@@ -88,7 +88,7 @@ Public Class DrariRiaFormsTests
     End Sub
 
     ''' <summary>
-    ''' P16: System Info is sized by its own scale factor, so its trace-route and OK buttons show; OK
+    ''' System Info is sized by its own scale factor, so its trace-route and OK buttons show; OK
     ''' closes it. The permission prompt RefreshValues may raise first is answered OK. Confirm details
     ''' and the merge name are sized so too: their text and buttons show whole.
     ''' </summary>

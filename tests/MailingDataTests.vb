@@ -154,7 +154,7 @@ Public Class MailingDataTests
     End Sub
 
     ''' <summary>
-    ''' P14: the file PDPost leaves in the watch folder becomes one job in Profiler status and one
+    ''' The file PDPost leaves in the watch folder becomes one job in Profiler status and one
     ''' ProcessFile with its key; cancelling moves the document to the cancelled folder.
     ''' </summary>
     <Fact>

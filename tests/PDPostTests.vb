@@ -22,7 +22,7 @@ Public Class PDPostTests
     End Function
 
     ''' <summary>
-    ''' Q1 as the printer driver runs it: PDPost.exe with the print file, with XDG_DATA_HOME
+    ''' As the printer driver runs it: PDPost.exe with the print file, with XDG_DATA_HOME
     ''' (LocalApplicationData) pointing into a temp folder. Beside it, the prninst stand-in plays
     ''' PrintDesktop.exe: its log shows that PDPost started it from PDPost's own folder.
     ''' </summary>
@@ -121,7 +121,7 @@ Public Class PDPostTests
     End Sub
 
     ''' <summary>
-    ''' Q2: a PDF document name brings up frmMessageBox; the user answers by clicking a button.
+    ''' A PDF document name brings up frmMessageBox; the user answers by clicking a button.
     ''' </summary>
     <Fact>
     Public Sub PdfWarningPromptAsksUser()

@@ -182,7 +182,6 @@ Public Class frmLogin
     ''' username and password only.
     ''' </summary>
     Private Sub SetLoginControlsVisibility()
-        'RA-484 Amended code below to display new login screen designs on launch of DP
         Select Case CInt(My.Settings.SingleSignOn)
             Case 1
                 SetOptionalSingleSignOnLoginFormLayout()

@@ -1,6 +1,5 @@
 ''' <summary>
-''' FrmMain's "Ext Data" holder (FrmMain.ExtData). No member of it is used yet; members come with
-''' the FrmMain code that reads them.
+''' FrmMain's "Ext Data" holder (FrmMain.ExtData). No member of it is used.
 ''' </summary>
 Public Class ExtendedData
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' FrmMain's source of proofing status messages (FrmMain.ProofingMessageUpdate, held WithEvents).
-''' No member or event of it is used yet; they come with the FrmMain code that handles them.
+''' No member or event of it is used.
 ''' </summary>
 Public Class ProofingMessages
 End Class
