@@ -1191,12 +1191,12 @@ Public Module Globals
 
     Public Sub OutputCultureSettings()
         Try
-            Dim sProxies As New Text.StringBuilder
-            sProxies.AppendLine($"******** CURRENT CULTURE ********")
-            sProxies.AppendLine("Current culture: " & System.Threading.Thread.CurrentThread.CurrentCulture.Name)
-            sProxies.AppendLine($"******** CURRENT CULTURE END ********")
+            Dim sCulture As New Text.StringBuilder
+            sCulture.AppendLine($"******** CURRENT CULTURE ********")
+            sCulture.AppendLine("Current culture: " & System.Threading.Thread.CurrentThread.CurrentCulture.Name)
+            sCulture.AppendLine($"******** CURRENT CULTURE END ********")
 
-            LogFile.WriteCsv("", "Globals.OutputCultureSettings", sProxies.ToString)
+            LogFile.WriteCsv("", "Globals.OutputCultureSettings", sCulture.ToString)
 
         Catch
         End Try
@@ -1204,7 +1204,7 @@ Public Module Globals
 
 #End Region
 
-#Region "Propooprs"
+#Region "Properties"
 
     ''' <summary>
     ''' The lock guards only the read or swap of the reference. It is released before the caller

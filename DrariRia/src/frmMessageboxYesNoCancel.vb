@@ -101,25 +101,25 @@ Public Class frmMessageboxYesNoCancel
 
 #Region "Deal with multiline text box"
 
-    Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.GotFocus
+    Private Sub txtMessage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.GotFocus
         ' Turn the cursor off while focused
         txtMessage.Cursor = Cursors.Arrow
         ' The caret only exists once the box has focus, so it is hidden here on every focus.
         HideCaret(txtMessage.Handle.ToInt32())
     End Sub
 
-    Private Sub TextBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub txtMessage_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles txtMessage.Click
 
         RemoveTextSelection(CType(sender, TextBox))
     End Sub
-    Private Sub TextBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseDown
+    Private Sub txtMessage_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseDown
         RemoveTextSelection(CType(sender, TextBox))
     End Sub
-    Private Sub TextBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseMove
+    Private Sub txtMessage_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseMove
         RemoveTextSelection(CType(sender, TextBox))
     End Sub
-    Private Sub TextBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseUp
+    Private Sub txtMessage_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtMessage.MouseUp
         RemoveTextSelection(CType(sender, TextBox))
     End Sub
 
@@ -139,11 +139,11 @@ Public Class frmMessageboxYesNoCancel
 
 #Region "Button event handlers"
 
-    Private Sub btnHoverYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoverNo.Click
+    Private Sub btnHoverNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoverNo.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.No
     End Sub
 
-    Private Sub btnHoverNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoverYes.Click
+    Private Sub btnHoverYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoverYes.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Yes
     End Sub
 
@@ -154,13 +154,13 @@ Public Class frmMessageboxYesNoCancel
 #End Region
 
 
-    Private Sub btnHoverYes_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnHoverNo.KeyDown
+    Private Sub btnHoverNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnHoverNo.KeyDown
         ' Setting DialogResult closes the modal dialog, so Enter on a focused button acts as a
         ' click.
         If e.KeyCode = Keys.Enter Then Me.DialogResult = System.Windows.Forms.DialogResult.No
     End Sub
 
-    Private Sub btnHoverNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnHoverYes.KeyDown
+    Private Sub btnHoverYes_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnHoverYes.KeyDown
         If e.KeyCode = Keys.Enter Then Me.DialogResult = System.Windows.Forms.DialogResult.Yes
     End Sub
 
