@@ -260,12 +260,12 @@ Imports Globals = DrariRia.Globals
     ''' Accepts "ApplicationData", "LocalApplicationData" or a drive or UNC path, trimmed and
     ''' case-insensitive.
     ''' </summary>
-    Private Function ValidateInstallPath(installAsRoamingParam As String) As Boolean
-        If IsRoaming(installAsRoamingParam) Then
+    Private Function ValidateInstallPath(installPathParam As String) As Boolean
+        If IsRoaming(installPathParam) Then
             Return True
-        ElseIf IsLocal(installAsRoamingParam) Then
+        ElseIf IsLocal(installPathParam) Then
             Return True
-        ElseIf IsSpecificPath(installAsRoamingParam) Then
+        ElseIf IsSpecificPath(installPathParam) Then
             Return True
         End If
 
@@ -405,14 +405,14 @@ Imports Globals = DrariRia.Globals
                 Return True
             End If
 
-            Dim windowsRootFolder As String = IO.Path.GetFullPath("c:\Actmask") ' full path: under Mono a relative folder would not match the file path below
-            If Not System.IO.Directory.Exists(windowsRootFolder) Then
-                System.IO.Directory.CreateDirectory(windowsRootFolder)
+            Dim actmaskFolder As String = IO.Path.GetFullPath("c:\Actmask") ' full path: under Mono a relative folder would not match the file path below
+            If Not System.IO.Directory.Exists(actmaskFolder) Then
+                System.IO.Directory.CreateDirectory(actmaskFolder)
             End If
 
 
             Dim enc = New System.Text.UTF8Encoding(False)
-            Using newFile As New System.IO.StreamWriter(String.Format("{0}\Config.ini", windowsRootFolder), False, enc)
+            Using newFile As New System.IO.StreamWriter(String.Format("{0}\Config.ini", actmaskFolder), False, enc)
                 newFile.WriteLine("[ActMaskSDK]")
                 newFile.WriteLine(String.Format("OSBits={0}", GetOSType()))
                 newFile.Close()
@@ -606,14 +606,14 @@ Imports Globals = DrariRia.Globals
     ''' </summary>
     Public Function AddRegKeys(ByVal bPrintCompany As Boolean, ByVal bActmask As Boolean, ByVal savedState As IDictionary) As RegistryManager.Result
         Dim result As RegistryManager.Result = New RegistryManager.Result
-        Dim previousActMaskPrinterList As String = ""
+        Dim mergedPrinterList As String = ""
         Dim targetDir As String = Context.Parameters("DP_TargetDir").ToString
         If bPrintCompany Then
             ForceRemoveRegKeys()
             ' The merged list comes back through the ByRef argument and is written to the SDK's
             ' InstallPrinters value on the next line.
-            result = UpdatePrinterList(Microsoft.Win32.RegistryHive.LocalMachine, Globals.PrinterName, previousActMaskPrinterList)
-            If Not result.HasError Then result = CreateActmaskPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, "SOFTWARE\Actmask Virtual Printer SDK\", "InstallPrinters", previousActMaskPrinterList)
+            result = UpdatePrinterList(Microsoft.Win32.RegistryHive.LocalMachine, Globals.PrinterName, mergedPrinterList)
+            If Not result.HasError Then result = CreateActmaskPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, "SOFTWARE\Actmask Virtual Printer SDK\", "InstallPrinters", mergedPrinterList)
             If result.HasError Then
                 Return result
             Else
@@ -662,11 +662,11 @@ Imports Globals = DrariRia.Globals
         End Try
         Return result
     End Function
-    Private Function CreateActmaskPrinterList(hive As Microsoft.Win32.RegistryHive, actmaskMainKey As String, actMaskSubKey As String, actmaskPrintersToInstall As String) As RegistryManager.Result
+    Private Function CreateActmaskPrinterList(hive As Microsoft.Win32.RegistryHive, actmaskMainKey As String, actmaskValueName As String, actmaskPrintersToInstall As String) As RegistryManager.Result
         Dim result As RegistryManager.Result = New RegistryManager.Result
         Try
             Dim reg As RegistryManager = New RegistryManager(hive, actmaskMainKey)
-            reg.SetValue(actMaskSubKey, actmaskPrintersToInstall, Microsoft.Win32.RegistryValueKind.String, result)
+            reg.SetValue(actmaskValueName, actmaskPrintersToInstall, Microsoft.Win32.RegistryValueKind.String, result)
             Return result
         Catch ex As Exception
             result.Clear()
