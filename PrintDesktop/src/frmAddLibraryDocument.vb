@@ -22,7 +22,7 @@ Public Class frmAddLibraryDocument
         Dim lCount As Integer = 0
         ' Tiles take tab indices from 201 upward so they come before Back (301). 100 tiles use 201
         ' to 300; a 101st would take 301 as well.
-        Dim TabIndex As Integer = 201
+        Dim iTabIndex As Integer = 201
 
         If oData.LibraryList IsNot Nothing Then
             lCount = oData.LibraryList.Count
@@ -75,11 +75,11 @@ Public Class frmAddLibraryDocument
                     .TextPaddingHorizontal = 5
                     ' Pushes the caption down below the document image inside the 135-pixel tile.
                     .TextPaddingVertical = 90
-                    .TabIndex = TabIndex
+                    .TabIndex = iTabIndex
                     .TabStop = True
 
 
-                    TabIndex += 1
+                    iTabIndex += 1
 
                     'Set default image location
                     Select Case oData.Profile.Product

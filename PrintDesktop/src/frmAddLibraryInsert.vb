@@ -34,14 +34,14 @@ Public Class frmAddLibraryInsert
             fpAddLibraryInsert.AutoSize = False
             fpAddLibraryInsert.AutoSizeMode = AutoSizeMode.GrowOnly
 
-            For Each _Image As String In oData.LibraryList
+            For Each sInsertName As String In oData.LibraryList
                 oImagebutton = New DalbeRex.ImageButton
                 With oImagebutton
-                    .Name = String.Format("btnImage_{0}", _Image)
-                    .Text = _Image
+                    .Name = String.Format("btnImage_{0}", sInsertName)
+                    .Text = sInsertName
                     ' ID carries the insert string that the click and key handlers add to the
                     ' profile.
-                    .ID = _Image
+                    .ID = sInsertName
                     .MaxTextLines = 3
                     .Width = 114
                     .Height = 135

@@ -195,7 +195,7 @@ Public Class frmAddLibraryReplyEnvelope
         PanelDataHandler.PreviousPanel(oData)
     End Sub
 
-    Private Sub frmAddLibraryInsert_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmAddLibraryReplyEnvelope_Load(sender As Object, e As EventArgs) Handles Me.Load
         Config.ApplyStyle(pnlLibraryReplyEnvelopes, True)
 
         'Need to make sure we keep up with any changes to the config.

@@ -148,7 +148,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private Sub IDocumentsHandler_Save(item As ifDocuments) Implements IDocumentsHandler(Of ifDocuments).Save
         oProfile = item.Profile
-        oAddedDocumentSave = item.SelectedDocument
+        oDocumentToEdit = item.SelectedDocument
         UpdateDocumentCount()
     End Sub
 
@@ -221,7 +221,7 @@ Partial Public Class frmNewProfiler
 #Region "IEditDocumentView Implementation"
 
     Private Function IEditDocumentHandler_Load() As ifEditDocument Implements IEditDocumentHandler(Of ifEditDocument).Load
-        Return New ifEditDocument With {.Profile = oProfile, .Document = oAddedDocumentSave, .DocumentName = oAddedDocumentSave.ID, .Background = oAddedDocumentSave.Background}
+        Return New ifEditDocument With {.Profile = oProfile, .Document = oDocumentToEdit, .DocumentName = oDocumentToEdit.ID, .Background = oDocumentToEdit.Background}
     End Function
 
     Private Sub IEditDocumentHandler_Save(item As ifEditDocument) Implements IEditDocumentHandler(Of ifEditDocument).Save
@@ -239,7 +239,7 @@ Partial Public Class frmNewProfiler
     Private Function IEditDocumentHandler_ValidateChange(item As ifEditDocument) As ifEditDocument Implements IEditDocumentHandler(Of ifEditDocument).ValidateChange
         item.DocumentName = item.DocumentName.Trim
         If item.DocumentName = "" Then
-            FormLoaded("Edit document", "Please enter a name for the document.")
+            ShowErrorMessage("Edit document", "Please enter a name for the document.")
             item.DocumentName = item.Document.ID
             item.Background = item.Document.Background
             Return Nothing
@@ -283,7 +283,7 @@ Partial Public Class frmNewProfiler
             item.Document = New clsFileInfo(sFile) With {.Selected = True}
         Catch ex As Exception
             item.Document = Nothing
-            FormLoaded("Upload document", String.Format("{0} is not a PDF file that can be read.", IO.Path.GetFileName(sFile)))
+            ShowErrorMessage("Upload document", String.Format("{0} is not a PDF file that can be read.", IO.Path.GetFileName(sFile)))
             Return Nothing
         End Try
         Return item

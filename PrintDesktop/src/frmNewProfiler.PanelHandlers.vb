@@ -106,10 +106,10 @@ Partial Public Class frmNewProfiler
 #End Region
 #Region "'IErrorMessageHandler Implementation'"
     ''' <summary>
-    ''' Despite its name, this implements ErrorMessage for every handler, so all panels report
-    ''' errors through the same formatted message.
+    ''' Implements ErrorMessage for every handler, so all panels report errors through the same
+    ''' formatted message.
     ''' </summary>
-    Public Sub FormLoaded(Header As String, ErrorMessage As String) Implements IAddAddressesHandler(Of ifAddAddresses).ErrorMessage,
+    Public Sub ShowErrorMessage(Header As String, ErrorMessage As String) Implements IAddAddressesHandler(Of ifAddAddresses).ErrorMessage,
         IAddDocumentHandler(Of ifAddDocument).ErrorMessage,
         IAddLibraryDocumentHandler(Of ifAddLibraryDocument).ErrorMessage,
         IAddLibraryInsertHandler(Of ifAddLibraryInsert).ErrorMessage,

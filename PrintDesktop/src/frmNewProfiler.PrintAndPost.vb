@@ -165,7 +165,7 @@ Partial Public Class frmNewProfiler
         Dim ePanel As ePanelType? = FindPanelWithError(oProfile, sTitle, sBody)
         If ePanel Is Nothing Then Return True
         LoadPanel(ePanel.Value)
-        FormLoaded(sTitle, sBody)
+        ShowErrorMessage(sTitle, sBody)
         Return False
     End Function
 
@@ -185,7 +185,7 @@ Partial Public Class frmNewProfiler
                     SetMaintenanceMode("PrintAndPost")
                     Exit Sub
                 ElseIf oReply.HasError Then
-                    FormLoaded("The mailing could not be created", oReply.ErrorMessage)
+                    ShowErrorMessage("The mailing could not be created", oReply.ErrorMessage)
                     Exit Sub
                 End If
                 bHasGeneratedOutput = True

@@ -154,7 +154,7 @@ Partial Public Class frmNewProfiler
     Private bDocumentsRefreshDone As Boolean
     Private bReplyEnvelopesRefreshDone As Boolean
 
-    Private oAddedDocumentSave As DrariRia.clsProfile.AddedDocument
+    Private oDocumentToEdit As DrariRia.clsProfile.AddedDocument
 
     'A blank help class so we can load all the help text that any new form may need
     Public oHelpTextClass As DrariRia.HelpText
