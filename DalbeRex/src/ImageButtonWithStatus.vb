@@ -8,7 +8,7 @@ Imports System.Drawing.Drawing2D
 Public Class ImageButtonWithStatus
     Inherits DalbeRex.ImageButton
 
-#Region "Methods"
+#Region "Fields"
     ''' <summary>
     ''' Child control that holds the animation; it stays hidden until SetAnimationEnabled finds a
     ''' matching status.

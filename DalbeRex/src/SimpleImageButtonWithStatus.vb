@@ -847,7 +847,7 @@ Public Class SimpleImageButtonWithStatus
         If Not _Text.Trim = "" Then
             Dim sString As String = _Text
             Dim oAlign As StringFormat = New StringFormat
-            Dim oRectangleF As Rectangle
+            Dim oTextRect As Rectangle
             Select Case TextAlign
                 Case ContentAlignment.BottomCenter
                     oAlign.Alignment = StringAlignment.Center
@@ -857,39 +857,39 @@ Public Class SimpleImageButtonWithStatus
                     ' width 90, so left and right alignments pad one side only. Bottom rows end
                     ' VerticalPadding above the bottom, top rows start VerticalPadding below the
                     ' top, and middle rows ignore vertical padding.
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
                 Case ContentAlignment.BottomLeft
                     oAlign.Alignment = StringAlignment.Near
                     oAlign.LineAlignment = StringAlignment.Far
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
                 Case ContentAlignment.BottomRight
                     oAlign.Alignment = StringAlignment.Far
                     oAlign.LineAlignment = StringAlignment.Far
-                    oRectangleF = New Rectangle(0, 0, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(0, 0, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
                 Case ContentAlignment.MiddleCenter
                     oAlign.Alignment = StringAlignment.Center
                     oAlign.LineAlignment = StringAlignment.Center
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height)
                 Case ContentAlignment.MiddleLeft
                     oAlign.Alignment = StringAlignment.Near
                     oAlign.LineAlignment = StringAlignment.Center
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal, Me.Height)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, 0, Me.Width - _TextPaddingHorizontal, Me.Height)
                 Case ContentAlignment.MiddleRight
                     oAlign.Alignment = StringAlignment.Far
                     oAlign.LineAlignment = StringAlignment.Center
-                    oRectangleF = New Rectangle(0, 0, Me.Width - _TextPaddingHorizontal, Me.Height)
+                    oTextRect = New Rectangle(0, 0, Me.Width - _TextPaddingHorizontal, Me.Height)
                 Case ContentAlignment.TopCenter
                     oAlign.Alignment = StringAlignment.Center
                     oAlign.LineAlignment = StringAlignment.Near
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
                 Case ContentAlignment.TopLeft
                     oAlign.Alignment = StringAlignment.Near
                     oAlign.LineAlignment = StringAlignment.Near
-                    oRectangleF = New Rectangle(_TextPaddingHorizontal, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(_TextPaddingHorizontal, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
                 Case ContentAlignment.TopRight
                     oAlign.Alignment = StringAlignment.Far
                     oAlign.LineAlignment = StringAlignment.Near
-                    oRectangleF = New Rectangle(0, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
+                    oTextRect = New Rectangle(0, _TextPaddingVertical, Me.Width - _TextPaddingHorizontal, Me.Height - _TextPaddingVertical)
             End Select
 
             Dim oTextColor As Color
@@ -917,14 +917,14 @@ Public Class SimpleImageButtonWithStatus
             Dim Chars As Integer
             Dim Lines As Integer
             Dim oTrimmed As Boolean = False
-            e.MeasureString(sString, Me.Font, New SizeF(CSng(oRectangleF.Width), 100), oAlign, Chars, Lines)
+            e.MeasureString(sString, Me.Font, New SizeF(CSng(oTextRect.Width), 100), oAlign, Chars, Lines)
             ' MeasureString counts only the lines that fit in the 100-pixel-high layout box, so
             ' with a large font the loop stops at what fits in 100 pixels even when MaxTextLines
             ' is higher. Each pass drops one character and measures again, so the cost grows with
             ' the amount of text cut.
             While Lines > _MaxTextLines
                 sString = sString.Substring(0, sString.Length - 1)
-                e.MeasureString(sString, Me.Font, New SizeF(CSng(oRectangleF.Width), 100), oAlign, Chars, Lines)
+                e.MeasureString(sString, Me.Font, New SizeF(CSng(oTextRect.Width), 100), oAlign, Chars, Lines)
                 oTrimmed = True
             End While
             ' The ellipsis replaces the last three characters left after trimming, so at least
@@ -932,7 +932,7 @@ Public Class SimpleImageButtonWithStatus
             If oTrimmed Then sString = sString.Substring(0, sString.Length - 3) & "..."
 
             Using sb As New SolidBrush(oTextColor)
-                e.DrawString(sString, Me.Font, sb, oRectangleF, oAlign)
+                e.DrawString(sString, Me.Font, sb, oTextRect, oAlign)
             End Using
             oAlign.Dispose()
         End If

@@ -311,7 +311,7 @@ Public Class SlidePanel
         Friend Function LayoutText(ByVal g As Graphics, ByVal iWidth As Integer, ByVal bDraw As Boolean) As Integer
             Dim x, y, iLineHeight As Integer
             Dim iBold, iItalic, iUnderline As Integer
-            Dim sHeadingScale As Single = 1.0F
+            Dim fHeadingScale As Single = 1.0F
             Dim oFormat As StringFormat = StringFormat.GenericTypographic
             Dim NewLine = Sub()
                               y += If(iLineHeight > 0, iLineHeight, Font.Height)
@@ -335,14 +335,14 @@ Public Class SlidePanel
                         Case "h1", "h2", "h3"
                             If x > 0 Then NewLine()
                             If bClose Then
-                                sHeadingScale = 1.0F : iBold -= 1 : y += Font.Height \ 3
+                                fHeadingScale = 1.0F : iBold -= 1 : y += Font.Height \ 3
                             Else
-                                sHeadingScale = If(m.Groups(2).Value = "h1", 1.6F, If(m.Groups(2).Value = "h2", 1.35F, 1.15F)) : iBold += 1
+                                fHeadingScale = If(m.Groups(2).Value = "h1", 1.6F, If(m.Groups(2).Value = "h2", 1.35F, 1.15F)) : iBold += 1
                             End If
                     End Select
                 Else
                     Dim oStyle As FontStyle = If(iBold > 0, FontStyle.Bold, FontStyle.Regular) Or If(iItalic > 0, FontStyle.Italic, FontStyle.Regular) Or If(iUnderline > 0, FontStyle.Underline, FontStyle.Regular)
-                    Using oFont As New Font(Font.FontFamily, Font.Size * sHeadingScale, oStyle)
+                    Using oFont As New Font(Font.FontFamily, Font.Size * fHeadingScale, oStyle)
                         Dim iSpace As Integer = CInt(g.MeasureString("x x", oFont, PointF.Empty, oFormat).Width - g.MeasureString("xx", oFont, PointF.Empty, oFormat).Width)
                         Dim sText As String = Net.WebUtility.HtmlDecode(m.Value)
                         If sText.Length > 0 AndAlso Char.IsWhiteSpace(sText(0)) AndAlso x > 0 Then x += iSpace
