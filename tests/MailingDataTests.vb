@@ -13,7 +13,7 @@ Public Class MailingDataTests
     ''' Runs the test and puts the user's data file back as it was.
     ''' </summary>
     Private Shared Sub KeepingDataFile(ByVal oTest As Action)
-        Dim sFile As String = Globals.DataFile2.Filename
+        Dim sFile As String = Globals.JobsDataFile.Filename
         Dim bExisted As Boolean = File.Exists(sFile)
         Dim oSaved() As Byte = If(bExisted, File.ReadAllBytes(sFile), Nothing)
         Try
@@ -30,8 +30,8 @@ Public Class MailingDataTests
                 Dim sDoc As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
                 Dim oOld As New DataFile.Item With {.SourceTemplateFilename = sDoc, .DateCreated = Now.AddMinutes(-5), .Status = DataFile.Item.StatusEnum.Cancelled}
                 Dim oNew As New DataFile.Item With {.SourceTemplateFilename = sDoc, .Status = DataFile.Item.StatusEnum.Waiting, .NoCsvFile = True, .DocumentName = "Report, ""final"""}
-                Globals.DataFile2.Add(oNew)
-                Globals.DataFile2.Add(oOld)
+                Globals.JobsDataFile.Add(oNew)
+                Globals.JobsDataFile.Add(oOld)
 
                 Dim oReloaded As New DataFile
                 Dim oFound As DataFile.Item = oReloaded.FindLastItemByFileNameAndDateDesc(New FileInfo(sDoc.ToUpper))
@@ -179,7 +179,7 @@ Public Class MailingDataTests
                     Assert.Single(oCalls)
                     Dim sCall() As String = oCalls.First
                     Assert.Equal({sPdf, "True"}, sCall.Skip(1))
-                    Dim oItem As DataFile.Item = Globals.DataFile2.FindItemByKey(sCall(0))
+                    Dim oItem As DataFile.Item = Globals.JobsDataFile.FindItemByKey(sCall(0))
                     Assert.Equal(DataFile.Item.StatusEnum.Profiler, oItem.Status)
                     Assert.Equal(sPdf, oItem.SourceTemplateFilename)
                     Assert.True(oItem.NoCsvFile)

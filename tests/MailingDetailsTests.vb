@@ -34,7 +34,7 @@ Public Class MailingDetailsTests
         bPreviousRequiresAll = Globals.GlobalUserSettings.RequiresAllProofsToBeViewed
         bPreviousInternalViewer = Globals.GlobalUserSettings.UseInternalViewer
         Globals.GlobalUserSettings.UseInternalViewer = True
-        sProofsFolder = Path.Combine(Path.GetDirectoryName(Globals.DataFile2.Filename), "proofs")
+        sProofsFolder = Path.Combine(Path.GetDirectoryName(Globals.JobsDataFile.Filename), "proofs")
         ClearProofs()
         oMain = New FrmMain()
         oMain.Show()
@@ -269,7 +269,7 @@ Public Class MailingDetailsTests
 
     <Fact>
     Public Sub ResubmittingACancelledJobHandsItsDocumentToTheWatchFolder()
-        Dim sDataFile As String = Globals.DataFile2.Filename
+        Dim sDataFile As String = Globals.JobsDataFile.Filename
         Dim oSaved() As Byte = If(File.Exists(sDataFile), File.ReadAllBytes(sDataFile), Nothing)
         ' Where the finished wizard leaves the job's document; cancelling the mailing moves it on.
         Dim sSent As String = Path.Combine(Support.SentDirectory, "Letter-" & Guid.NewGuid().ToString("N") & ".pdf")
@@ -278,7 +278,7 @@ Public Class MailingDetailsTests
         Try
             File.WriteAllText(sSent, "%PDF-1.4")
             Dim oItem As New DataFile.Item With {.DestTemplateFilename = sSent, .Status = DataFile.Item.StatusEnum.Proofed, .MailingGUID = Tile("PD100002").ItemGuid}
-            Globals.DataFile2.Add(oItem)
+            Globals.JobsDataFile.Add(oItem)
             OpenMailing("PD100002")
             Answering(Sub() Click(oMain.btnCancelMailing))
             Assert.True(File.Exists(sCancelled))
@@ -295,7 +295,7 @@ Public Class MailingDetailsTests
             File.Delete(sCancelled)
             File.Delete(sWatched)
             If oSaved IsNot Nothing Then File.WriteAllBytes(sDataFile, oSaved) Else File.Delete(sDataFile)
-            Globals.DataFile2 = New DataFile
+            Globals.JobsDataFile = New DataFile
         End Try
     End Sub
 

@@ -35,7 +35,7 @@ Public Class WizardAddressesTests
         iPopupsShown = {Globals.GlobalUserSettings.AddressPopupTimesShown, Globals.GlobalUserSettings.PageIDPopupTimesShown}
         sPdf = Path.Combine(Path.GetTempPath(), "letters-" & Guid.NewGuid.ToString("N") & ".pdf")
         oItem = New DataFile.Item With {.SourceTemplateFilename = sPdf, .DocumentName = "letters.pdf", .Status = DataFile.Item.StatusEnum.Profiler}
-        Globals.DataFile2.Add(oItem)
+        Globals.JobsDataFile.Add(oItem)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -44,7 +44,7 @@ Public Class WizardAddressesTests
         Globals.GlobalUserSettings.PageIDPopupTimesShown = iPopupsShown(1)
         Globals.GlobalUserSettings.Save()
         oItem.Status = DataFile.Item.StatusEnum.Cancelled
-        Globals.DataFile2.Write()
+        Globals.JobsDataFile.Write()
         File.Delete(sPdf)
         If oItem.CreatedCSVFilename <> "" Then File.Delete(oItem.CreatedCSVFilename)
         DrariRiaSettings("ApiURL") = sPreviousApiUrl

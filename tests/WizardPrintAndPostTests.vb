@@ -45,7 +45,7 @@ Public Class WizardPrintAndPostTests
         Dim sPdf As String = Path.Combine(sFolder, "Letter.-mr-.42.1234567.pdf")
         File.WriteAllBytes(sPdf, oBuilder.Build())
         oItem = New DataFile.Item With {.SourceTemplateFilename = sPdf, .DocumentName = Path.GetFileName(sPdf), .Status = DataFile.Item.StatusEnum.Profiler}
-        Globals.DataFile2.Add(oItem)
+        Globals.JobsDataFile.Add(oItem)
 
         oWizard = New frmNewProfiler(oItem.Key, sPdf, Globals.ApiMainCache)
         AddHandler oWizard.Finished, Sub(s, e) bFinished = True

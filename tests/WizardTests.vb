@@ -85,7 +85,7 @@ Public Class WizardTests
 
         Dim oOpened As frmNewProfiler = WaitFor(Function() Application.OpenForms.OfType(Of frmNewProfiler)().FirstOrDefault())
         Assert.NotNull(oOpened)
-        Dim oItem As DataFile.Item = Globals.DataFile2.FindLastItemByFileNameAndDateDesc(New FileInfo(sPrinted))
+        Dim oItem As DataFile.Item = Globals.JobsDataFile.FindLastItemByFileNameAndDateDesc(New FileInfo(sPrinted))
         Assert.Equal(DataFile.Item.StatusEnum.Profiler, oItem.Status)
         Assert.EndsWith(oItem.DocumentName, oOpened.Text)
         Assert.Equal("1 of 3", oOpened.txtCurrentPage.Text)

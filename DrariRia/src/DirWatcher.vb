@@ -201,7 +201,7 @@ Public Class DirWatcher
           Console.WriteLine("CheckFile2: Interested:" & bInterested & ",NoCSV:" & oFileNameSet.bNoCsv & ",AllowNoCSV:" & My.Settings.AllowNoCSVFile)
           If bInterested Then
             oDataFileItem = Nothing
-            oDataFileItem = Globals.DataFile2.FindLastItemByFileNameAndDateDesc(oFileInfo)
+            oDataFileItem = Globals.JobsDataFile.FindLastItemByFileNameAndDateDesc(oFileInfo)
             If Not oDataFileItem Is Nothing Then
               bNew = False
               ProcessExisting(oDataFileItem, oFileInfo, oFileNameSet, bInterested)
@@ -273,7 +273,7 @@ Public Class DirWatcher
 
     ' Create a default dataitem here - most of the info will come in the OnProcessFile Event / SaveFiles below
     ' Don't set storeOnWrite=false unless you want to add a Unlock("DirWatcher.CheckFile") call below.
-    Globals.DataFile2.Lock("DirWatcher.ProcessNew")
+    Globals.JobsDataFile.Lock("DirWatcher.ProcessNew")
     Try
       If bExtendedDebug Then Globals.LogFile.WriteCsv(String.Empty, "DirWatcher.ProcessNew", "Processing new data file item.")
 
@@ -289,11 +289,11 @@ Public Class DirWatcher
       oDataFileItem.IsStream = If(oFileNameSet.bStream.ToString = "False", False, True)
       ' New items start in Profiler status.
       oDataFileItem.Status = DataFile.Item.StatusEnum.Profiler
-      Globals.DataFile2.Add(oDataFileItem)
+      Globals.JobsDataFile.Add(oDataFileItem)
       If bExtendedDebug Then Globals.LogFile.WriteCsv(String.Empty, "DirWatcher.CheckFile", "SourceTemplateFilename=" & oDataFileItem.SourceTemplateFilename)
 
     Finally
-      Globals.DataFile2.Unlock("DirWatcher.ProcessNew")
+      Globals.JobsDataFile.Unlock("DirWatcher.ProcessNew")
     End Try
   End Sub
   Private Function GetFileList() As SortedList
@@ -348,12 +348,12 @@ Public Class DirWatcher
       If oItem.StreamFilename <> "" Then
         Dim sStreamFilename As String = oItem.StreamFilename
         If File.Exists(sStreamFilename) Then
-          Globals.DataFile2.Lock("DirWatcher.MoveFiles")
+          Globals.JobsDataFile.Lock("DirWatcher.MoveFiles")
           Try
             oItem.IsStream = True
-            Globals.DataFile2.Write()
+            Globals.JobsDataFile.Write()
           Finally
-            Globals.DataFile2.Unlock("DirWatcher.MoveFiles")
+            Globals.JobsDataFile.Unlock("DirWatcher.MoveFiles")
           End Try
           If File.Exists(sStreamFilename) Then File.Delete(sStreamFilename)
         End If

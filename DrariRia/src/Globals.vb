@@ -1331,7 +1331,7 @@ Public Module Globals
         End Set
     End Property
 
-    Public Property DataFile2 As DataFile
+    Public Property JobsDataFile As DataFile
         Get
             SyncLock (oDataFileLock)
                 Return oDataFile

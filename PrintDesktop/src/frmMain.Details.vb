@@ -35,7 +35,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Friend Sub ShowMailingDetails(gMailing As Guid)
         CurrentMailingGuid = gMailing
-        CurrentMailing = DrariRia.Globals.DataFile2.FindItemByMailingGuid(gMailing)
+        CurrentMailing = DrariRia.Globals.JobsDataFile.FindItemByMailingGuid(gMailing)
         ClearMailingError()
         ' Mono draws no line of a label shorter than its font's line, as the designer's 13 px value
         ' labels are.
@@ -142,7 +142,7 @@ Partial Public Class FrmMain
     Private Sub UpdateMailingItem(eStatus As Item.StatusEnum)
         If CurrentMailing Is Nothing Then Exit Sub
         CurrentMailing.Status = eStatus
-        DrariRia.Globals.DataFile2.Write()
+        DrariRia.Globals.JobsDataFile.Write()
     End Sub
 
     ''' <summary>
@@ -214,12 +214,12 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Function GetProofListFilename() As String
         If CurrentMailing IsNot Nothing AndAlso CurrentMailing.ProofFilename <> "" AndAlso Not CurrentMailing.ProofFilename.Trim.ToUpper.EndsWith("PDF") Then Return CurrentMailing.ProofFilename
-        Dim sFolder As String = Path.Combine(Path.GetDirectoryName(DrariRia.Globals.DataFile2.Filename), "proofs", CurrentMailingGuid.ToString)
+        Dim sFolder As String = Path.Combine(Path.GetDirectoryName(DrariRia.Globals.JobsDataFile.Filename), "proofs", CurrentMailingGuid.ToString)
         Directory.CreateDirectory(sFolder)
         Dim sFile As String = Path.Combine(sFolder, "proofs.xml")
         If CurrentMailing IsNot Nothing Then
             CurrentMailing.ProofFilename = sFile
-            DrariRia.Globals.DataFile2.Write()
+            DrariRia.Globals.JobsDataFile.Write()
         End If
         Return sFile
     End Function
@@ -533,7 +533,7 @@ Partial Public Class FrmMain
         If CurrentMailing IsNot Nothing Then
             CurrentMailing.SavedProfileName = sFile
             CurrentMailing.SavedProfileModifiedDateUK = Now.ToString("dd/MM/yyyy HH:mm")
-            DrariRia.Globals.DataFile2.Write()
+            DrariRia.Globals.JobsDataFile.Write()
         End If
         DrariRia.Globals.ShowPrompt("OK", "", String.Format("The profile '{0}' has been saved.", sProfileName), "Save profile", IconType.IC_INFO)
     End Sub

@@ -52,11 +52,11 @@ Partial Public Class FrmMain
     ''' so that the watcher does not take them again.
     ''' </summary>
     Private Sub ProfilerForm_Cancel(sender As Object, e As CancelEventArgs)
-        Dim oItem As DataFile.Item = DrariRia.Globals.DataFile2.FindItemByKey(sProfilerDataFileItemKey)
+        Dim oItem As DataFile.Item = DrariRia.Globals.JobsDataFile.FindItemByKey(sProfilerDataFileItemKey)
         If oItem IsNot Nothing Then
             DirWatcher.CancelFiles(oItem, True)
             oItem.Status = DataFile.Item.StatusEnum.Cancelled
-            DrariRia.Globals.DataFile2.Write()
+            DrariRia.Globals.JobsDataFile.Write()
         End If
         EndProfiler()
     End Sub

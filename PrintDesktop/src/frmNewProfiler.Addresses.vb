@@ -166,8 +166,8 @@ Partial Public Class frmNewProfiler
         Dim oItem As DataFile.Item = DataFileItem
         If oItem Is Nothing Then Exit Sub
         If oItem.CreatedCSVFilename = "" Then
-            oItem.CreatedCSVFilename = Path.Combine(Path.GetDirectoryName(Globals.DataFile2.Filename), oItem.Key & ".csv")
-            Globals.DataFile2.Write()
+            oItem.CreatedCSVFilename = Path.Combine(Path.GetDirectoryName(Globals.JobsDataFile.Filename), oItem.Key & ".csv")
+            Globals.JobsDataFile.Write()
         End If
         oProfile.oAddresses.WriteFile(oItem.CreatedCSVFilename, True, False)
     End Sub

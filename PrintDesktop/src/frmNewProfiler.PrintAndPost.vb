@@ -201,7 +201,7 @@ Partial Public Class frmNewProfiler
                         eStatus = DataFile.Item.StatusEnum.Submitted
                     End If
                 Else
-                    Dim sProof As String = Path.Combine(Path.GetDirectoryName(DataFile2.Filename), gMailing.ToString & ".pdf")
+                    Dim sProof As String = Path.Combine(Path.GetDirectoryName(JobsDataFile.Filename), gMailing.ToString & ".pdf")
                     oReply = oWS.GetProofFile(CurrentUsername, CurrentPassword, gMailing, 1, sProof)
                     HidePleaseWait()
                     If oReply.HasError Then
@@ -247,7 +247,7 @@ Partial Public Class frmNewProfiler
             oItem.Status = eStatus
             oItem.DestTemplateFilename = oItem.SourceTemplateFilename
             DirWatcher.MoveFiles(oItem, True, Path.GetDirectoryName(oItem.SourceTemplateFilename), Support.SentDirectory)
-            DataFile2.Write()
+            JobsDataFile.Write()
         End If
         ' The mailing's settings are offered again as "(previous mailing)".
         oProfile.Save(Path.Combine(DrariRia.Globals.Profiles.DirectoryName, PDGlobal.Support.RemoveBracketsFromProfileName(DefaultPreviousMailingProfilename) & ".profile"))

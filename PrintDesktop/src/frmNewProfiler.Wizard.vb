@@ -60,7 +60,7 @@ Partial Public Class frmNewProfiler
     ''' </summary>
     Private ReadOnly Property DataFileItem As DrariRia.DataFile.Item
         Get
-            Return DrariRia.Globals.DataFile2.FindItemByKey(sDataFileItemKey)
+            Return DrariRia.Globals.JobsDataFile.FindItemByKey(sDataFileItemKey)
         End Get
     End Property
 
