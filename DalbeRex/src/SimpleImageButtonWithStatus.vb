@@ -917,14 +917,14 @@ Public Class SimpleImageButtonWithStatus
             Dim Chars As Integer
             Dim Lines As Integer
             Dim oTrimmed As Boolean = False
-            e.MeasureString(sString, Me.Font, New SizeF(CSng(oTextRect.Width), 100), oAlign, Chars, Lines)
+            e.MeasureString(sString, Me.Font, New SizeF(oTextRect.Width, 100), oAlign, Chars, Lines)
             ' MeasureString counts only the lines that fit in the 100-pixel-high layout box, so
             ' with a large font the loop stops at what fits in 100 pixels even when MaxTextLines
             ' is higher. Each pass drops one character and measures again, so the cost grows with
             ' the amount of text cut.
             While Lines > _MaxTextLines
                 sString = sString.Substring(0, sString.Length - 1)
-                e.MeasureString(sString, Me.Font, New SizeF(CSng(oTextRect.Width), 100), oAlign, Chars, Lines)
+                e.MeasureString(sString, Me.Font, New SizeF(oTextRect.Width, 100), oAlign, Chars, Lines)
                 oTrimmed = True
             End While
             ' The ellipsis replaces the last three characters left after trimming, so at least

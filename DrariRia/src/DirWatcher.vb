@@ -286,7 +286,7 @@ Public Class DirWatcher
       oDataFileItem.WaitFilename = oFileNameSet.sWaitFilename
       oDataFileItem.NoCsvFile = oFileNameSet.bNoCsv
       oDataFileItem.StreamFilename = oFileNameSet.sStreamFilename
-      oDataFileItem.IsStream = If(oFileNameSet.bStream.ToString = "False", False, True)
+      oDataFileItem.IsStream = oFileNameSet.bStream
       ' New items start in Profiler status.
       oDataFileItem.Status = DataFile.Item.StatusEnum.Profiler
       Globals.JobsDataFile.Add(oDataFileItem)

@@ -59,7 +59,7 @@ Public Class Inserts
             Dim ctr As Integer = 1
             Dim res As Integer = -1
             While UpdateReq = True
-                Dim sString As String = CStr(oWS.ListLibraryInserts(CurrentUsername, CurrentPassword, MaximumNumberOfItemsPerPage, ctr))
+                Dim sString As String = oWS.ListLibraryInserts(CurrentUsername, CurrentPassword, MaximumNumberOfItemsPerPage, ctr)
                 res = UpdateInserts(sString)
                 ' Another page is requested only when this one added exactly
                 ' MaximumNumberOfItemsPerPage items. A short page, or the MaximumLibraryItems cap

@@ -182,7 +182,7 @@ Public Class frmLogin
     ''' username and password only.
     ''' </summary>
     Private Sub SetLoginControlsVisibility()
-        Select Case CInt(My.Settings.SingleSignOn)
+        Select Case My.Settings.SingleSignOn
             Case 1
                 SetOptionalSingleSignOnLoginFormLayout()
 

@@ -113,7 +113,7 @@ Partial Public Class frmAddLibraryOuterEnvelope
 
                 ' The font override is applied only when a non-blank override font is set.
                 If My.MySettings.Default.FontOverrideFont.Trim() <> "" Then
-                    DrariRia.Globals.ApplyFont(CType(oImagebutton, System.Windows.Forms.Control), 0, False)
+                    DrariRia.Globals.ApplyFont(oImagebutton, 0, False)
                 End If
                 fpAddLibraryOuterEnvelopes.Controls.Add(oImagebutton)
 

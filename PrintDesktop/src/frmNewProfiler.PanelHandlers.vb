@@ -57,19 +57,19 @@ Partial Public Class frmNewProfiler
         ' These checks are independent If statements, not ElseIf, so a control matching more than
         ' one listed type gets SetControlHelp once per match. A control of none of these types
         ' gets no help and no error.
-        If TypeOf oControl Is FlatComboBox Then oHelpTextClass.SetControlHelp(CType(oControl, FlatComboBox), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HoverButton Then oHelpTextClass.SetControlHelp(CType(oControl, HoverButton), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HPCheckBox Then oHelpTextClass.SetControlHelp(CType(oControl, HPCheckBox), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HPDataGridView Then oHelpTextClass.SetControlHelp(CType(oControl, HPDataGridView), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HPNumericUpDown Then oHelpTextClass.SetControlHelp(CType(oControl, HPNumericUpDown), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HRDateTimePicker Then oHelpTextClass.SetControlHelp(CType(oControl, HRDateTimePicker), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is ImageButton Then oHelpTextClass.SetControlHelp(CType(oControl, ImageButton), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is ImageButtonWithStatus Then oHelpTextClass.SetControlHelp(CType(oControl, ImageButtonWithStatus), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is AdvancedImageButtonWithStatus Then oHelpTextClass.SetControlHelp(CType(oControl, AdvancedImageButtonWithStatus), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is TabImage Then oHelpTextClass.SetControlHelp(CType(oControl, TabImage), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is DalbeRex.TextBox Then oHelpTextClass.SetControlHelp(CType(oControl, DalbeRex.TextBox), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is AdvancedOptionsPanel Then oHelpTextClass.SetControlHelp(CType(oControl, AdvancedOptionsPanel), spHelpPanel, PageName, HelpFieldName, ControlName)
-        If TypeOf oControl Is HPTrackBar Then oHelpTextClass.SetControlHelp(CType(oControl, HPTrackBar), spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is FlatComboBox Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HoverButton Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HPCheckBox Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HPDataGridView Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HPNumericUpDown Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HRDateTimePicker Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is ImageButton Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is ImageButtonWithStatus Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is AdvancedImageButtonWithStatus Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is TabImage Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is DalbeRex.TextBox Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is AdvancedOptionsPanel Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
+        If TypeOf oControl Is HPTrackBar Then oHelpTextClass.SetControlHelp(oControl, spHelpPanel, PageName, HelpFieldName, ControlName)
     End Sub
     ''' <summary>
     ''' Sets up help text

@@ -44,7 +44,7 @@ Public Class frmProfileName
 
         Me.Text = "Save profile"
         SetVisibility(oItem)
-        Config.ApplyStyle(CType(Me, Control), True)
+        Config.ApplyStyle(Me, True)
 
         DrariRia.Globals.ApplyFont(Me, 0, True)
     End Sub

@@ -28,8 +28,8 @@ Public Class frmSyratoSignUp
   End Function
 
   Private Sub ApplyStyles()
-    Config.ApplyStyle(CType(Me, Control), True)
-    Globals.ApplyFont(CType(Me, Control), 0, True)
+    Config.ApplyStyle(Me, True)
+    Globals.ApplyFont(Me, 0, True)
   End Sub
 
   Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
