@@ -58,9 +58,7 @@ Public Class ExtractionItem
         Get
 
             Dim _OutputArray As New ArrayList
-            Dim TrimmedArray As New ArrayList
-
-            TrimmedArray = New ArrayList(internalOutputArray)
+            Dim TrimmedArray As New ArrayList(internalOutputArray)
 
             Do While TrimmedArray.Count > 0 AndAlso TrimmedArray(0).trim = ""
                 TrimmedArray.RemoveAt(0)

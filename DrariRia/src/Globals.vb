@@ -708,10 +708,7 @@ Public Module Globals
 
     Private Function GetDateBasedOnUkFormattedString(ukDate As String) As DateTime
         ukDate = ukDate.Substring(0, 10)
-        Dim myFormat As String = "dd/MM/yyyy"
-        Dim dateValue As Date = Date.ParseExact(ukDate, myFormat, System.Globalization.CultureInfo.InvariantCulture)
-
-        Return dateValue
+        Return Date.ParseExact(ukDate, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Function GetMaxDespatchDate() As String

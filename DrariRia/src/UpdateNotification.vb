@@ -69,13 +69,11 @@ Public Class UpdateNotification
         Dim tempFilename As String
         tempFilename = IO.Path.GetTempFileName()
         Try
-            Dim Result = True
             ' GetTempFileName creates an empty file and DownloadFile will not overwrite an
             ' existing one, so the file is deleted first.
             RemoveTempFile(tempFilename)
             My.Computer.Network.DownloadFile(URL, tempFilename)
-            Result = ReadFromFile(tempFilename)
-            Return Result
+            Return ReadFromFile(tempFilename)
         Catch ex As Exception
             Return False
         Finally

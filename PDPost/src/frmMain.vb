@@ -18,10 +18,7 @@ Public Class frmMain
         ''' </summary>
         Public Shared Function FromString(ByVal sSpecialFolderName As String) As Environment.SpecialFolder
 
-            Dim oResult As System.Environment.SpecialFolder
-            Dim sTmpFolderName As String = UCase(sSpecialFolderName)
-
-            Select Case sTmpFolderName
+            Select Case UCase(sSpecialFolderName)
                 Case "DESKTOP"
                     Return Environment.SpecialFolder.Desktop
                 Case "PROGRAMS"
@@ -57,10 +54,8 @@ Public Class frmMain
 
             End Select
 
-            ' If we get this far, set the default value!
-            oResult = Environment.SpecialFolder.LocalApplicationData
-
-            Return oResult
+            ' If we get this far, return the default value!
+            Return Environment.SpecialFolder.LocalApplicationData
 
         End Function
 

@@ -84,8 +84,7 @@ Imports Globals = DrariRia.Globals
 
         Try
             Dim printers As String = ""
-            Dim result As RegistryManager.Result = New RegistryManager.Result
-            result = GetPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, printers, Globals.PrinterListRegKey, Globals.PrinterListRegValue)
+            Dim result As RegistryManager.Result = GetPrinterList(Microsoft.Win32.RegistryHive.LocalMachine, printers, Globals.PrinterListRegKey, Globals.PrinterListRegValue)
             If Not result.HasError Then
                 ' The stored list is separated by semicolons, so "A;B" gives {"A","B"}. The lookup
                 ' below is exact and case-sensitive.

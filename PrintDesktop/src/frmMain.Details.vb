@@ -449,9 +449,8 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub SetDiscountCode(sCode As String)
         If oMailingDetails Is Nothing Then Exit Sub
-        Dim oInv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
         Dim dDespatch As Date = Date.Today
-        Date.TryParseExact(oMailingDetails.GetHashValue("Despatch date"), "dd/MM/yyyy", oInv, Globalization.DateTimeStyles.None, dDespatch)
+        Date.TryParseExact(oMailingDetails.GetHashValue("Despatch date"), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dDespatch)
         With oMailingDetails
             Dim oReply = OWS.UpdateMailingOptions(DrariRia.Globals.CurrentUsername, DrariRia.Globals.CurrentPassword, CurrentMailingGuid, .GetHashValue("Mailing name"), .GetHashValue("Mailing description"),
                                                   .GetHashValue("Is mono") = "True", .GetHashValue("Is duplex") = "True", .GetHashValue("Delivery type"), .GetHashValue("Despatch ASAP") = "True", dDespatch,
