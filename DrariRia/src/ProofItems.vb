@@ -468,10 +468,10 @@ Public Class ProofItems
             If oData.Tables("Proof") Is Nothing Then Return
             For Each oRow In oData.Tables("Proof").Rows
                 Dim newItem As New ProofItem(oRow)
-                ' Rows with DespatchType 0 are skipped, and only the first three rows of each
+                ' Rows of Unknown despatch type are skipped, and only the first three rows of each
                 ' type, in file order, are kept. Unlike AddProofItem, a repeated ID here makes
                 ' SortedList.Add throw.
-                If newItem.DespatchType <> 0 Then
+                If newItem.DespatchType <> ProofItem.eIndiciaType.Unknown Then
                     If newItem.DespatchType = ProofItem.eIndiciaType.Syrato Then
                         iSyratoCount += 1
                         If iSyratoCount <= MaximumNumberOfProofsPerType Then oProofs.Add(newItem.ID, newItem)
