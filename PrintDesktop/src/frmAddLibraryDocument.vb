@@ -40,8 +40,6 @@ Public Class frmAddLibraryDocument
 
 
         If lCount > 0 Then
-            pnlLibraryDocuments.Visible = True
-
             'First remove any event handlers that are hooked up
             Removehandlers()
             'Clear the list

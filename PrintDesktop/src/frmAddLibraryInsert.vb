@@ -22,7 +22,6 @@ Public Class frmAddLibraryInsert
 
 
         If oData.LibraryList.Count > 0 Then
-            pnlLibraryInserts.Visible = True
             ' Detach the old tiles' handlers before Clear empties the panel, because this loop
             ' walks the panel's current controls and would find nothing afterwards.
             Removehandlers()

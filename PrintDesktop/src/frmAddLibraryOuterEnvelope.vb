@@ -56,7 +56,6 @@ Partial Public Class frmAddLibraryOuterEnvelope
 
         If EnvelopeCount > 0 Then
 
-            pnlLibraryOuterEnvelopes.Visible = True
             ' Detach handlers before clearing, because Controls.Clear only removes the buttons and
             ' does not dispose them, so they could still call back into this form.
             Me.Removehandlers()

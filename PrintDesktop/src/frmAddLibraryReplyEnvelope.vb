@@ -38,7 +38,6 @@ Public Class frmAddLibraryReplyEnvelope
 
         ' With nothing to show, the empty-list label takes the flow panel's place.
         If intNumberOfItems > 0 Then
-            pnlLibraryReplyEnvelopes.Visible = True
 
             'First up remove all handlers...
             Removehandlers()
