@@ -331,7 +331,6 @@ Public Class frmSystemInfo
             Using lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
 
                 lWriter.Write(lTextToOutput)
-                lWriter.Close()
             End Using
 
         Catch ex As Exception
@@ -373,7 +372,6 @@ Public Class frmSystemInfo
             Using lWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dlgSave.FileName, False, System.Text.Encoding.Default)
 
                 lWriter.Write(lTextToOutput)
-                lWriter.Close()
             End Using
 
         Catch ex As Exception
